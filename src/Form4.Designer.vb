@@ -1,0 +1,1153 @@
+Partial Class Form4
+    Inherits System.Windows.Forms.Form
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Form4))
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
+        Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.NewWindowsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator7 = New System.Windows.Forms.ToolStripSeparator()
+        Me.NewTabToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.CloseTabToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator9 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ForwardToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.BackToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator17 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ReloaadToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.RefreshToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator8 = New System.Windows.Forms.ToolStripSeparator()
+        Me.MenuBarToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripButton1 = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripButton2 = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripButton5 = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripButton6 = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripButton7 = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripButton9 = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripTextBox1 = New System.Windows.Forms.ToolStripTextBox()
+        Me.ToolStripButton8 = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripButton3 = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripButton4 = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripTextBox2 = New System.Windows.Forms.ToolStripTextBox()
+        Me.ToolStripSplitButton1 = New System.Windows.Forms.ToolStripSplitButton()
+        Me.GoogleToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.YahooToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.BingToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.WikipediaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
+        Me.ToolStripProgressBar2 = New System.Windows.Forms.ToolStripProgressBar()
+        Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.TabControl1 = New DevComponents.DotNetBar.TabControl()
+        Me.ContextMenuStrip2 = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.OpenLinkInNewTabToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.OpenInToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator21 = New System.Windows.Forms.ToolStripSeparator()
+        Me.PageInfoToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator24 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ViewPageSourceToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator23 = New System.Windows.Forms.ToolStripSeparator()
+        Me.SavePageAsToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator22 = New System.Windows.Forms.ToolStripSeparator()
+        Me.SaveImageAsToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SaveImageAsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator29 = New System.Windows.Forms.ToolStripSeparator()
+        Me.BookmarkThisPageToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator30 = New System.Windows.Forms.ToolStripSeparator()
+        Me.InapectElementToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.CopyLinkLocationToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.TextBox1 = New System.Windows.Forms.TextBox()
+        Me.TextBox5 = New System.Windows.Forms.TextBox()
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox()
+        Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
+        Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.NewTabToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.NewWindowsToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.NewSessionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ForwardToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.BackwardToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.StopToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.RefresjaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
+        Me.SaveImagesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator25 = New System.Windows.Forms.ToolStripSeparator()
+        Me.InspectElementToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator28 = New System.Windows.Forms.ToolStripSeparator()
+        Me.OpenFileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SavePageAsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
+        Me.PrintToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.PrintPreviewToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator5 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ShowPropertiesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.EditToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.CopyToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.CopyToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.PasteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator10 = New System.Windows.Forms.ToolStripSeparator()
+        Me.SelectAllToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator11 = New System.Windows.Forms.ToolStripSeparator()
+        Me.FndToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.OptionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.PrintToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.PrintToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.PrintPreviewToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.PrintScreenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.PrintScreenToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SavePrintScreenAsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.PageSetupToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator15 = New System.Windows.Forms.ToolStripSeparator()
+        Me.EnabledProxyToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator14 = New System.Windows.Forms.ToolStripSeparator()
+        Me.PageInfoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator19 = New System.Windows.Forms.ToolStripSeparator()
+        Me.CheckConnectionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator20 = New System.Windows.Forms.ToolStripSeparator()
+        Me.OpenPDFToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator27 = New System.Windows.Forms.ToolStripSeparator()
+        Me.OnScreenKeyboardToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator16 = New System.Windows.Forms.ToolStripSeparator()
+        Me.OptionToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator26 = New System.Windows.Forms.ToolStripSeparator()
+        Me.GetAllLinksToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.GetIPFromHostNameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ProxyGrabberToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ViewToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolbarsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.StatusBArToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.NavigationToolbarToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MenuBarToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator12 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ZoomInnToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ZoomOutToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator13 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ViewPageSourceToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator18 = New System.Windows.Forms.ToolStripSeparator()
+        Me.FullScreenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.NormalModeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator31 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ChangeThemeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.BookmarksToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.AddBookmarkToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.BookmarkThisPageToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.HistoryToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ShowAllHistoryToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ViewAllBrowsersBrowswingHistoryToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator6 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ClearAllBrowsingHistoryToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ClearCookiesToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.HelpToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.AboutGalbelorsBrowserToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.FeedbackToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.CheckForUpdatesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.TextBox2 = New System.Windows.Forms.TextBox()
+        Me.ToolStrip1.SuspendLayout()
+        Me.ContextMenuStrip1.SuspendLayout()
+        Me.StatusStrip1.SuspendLayout()
+        CType(Me.TabControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.ContextMenuStrip2.SuspendLayout()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.MenuStrip1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'ToolStrip1
+        '
+        Me.ToolStrip1.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.ToolStrip1.ContextMenuStrip = Me.ContextMenuStrip1
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton1, Me.ToolStripButton2, Me.ToolStripButton5, Me.ToolStripButton6, Me.ToolStripButton7, Me.ToolStripButton9, Me.ToolStripTextBox1, Me.ToolStripButton8, Me.ToolStripButton3, Me.ToolStripButton4, Me.ToolStripTextBox2, Me.ToolStripSplitButton1})
+        Me.ToolStrip1.Location = New System.Drawing.Point(0, 24)
+        Me.ToolStrip1.Name = "ToolStrip1"
+        Me.ToolStrip1.Size = New System.Drawing.Size(1276, 44)
+        Me.ToolStrip1.TabIndex = 57
+        Me.ToolStrip1.Text = "ToolStrip1"
+        '
+        'ContextMenuStrip1
+        '
+        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewWindowsToolStripMenuItem, Me.ToolStripSeparator7, Me.NewTabToolStripMenuItem, Me.CloseTabToolStripMenuItem, Me.ToolStripSeparator9, Me.ForwardToolStripMenuItem1, Me.BackToolStripMenuItem, Me.ToolStripSeparator17, Me.ReloaadToolStripMenuItem, Me.RefreshToolStripMenuItem, Me.ToolStripSeparator8, Me.MenuBarToolStripMenuItem})
+        Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
+        Me.ContextMenuStrip1.Size = New System.Drawing.Size(146, 204)
+        '
+        'NewWindowsToolStripMenuItem
+        '
+        Me.NewWindowsToolStripMenuItem.Image = My.Resources.Resources.index
+        Me.NewWindowsToolStripMenuItem.Name = "NewWindowsToolStripMenuItem"
+        Me.NewWindowsToolStripMenuItem.Size = New System.Drawing.Size(145, 22)
+        Me.NewWindowsToolStripMenuItem.Text = "New Wind&ow"
+        '
+        'ToolStripSeparator7
+        '
+        Me.ToolStripSeparator7.Name = "ToolStripSeparator7"
+        Me.ToolStripSeparator7.Size = New System.Drawing.Size(142, 6)
+        '
+        'NewTabToolStripMenuItem
+        '
+        Me.NewTabToolStripMenuItem.Image = My.Resources.Resources.Plus_Sign_clip_art_medium_redsf
+        Me.NewTabToolStripMenuItem.Name = "NewTabToolStripMenuItem"
+        Me.NewTabToolStripMenuItem.Size = New System.Drawing.Size(145, 22)
+        Me.NewTabToolStripMenuItem.Text = "New Tab"
+        '
+        'CloseTabToolStripMenuItem
+        '
+        Me.CloseTabToolStripMenuItem.Image = My.Resources.Resources.Minus_1
+        Me.CloseTabToolStripMenuItem.Name = "CloseTabToolStripMenuItem"
+        Me.CloseTabToolStripMenuItem.Size = New System.Drawing.Size(145, 22)
+        Me.CloseTabToolStripMenuItem.Text = "Close Tab"
+        '
+        'ToolStripSeparator9
+        '
+        Me.ToolStripSeparator9.Name = "ToolStripSeparator9"
+        Me.ToolStripSeparator9.Size = New System.Drawing.Size(142, 6)
+        '
+        'ForwardToolStripMenuItem1
+        '
+        Me.ForwardToolStripMenuItem1.Name = "ForwardToolStripMenuItem1"
+        Me.ForwardToolStripMenuItem1.Size = New System.Drawing.Size(145, 22)
+        Me.ForwardToolStripMenuItem1.Text = "Forw&ard"
+        '
+        'BackToolStripMenuItem
+        '
+        Me.BackToolStripMenuItem.Name = "BackToolStripMenuItem"
+        Me.BackToolStripMenuItem.Size = New System.Drawing.Size(145, 22)
+        Me.BackToolStripMenuItem.Text = "B&ack"
+        '
+        'ToolStripSeparator17
+        '
+        Me.ToolStripSeparator17.Name = "ToolStripSeparator17"
+        Me.ToolStripSeparator17.Size = New System.Drawing.Size(142, 6)
+        '
+        'ReloaadToolStripMenuItem
+        '
+        Me.ReloaadToolStripMenuItem.Name = "ReloaadToolStripMenuItem"
+        Me.ReloaadToolStripMenuItem.Size = New System.Drawing.Size(145, 22)
+        Me.ReloaadToolStripMenuItem.Text = "Relo&ad"
+        '
+        'RefreshToolStripMenuItem
+        '
+        Me.RefreshToolStripMenuItem.Name = "RefreshToolStripMenuItem"
+        Me.RefreshToolStripMenuItem.Size = New System.Drawing.Size(145, 22)
+        Me.RefreshToolStripMenuItem.Text = "St&op"
+        '
+        'ToolStripSeparator8
+        '
+        Me.ToolStripSeparator8.Name = "ToolStripSeparator8"
+        Me.ToolStripSeparator8.Size = New System.Drawing.Size(142, 6)
+        '
+        'MenuBarToolStripMenuItem
+        '
+        Me.MenuBarToolStripMenuItem.Checked = True
+        Me.MenuBarToolStripMenuItem.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.MenuBarToolStripMenuItem.Name = "MenuBarToolStripMenuItem"
+        Me.MenuBarToolStripMenuItem.Size = New System.Drawing.Size(145, 22)
+        Me.MenuBarToolStripMenuItem.Text = "Me&nu Bar"
+        '
+        'ToolStripButton1
+        '
+        Me.ToolStripButton1.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.ToolStripButton1.Enabled = False
+        Me.ToolStripButton1.Image = CType(resources.GetObject("ToolStripButton1.Image"), System.Drawing.Image)
+        Me.ToolStripButton1.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.ToolStripButton1.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButton1.Name = "ToolStripButton1"
+        Me.ToolStripButton1.Size = New System.Drawing.Size(44, 41)
+        Me.ToolStripButton1.Text = "Back"
+        '
+        'ToolStripButton2
+        '
+        Me.ToolStripButton2.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.ToolStripButton2.Enabled = False
+        Me.ToolStripButton2.Image = CType(resources.GetObject("ToolStripButton2.Image"), System.Drawing.Image)
+        Me.ToolStripButton2.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.ToolStripButton2.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButton2.Name = "ToolStripButton2"
+        Me.ToolStripButton2.Size = New System.Drawing.Size(37, 41)
+        Me.ToolStripButton2.Text = "Forward"
+        '
+        'ToolStripButton5
+        '
+        Me.ToolStripButton5.Image = CType(resources.GetObject("ToolStripButton5.Image"), System.Drawing.Image)
+        Me.ToolStripButton5.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButton5.Name = "ToolStripButton5"
+        Me.ToolStripButton5.Size = New System.Drawing.Size(72, 41)
+        Me.ToolStripButton5.Text = "Add Tab"
+        '
+        'ToolStripButton6
+        '
+        Me.ToolStripButton6.Image = My.Resources.Resources.Minus_
+        Me.ToolStripButton6.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButton6.Name = "ToolStripButton6"
+        Me.ToolStripButton6.Size = New System.Drawing.Size(79, 41)
+        Me.ToolStripButton6.Text = "Close Tab"
+        '
+        'ToolStripButton7
+        '
+        Me.ToolStripButton7.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.ToolStripButton7.Image = CType(resources.GetObject("ToolStripButton7.Image"), System.Drawing.Image)
+        Me.ToolStripButton7.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.ToolStripButton7.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButton7.Name = "ToolStripButton7"
+        Me.ToolStripButton7.Size = New System.Drawing.Size(40, 41)
+        Me.ToolStripButton7.Text = "Home"
+        '
+        'ToolStripButton9
+        '
+        Me.ToolStripButton9.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.ToolStripButton9.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButton9.Name = "ToolStripButton9"
+        Me.ToolStripButton9.Size = New System.Drawing.Size(23, 41)
+        Me.ToolStripButton9.Text = "Properties"
+        '
+        'ToolStripTextBox1
+        '
+        Me.ToolStripTextBox1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.ToolStripTextBox1.Name = "ToolStripTextBox1"
+        Me.ToolStripTextBox1.Size = New System.Drawing.Size(590, 44)
+        '
+        'ToolStripButton8
+        '
+        Me.ToolStripButton8.Image = CType(resources.GetObject("ToolStripButton8.Image"), System.Drawing.Image)
+        Me.ToolStripButton8.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButton8.Name = "ToolStripButton8"
+        Me.ToolStripButton8.Size = New System.Drawing.Size(44, 41)
+        Me.ToolStripButton8.Text = "GO"
+        '
+        'ToolStripButton3
+        '
+        Me.ToolStripButton3.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.ToolStripButton3.Image = CType(resources.GetObject("ToolStripButton3.Image"), System.Drawing.Image)
+        Me.ToolStripButton3.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButton3.Name = "ToolStripButton3"
+        Me.ToolStripButton3.Size = New System.Drawing.Size(23, 41)
+        Me.ToolStripButton3.Text = "Stop"
+        '
+        'ToolStripButton4
+        '
+        Me.ToolStripButton4.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.ToolStripButton4.Image = CType(resources.GetObject("ToolStripButton4.Image"), System.Drawing.Image)
+        Me.ToolStripButton4.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.ToolStripButton4.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripButton4.Name = "ToolStripButton4"
+        Me.ToolStripButton4.Size = New System.Drawing.Size(37, 41)
+        Me.ToolStripButton4.Text = "Refresh"
+        '
+        'ToolStripTextBox2
+        '
+        Me.ToolStripTextBox2.Name = "ToolStripTextBox2"
+        Me.ToolStripTextBox2.Size = New System.Drawing.Size(160, 44)
+        '
+        'ToolStripSplitButton1
+        '
+        Me.ToolStripSplitButton1.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.ToolStripSplitButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.GoogleToolStripMenuItem, Me.YahooToolStripMenuItem, Me.BingToolStripMenuItem, Me.WikipediaToolStripMenuItem})
+        Me.ToolStripSplitButton1.Image = My.Resources.Resources.asdasda
+        Me.ToolStripSplitButton1.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.ToolStripSplitButton1.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripSplitButton1.Name = "ToolStripSplitButton1"
+        Me.ToolStripSplitButton1.Size = New System.Drawing.Size(89, 41)
+        Me.ToolStripSplitButton1.Text = "Search From"
+        '
+        'GoogleToolStripMenuItem
+        '
+        Me.GoogleToolStripMenuItem.Image = My.Resources.Resources.Untitled9
+        Me.GoogleToolStripMenuItem.Name = "GoogleToolStripMenuItem"
+        Me.GoogleToolStripMenuItem.Size = New System.Drawing.Size(126, 22)
+        Me.GoogleToolStripMenuItem.Text = "Google"
+        '
+        'YahooToolStripMenuItem
+        '
+        Me.YahooToolStripMenuItem.Image = My.Resources.Resources.yahoo_
+        Me.YahooToolStripMenuItem.Name = "YahooToolStripMenuItem"
+        Me.YahooToolStripMenuItem.Size = New System.Drawing.Size(126, 22)
+        Me.YahooToolStripMenuItem.Text = "Yahoo"
+        '
+        'BingToolStripMenuItem
+        '
+        Me.BingToolStripMenuItem.Image = My.Resources.Resources.images1
+        Me.BingToolStripMenuItem.Name = "BingToolStripMenuItem"
+        Me.BingToolStripMenuItem.Size = New System.Drawing.Size(126, 22)
+        Me.BingToolStripMenuItem.Text = "Bing"
+        '
+        'WikipediaToolStripMenuItem
+        '
+        Me.WikipediaToolStripMenuItem.Image = My.Resources.Resources.images2
+        Me.WikipediaToolStripMenuItem.Name = "WikipediaToolStripMenuItem"
+        Me.WikipediaToolStripMenuItem.Size = New System.Drawing.Size(126, 22)
+        Me.WikipediaToolStripMenuItem.Text = "Wikipedia"
+        '
+        'StatusStrip1
+        '
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripProgressBar2, Me.ToolStripStatusLabel1})
+        Me.StatusStrip1.Location = New System.Drawing.Point(0, 751)
+        Me.StatusStrip1.Name = "StatusStrip1"
+        Me.StatusStrip1.Size = New System.Drawing.Size(1276, 22)
+        Me.StatusStrip1.TabIndex = 59
+        Me.StatusStrip1.Text = "StatusStrip1"
+        '
+        'ToolStripProgressBar2
+        '
+        Me.ToolStripProgressBar2.Name = "ToolStripProgressBar2"
+        Me.ToolStripProgressBar2.Size = New System.Drawing.Size(100, 16)
+        '
+        'ToolStripStatusLabel1
+        '
+        Me.ToolStripStatusLabel1.BackColor = System.Drawing.SystemColors.ButtonFace
+        Me.ToolStripStatusLabel1.Name = "ToolStripStatusLabel1"
+        Me.ToolStripStatusLabel1.Size = New System.Drawing.Size(35, 17)
+        Me.ToolStripStatusLabel1.Text = "Done"
+        '
+        'TabControl1
+        '
+        Me.TabControl1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or (System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right)), System.Windows.Forms.AnchorStyles)
+        Me.TabControl1.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.TabControl1.CanReorderTabs = True
+        Me.TabControl1.CloseButtonOnTabsVisible = True
+        Me.TabControl1.CloseButtonPosition = DevComponents.DotNetBar.eTabCloseButtonPosition.Right
+        Me.TabControl1.CloseButtonVisible = True
+        '
+        '
+        '
+        Me.TabControl1.ColorScheme.TabBackground = System.Drawing.SystemColors.ButtonFace
+        Me.TabControl1.ColorScheme.TabBackground2 = System.Drawing.Color.Silver
+        Me.TabControl1.ColorScheme.TabBorder = System.Drawing.Color.DimGray
+        Me.TabControl1.ColorScheme.TabItemBackground = System.Drawing.Color.DarkGray
+        Me.TabControl1.ColorScheme.TabItemBackground2 = System.Drawing.Color.Transparent
+        Me.TabControl1.ColorScheme.TabItemSelectedBackground2 = System.Drawing.Color.LightGray
+        Me.TabControl1.ColorScheme.TabPanelBackground = System.Drawing.Color.DarkGray
+        Me.TabControl1.ContextMenuStrip = Me.ContextMenuStrip1
+        Me.TabControl1.FixedTabSize = New System.Drawing.Size(200, 25)
+        Me.TabControl1.ForeColor = System.Drawing.Color.Black
+        Me.TabControl1.Location = New System.Drawing.Point(0, 71)
+        Me.TabControl1.Name = "TabControl1"
+        Me.TabControl1.SelectedTabFont = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TabControl1.SelectedTabIndex = -1
+        Me.TabControl1.Size = New System.Drawing.Size(1276, 677)
+        Me.TabControl1.Style = DevComponents.DotNetBar.eTabStripStyle.Office2007Document
+        Me.TabControl1.TabIndex = 60
+        Me.TabControl1.TabLayoutType = DevComponents.DotNetBar.eTabLayoutType.FixedWithNavigationBox
+        Me.TabControl1.Text = "TabControl1"
+        '
+        'ContextMenuStrip2
+        '
+        Me.ContextMenuStrip2.BackColor = System.Drawing.Color.LightGray
+        Me.ContextMenuStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenLinkInNewTabToolStripMenuItem, Me.OpenInToolStripMenuItem, Me.ToolStripSeparator21, Me.PageInfoToolStripMenuItem1, Me.ToolStripSeparator24, Me.ViewPageSourceToolStripMenuItem, Me.ToolStripSeparator23, Me.SavePageAsToolStripMenuItem1, Me.ToolStripSeparator22, Me.SaveImageAsToolStripMenuItem1, Me.SaveImageAsToolStripMenuItem, Me.ToolStripSeparator29, Me.BookmarkThisPageToolStripMenuItem1, Me.ToolStripSeparator30, Me.InapectElementToolStripMenuItem, Me.CopyLinkLocationToolStripMenuItem})
+        Me.ContextMenuStrip2.Name = "ContextMenuStrip2"
+        Me.ContextMenuStrip2.Size = New System.Drawing.Size(263, 260)
+        '
+        'OpenLinkInNewTabToolStripMenuItem
+        '
+        Me.OpenLinkInNewTabToolStripMenuItem.Name = "OpenLinkInNewTabToolStripMenuItem"
+        Me.OpenLinkInNewTabToolStripMenuItem.Size = New System.Drawing.Size(262, 22)
+        Me.OpenLinkInNewTabToolStripMenuItem.Text = "Open Li&nk In Ne&w Tab..."
+        '
+        'OpenInToolStripMenuItem
+        '
+        Me.OpenInToolStripMenuItem.Name = "OpenInToolStripMenuItem"
+        Me.OpenInToolStripMenuItem.Size = New System.Drawing.Size(262, 22)
+        Me.OpenInToolStripMenuItem.Text = "Open In A New Win&dow"
+        '
+        'ToolStripSeparator21
+        '
+        Me.ToolStripSeparator21.Name = "ToolStripSeparator21"
+        Me.ToolStripSeparator21.Size = New System.Drawing.Size(259, 6)
+        '
+        'PageInfoToolStripMenuItem1
+        '
+        Me.PageInfoToolStripMenuItem1.Image = My.Resources.Resources.info_icon
+        Me.PageInfoToolStripMenuItem1.Name = "PageInfoToolStripMenuItem1"
+        Me.PageInfoToolStripMenuItem1.Size = New System.Drawing.Size(262, 22)
+        Me.PageInfoToolStripMenuItem1.Text = "Page Inf&o"
+        '
+        'ToolStripSeparator24
+        '
+        Me.ToolStripSeparator24.Name = "ToolStripSeparator24"
+        Me.ToolStripSeparator24.Size = New System.Drawing.Size(259, 6)
+        '
+        'ViewPageSourceToolStripMenuItem
+        '
+        Me.ViewPageSourceToolStripMenuItem.Image = My.Resources.Resources.view_
+        Me.ViewPageSourceToolStripMenuItem.Name = "ViewPageSourceToolStripMenuItem"
+        Me.ViewPageSourceToolStripMenuItem.Size = New System.Drawing.Size(262, 22)
+        Me.ViewPageSourceToolStripMenuItem.Text = "View Pa&ge Sour&ce.."
+        '
+        'ToolStripSeparator23
+        '
+        Me.ToolStripSeparator23.Name = "ToolStripSeparator23"
+        Me.ToolStripSeparator23.Size = New System.Drawing.Size(259, 6)
+        '
+        'SavePageAsToolStripMenuItem1
+        '
+        Me.SavePageAsToolStripMenuItem1.Image = My.Resources.Resources.asd
+        Me.SavePageAsToolStripMenuItem1.Name = "SavePageAsToolStripMenuItem1"
+        Me.SavePageAsToolStripMenuItem1.Size = New System.Drawing.Size(262, 22)
+        Me.SavePageAsToolStripMenuItem1.Text = "Sa&ve Page As..."
+        '
+        'ToolStripSeparator22
+        '
+        Me.ToolStripSeparator22.Name = "ToolStripSeparator22"
+        Me.ToolStripSeparator22.Size = New System.Drawing.Size(259, 6)
+        '
+        'SaveImageAsToolStripMenuItem1
+        '
+        Me.SaveImageAsToolStripMenuItem1.Name = "SaveImageAsToolStripMenuItem1"
+        Me.SaveImageAsToolStripMenuItem1.Size = New System.Drawing.Size(262, 22)
+        Me.SaveImageAsToolStripMenuItem1.Text = "Save Image As.."
+        '
+        'SaveImageAsToolStripMenuItem
+        '
+        Me.SaveImageAsToolStripMenuItem.Name = "SaveImageAsToolStripMenuItem"
+        Me.SaveImageAsToolStripMenuItem.Size = New System.Drawing.Size(262, 22)
+        Me.SaveImageAsToolStripMenuItem.Text = "Save all i&mages from this webpage.."
+        '
+        'ToolStripSeparator29
+        '
+        Me.ToolStripSeparator29.Name = "ToolStripSeparator29"
+        Me.ToolStripSeparator29.Size = New System.Drawing.Size(259, 6)
+        '
+        'BookmarkThisPageToolStripMenuItem1
+        '
+        Me.BookmarkThisPageToolStripMenuItem1.Name = "BookmarkThisPageToolStripMenuItem1"
+        Me.BookmarkThisPageToolStripMenuItem1.Size = New System.Drawing.Size(262, 22)
+        Me.BookmarkThisPageToolStripMenuItem1.Text = "Bookma&rk This Page.."
+        '
+        'ToolStripSeparator30
+        '
+        Me.ToolStripSeparator30.Name = "ToolStripSeparator30"
+        Me.ToolStripSeparator30.Size = New System.Drawing.Size(259, 6)
+        '
+        'InapectElementToolStripMenuItem
+        '
+        Me.InapectElementToolStripMenuItem.Name = "InapectElementToolStripMenuItem"
+        Me.InapectElementToolStripMenuItem.Size = New System.Drawing.Size(262, 22)
+        Me.InapectElementToolStripMenuItem.Text = "Inapect Element"
+        '
+        'CopyLinkLocationToolStripMenuItem
+        '
+        Me.CopyLinkLocationToolStripMenuItem.Name = "CopyLinkLocationToolStripMenuItem"
+        Me.CopyLinkLocationToolStripMenuItem.Size = New System.Drawing.Size(262, 22)
+        Me.CopyLinkLocationToolStripMenuItem.Text = "Copy Link locati&on"
+        '
+        'TextBox1
+        '
+        Me.TextBox1.Location = New System.Drawing.Point(381, 0)
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.Size = New System.Drawing.Size(23, 20)
+        Me.TextBox1.TabIndex = 61
+        Me.TextBox1.Visible = False
+        '
+        'TextBox5
+        '
+        Me.TextBox5.Location = New System.Drawing.Point(465, 0)
+        Me.TextBox5.Name = "TextBox5"
+        Me.TextBox5.Size = New System.Drawing.Size(60, 20)
+        Me.TextBox5.TabIndex = 63
+        Me.TextBox5.Visible = False
+        '
+        'PictureBox1
+        '
+        Me.PictureBox1.Location = New System.Drawing.Point(410, 0)
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.Size = New System.Drawing.Size(48, 19)
+        Me.PictureBox1.TabIndex = 62
+        Me.PictureBox1.TabStop = False
+        Me.PictureBox1.Visible = False
+        '
+        'MenuStrip1
+        '
+        Me.MenuStrip1.BackColor = System.Drawing.Color.Transparent
+        Me.MenuStrip1.BackgroundImage = My.Resources.Resources.LightBlueBackgroundBMP1
+        Me.MenuStrip1.ContextMenuStrip = Me.ContextMenuStrip1
+        Me.MenuStrip1.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem, Me.EditToolStripMenuItem, Me.OptionToolStripMenuItem, Me.ViewToolStripMenuItem, Me.BookmarksToolStripMenuItem, Me.HistoryToolStripMenuItem, Me.HelpToolStripMenuItem})
+        Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
+        Me.MenuStrip1.Name = "MenuStrip1"
+        Me.MenuStrip1.Size = New System.Drawing.Size(1276, 24)
+        Me.MenuStrip1.TabIndex = 56
+        Me.MenuStrip1.Text = "MenuStrip1"
+        '
+        'FileToolStripMenuItem
+        '
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewTabToolStripMenuItem1, Me.NewWindowsToolStripMenuItem1, Me.NewSessionToolStripMenuItem, Me.ToolStripSeparator1, Me.ForwardToolStripMenuItem, Me.BackwardToolStripMenuItem, Me.ToolStripSeparator2, Me.StopToolStripMenuItem, Me.RefresjaToolStripMenuItem, Me.ToolStripSeparator3, Me.SaveImagesToolStripMenuItem, Me.ToolStripSeparator25, Me.InspectElementToolStripMenuItem, Me.ToolStripSeparator28, Me.OpenFileToolStripMenuItem, Me.SavePageAsToolStripMenuItem, Me.ToolStripSeparator4, Me.PrintToolStripMenuItem1, Me.PrintPreviewToolStripMenuItem, Me.ToolStripSeparator5, Me.ShowPropertiesToolStripMenuItem, Me.ExitToolStripMenuItem})
+        Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
+        Me.FileToolStripMenuItem.Size = New System.Drawing.Size(37, 20)
+        Me.FileToolStripMenuItem.Text = "F&ile"
+        '
+        'NewTabToolStripMenuItem1
+        '
+        Me.NewTabToolStripMenuItem1.Image = My.Resources.Resources.Plus_Sign_clip_art_medium_redsf
+        Me.NewTabToolStripMenuItem1.Name = "NewTabToolStripMenuItem1"
+        Me.NewTabToolStripMenuItem1.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+        Me.NewTabToolStripMenuItem1.Size = New System.Drawing.Size(296, 22)
+        Me.NewTabToolStripMenuItem1.Text = "New Tab                                            "
+        '
+        'NewWindowsToolStripMenuItem1
+        '
+        Me.NewWindowsToolStripMenuItem1.Image = My.Resources.Resources.index
+        Me.NewWindowsToolStripMenuItem1.Name = "NewWindowsToolStripMenuItem1"
+        Me.NewWindowsToolStripMenuItem1.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) _
+            Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+        Me.NewWindowsToolStripMenuItem1.Size = New System.Drawing.Size(296, 22)
+        Me.NewWindowsToolStripMenuItem1.Text = "New Window"
+        '
+        'NewSessionToolStripMenuItem
+        '
+        Me.NewSessionToolStripMenuItem.Image = My.Resources.Resources.stter_48
+        Me.NewSessionToolStripMenuItem.Name = "NewSessionToolStripMenuItem"
+        Me.NewSessionToolStripMenuItem.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) _
+            Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
+        Me.NewSessionToolStripMenuItem.Size = New System.Drawing.Size(296, 22)
+        Me.NewSessionToolStripMenuItem.Text = "New Session"
+        '
+        'ToolStripSeparator1
+        '
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        Me.ToolStripSeparator1.Size = New System.Drawing.Size(293, 6)
+        '
+        'ForwardToolStripMenuItem
+        '
+        Me.ForwardToolStripMenuItem.Name = "ForwardToolStripMenuItem"
+        Me.ForwardToolStripMenuItem.Size = New System.Drawing.Size(296, 22)
+        Me.ForwardToolStripMenuItem.Text = "&Forward"
+        '
+        'BackwardToolStripMenuItem
+        '
+        Me.BackwardToolStripMenuItem.Name = "BackwardToolStripMenuItem"
+        Me.BackwardToolStripMenuItem.Size = New System.Drawing.Size(296, 22)
+        Me.BackwardToolStripMenuItem.Text = "Back&ward&"
+        '
+        'ToolStripSeparator2
+        '
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripSeparator2.Size = New System.Drawing.Size(293, 6)
+        '
+        'StopToolStripMenuItem
+        '
+        Me.StopToolStripMenuItem.Name = "StopToolStripMenuItem"
+        Me.StopToolStripMenuItem.Size = New System.Drawing.Size(296, 22)
+        Me.StopToolStripMenuItem.Text = "S&top"
+        '
+        'RefresjaToolStripMenuItem
+        '
+        Me.RefresjaToolStripMenuItem.Name = "RefresjaToolStripMenuItem"
+        Me.RefresjaToolStripMenuItem.Size = New System.Drawing.Size(296, 22)
+        Me.RefresjaToolStripMenuItem.Text = "Refre&sh"
+        '
+        'ToolStripSeparator3
+        '
+        Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
+        Me.ToolStripSeparator3.Size = New System.Drawing.Size(293, 6)
+        '
+        'SaveImagesToolStripMenuItem
+        '
+        Me.SaveImagesToolStripMenuItem.Name = "SaveImagesToolStripMenuItem"
+        Me.SaveImagesToolStripMenuItem.Size = New System.Drawing.Size(296, 22)
+        Me.SaveImagesToolStripMenuItem.Text = "Sa&ve Images.."
+        '
+        'ToolStripSeparator25
+        '
+        Me.ToolStripSeparator25.Name = "ToolStripSeparator25"
+        Me.ToolStripSeparator25.Size = New System.Drawing.Size(293, 6)
+        '
+        'InspectElementToolStripMenuItem
+        '
+        Me.InspectElementToolStripMenuItem.Name = "InspectElementToolStripMenuItem"
+        Me.InspectElementToolStripMenuItem.Size = New System.Drawing.Size(296, 22)
+        Me.InspectElementToolStripMenuItem.Text = "Inspect Ele&ment"
+        '
+        'ToolStripSeparator28
+        '
+        Me.ToolStripSeparator28.Name = "ToolStripSeparator28"
+        Me.ToolStripSeparator28.Size = New System.Drawing.Size(293, 6)
+        '
+        'OpenFileToolStripMenuItem
+        '
+        Me.OpenFileToolStripMenuItem.Name = "OpenFileToolStripMenuItem"
+        Me.OpenFileToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.O), System.Windows.Forms.Keys)
+        Me.OpenFileToolStripMenuItem.Size = New System.Drawing.Size(296, 22)
+        Me.OpenFileToolStripMenuItem.Text = "Open Fil&e"
+        '
+        'SavePageAsToolStripMenuItem
+        '
+        Me.SavePageAsToolStripMenuItem.Image = My.Resources.Resources.asd
+        Me.SavePageAsToolStripMenuItem.Name = "SavePageAsToolStripMenuItem"
+        Me.SavePageAsToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
+        Me.SavePageAsToolStripMenuItem.Size = New System.Drawing.Size(296, 22)
+        Me.SavePageAsToolStripMenuItem.Text = "Sa&ve Page A&s.."
+        '
+        'ToolStripSeparator4
+        '
+        Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
+        Me.ToolStripSeparator4.Size = New System.Drawing.Size(293, 6)
+        '
+        'PrintToolStripMenuItem1
+        '
+        Me.PrintToolStripMenuItem1.Image = My.Resources.Resources.index1
+        Me.PrintToolStripMenuItem1.Name = "PrintToolStripMenuItem1"
+        Me.PrintToolStripMenuItem1.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) _
+            Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
+        Me.PrintToolStripMenuItem1.Size = New System.Drawing.Size(296, 22)
+        Me.PrintToolStripMenuItem1.Text = "Print"
+        '
+        'PrintPreviewToolStripMenuItem
+        '
+        Me.PrintPreviewToolStripMenuItem.Name = "PrintPreviewToolStripMenuItem"
+        Me.PrintPreviewToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
+        Me.PrintPreviewToolStripMenuItem.Size = New System.Drawing.Size(296, 22)
+        Me.PrintPreviewToolStripMenuItem.Text = "Print Pre&view"
+        '
+        'ToolStripSeparator5
+        '
+        Me.ToolStripSeparator5.Name = "ToolStripSeparator5"
+        Me.ToolStripSeparator5.Size = New System.Drawing.Size(293, 6)
+        '
+        'ShowPropertiesToolStripMenuItem
+        '
+        Me.ShowPropertiesToolStripMenuItem.Image = My.Resources.Resources.info_icon
+        Me.ShowPropertiesToolStripMenuItem.Name = "ShowPropertiesToolStripMenuItem"
+        Me.ShowPropertiesToolStripMenuItem.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) _
+            Or System.Windows.Forms.Keys.I), System.Windows.Forms.Keys)
+        Me.ShowPropertiesToolStripMenuItem.Size = New System.Drawing.Size(296, 22)
+        Me.ShowPropertiesToolStripMenuItem.Text = "Page Info"
+        '
+        'ExitToolStripMenuItem
+        '
+        Me.ExitToolStripMenuItem.Image = My.Resources.Resources.windows1
+        Me.ExitToolStripMenuItem.Name = "ExitToolStripMenuItem"
+        Me.ExitToolStripMenuItem.Size = New System.Drawing.Size(296, 22)
+        Me.ExitToolStripMenuItem.Text = "Ex&it"
+        '
+        'EditToolStripMenuItem
+        '
+        Me.EditToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CopyToolStripMenuItem, Me.CopyToolStripMenuItem1, Me.PasteToolStripMenuItem, Me.ToolStripSeparator10, Me.SelectAllToolStripMenuItem, Me.ToolStripSeparator11, Me.FndToolStripMenuItem})
+        Me.EditToolStripMenuItem.Name = "EditToolStripMenuItem"
+        Me.EditToolStripMenuItem.Size = New System.Drawing.Size(39, 20)
+        Me.EditToolStripMenuItem.Text = "E&dit"
+        '
+        'CopyToolStripMenuItem
+        '
+        Me.CopyToolStripMenuItem.Image = My.Resources.Resources.clipboard_cut
+        Me.CopyToolStripMenuItem.Name = "CopyToolStripMenuItem"
+        Me.CopyToolStripMenuItem.Size = New System.Drawing.Size(122, 22)
+        Me.CopyToolStripMenuItem.Text = "Cut"
+        '
+        'CopyToolStripMenuItem1
+        '
+        Me.CopyToolStripMenuItem1.Name = "CopyToolStripMenuItem1"
+        Me.CopyToolStripMenuItem1.Size = New System.Drawing.Size(122, 22)
+        Me.CopyToolStripMenuItem1.Text = "Copy"
+        '
+        'PasteToolStripMenuItem
+        '
+        Me.PasteToolStripMenuItem.Name = "PasteToolStripMenuItem"
+        Me.PasteToolStripMenuItem.Size = New System.Drawing.Size(122, 22)
+        Me.PasteToolStripMenuItem.Text = "Pa&ste"
+        '
+        'ToolStripSeparator10
+        '
+        Me.ToolStripSeparator10.Name = "ToolStripSeparator10"
+        Me.ToolStripSeparator10.Size = New System.Drawing.Size(119, 6)
+        '
+        'SelectAllToolStripMenuItem
+        '
+        Me.SelectAllToolStripMenuItem.Name = "SelectAllToolStripMenuItem"
+        Me.SelectAllToolStripMenuItem.Size = New System.Drawing.Size(122, 22)
+        Me.SelectAllToolStripMenuItem.Text = "Se&lect All"
+        '
+        'ToolStripSeparator11
+        '
+        Me.ToolStripSeparator11.Name = "ToolStripSeparator11"
+        Me.ToolStripSeparator11.Size = New System.Drawing.Size(119, 6)
+        '
+        'FndToolStripMenuItem
+        '
+        Me.FndToolStripMenuItem.Name = "FndToolStripMenuItem"
+        Me.FndToolStripMenuItem.Size = New System.Drawing.Size(122, 22)
+        Me.FndToolStripMenuItem.Text = "Find"
+        '
+        'OptionToolStripMenuItem
+        '
+        Me.OptionToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PrintToolStripMenuItem, Me.ToolStripSeparator15, Me.EnabledProxyToolStripMenuItem, Me.ToolStripSeparator14, Me.PageInfoToolStripMenuItem, Me.ToolStripSeparator19, Me.CheckConnectionToolStripMenuItem, Me.ToolStripSeparator20, Me.OpenPDFToolStripMenuItem, Me.ToolStripSeparator27, Me.OnScreenKeyboardToolStripMenuItem, Me.ToolStripSeparator16, Me.OptionToolStripMenuItem1, Me.ToolStripSeparator26, Me.GetAllLinksToolStripMenuItem, Me.GetIPFromHostNameToolStripMenuItem, Me.ProxyGrabberToolStripMenuItem})
+        Me.OptionToolStripMenuItem.Name = "OptionToolStripMenuItem"
+        Me.OptionToolStripMenuItem.Size = New System.Drawing.Size(48, 20)
+        Me.OptionToolStripMenuItem.Text = "Tools"
+        '
+        'PrintToolStripMenuItem
+        '
+        Me.PrintToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PrintToolStripMenuItem2, Me.PrintPreviewToolStripMenuItem2, Me.PrintScreenToolStripMenuItem, Me.PageSetupToolStripMenuItem})
+        Me.PrintToolStripMenuItem.Image = My.Resources.Resources.index1
+        Me.PrintToolStripMenuItem.Name = "PrintToolStripMenuItem"
+        Me.PrintToolStripMenuItem.Size = New System.Drawing.Size(208, 22)
+        Me.PrintToolStripMenuItem.Text = "Pr&int"
+        '
+        'PrintToolStripMenuItem2
+        '
+        Me.PrintToolStripMenuItem2.BackColor = System.Drawing.SystemColors.Menu
+        Me.PrintToolStripMenuItem2.Name = "PrintToolStripMenuItem2"
+        Me.PrintToolStripMenuItem2.Size = New System.Drawing.Size(152, 22)
+        Me.PrintToolStripMenuItem2.Text = "Pri&nt"
+        '
+        'PrintPreviewToolStripMenuItem2
+        '
+        Me.PrintPreviewToolStripMenuItem2.BackColor = System.Drawing.SystemColors.Menu
+        Me.PrintPreviewToolStripMenuItem2.Name = "PrintPreviewToolStripMenuItem2"
+        Me.PrintPreviewToolStripMenuItem2.Size = New System.Drawing.Size(152, 22)
+        Me.PrintPreviewToolStripMenuItem2.Text = "Pri&nt Preview"
+        '
+        'PrintScreenToolStripMenuItem
+        '
+        Me.PrintScreenToolStripMenuItem.BackColor = System.Drawing.SystemColors.Menu
+        Me.PrintScreenToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PrintScreenToolStripMenuItem1, Me.SavePrintScreenAsToolStripMenuItem})
+        Me.PrintScreenToolStripMenuItem.Name = "PrintScreenToolStripMenuItem"
+        Me.PrintScreenToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
+        Me.PrintScreenToolStripMenuItem.Text = "Print Scre&en....."
+        '
+        'PrintScreenToolStripMenuItem1
+        '
+        Me.PrintScreenToolStripMenuItem1.BackColor = System.Drawing.SystemColors.Menu
+        Me.PrintScreenToolStripMenuItem1.Name = "PrintScreenToolStripMenuItem1"
+        Me.PrintScreenToolStripMenuItem1.Size = New System.Drawing.Size(186, 22)
+        Me.PrintScreenToolStripMenuItem1.Text = "Pri&nt Screen"
+        '
+        'SavePrintScreenAsToolStripMenuItem
+        '
+        Me.SavePrintScreenAsToolStripMenuItem.BackColor = System.Drawing.SystemColors.Menu
+        Me.SavePrintScreenAsToolStripMenuItem.Name = "SavePrintScreenAsToolStripMenuItem"
+        Me.SavePrintScreenAsToolStripMenuItem.Size = New System.Drawing.Size(186, 22)
+        Me.SavePrintScreenAsToolStripMenuItem.Text = "Save Print Scree&n As.."
+        '
+        'PageSetupToolStripMenuItem
+        '
+        Me.PageSetupToolStripMenuItem.BackColor = System.Drawing.SystemColors.Menu
+        Me.PageSetupToolStripMenuItem.Name = "PageSetupToolStripMenuItem"
+        Me.PageSetupToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
+        Me.PageSetupToolStripMenuItem.Text = "Page Set&up"
+        '
+        'ToolStripSeparator15
+        '
+        Me.ToolStripSeparator15.Name = "ToolStripSeparator15"
+        Me.ToolStripSeparator15.Size = New System.Drawing.Size(205, 6)
+        '
+        'EnabledProxyToolStripMenuItem
+        '
+        Me.EnabledProxyToolStripMenuItem.Name = "EnabledProxyToolStripMenuItem"
+        Me.EnabledProxyToolStripMenuItem.Size = New System.Drawing.Size(208, 22)
+        Me.EnabledProxyToolStripMenuItem.Text = "Proxy "
+        '
+        'ToolStripSeparator14
+        '
+        Me.ToolStripSeparator14.Name = "ToolStripSeparator14"
+        Me.ToolStripSeparator14.Size = New System.Drawing.Size(205, 6)
+        '
+        'PageInfoToolStripMenuItem
+        '
+        Me.PageInfoToolStripMenuItem.Image = My.Resources.Resources.info_icon
+        Me.PageInfoToolStripMenuItem.Name = "PageInfoToolStripMenuItem"
+        Me.PageInfoToolStripMenuItem.Size = New System.Drawing.Size(208, 22)
+        Me.PageInfoToolStripMenuItem.Text = "Page I&nfo"
+        '
+        'ToolStripSeparator19
+        '
+        Me.ToolStripSeparator19.Name = "ToolStripSeparator19"
+        Me.ToolStripSeparator19.Size = New System.Drawing.Size(205, 6)
+        '
+        'CheckConnectionToolStripMenuItem
+        '
+        Me.CheckConnectionToolStripMenuItem.Name = "CheckConnectionToolStripMenuItem"
+        Me.CheckConnectionToolStripMenuItem.Size = New System.Drawing.Size(208, 22)
+        Me.CheckConnectionToolStripMenuItem.Text = "Check Connec&tion"
+        '
+        'ToolStripSeparator20
+        '
+        Me.ToolStripSeparator20.Name = "ToolStripSeparator20"
+        Me.ToolStripSeparator20.Size = New System.Drawing.Size(205, 6)
+        '
+        'OpenPDFToolStripMenuItem
+        '
+        Me.OpenPDFToolStripMenuItem.Name = "OpenPDFToolStripMenuItem"
+        Me.OpenPDFToolStripMenuItem.Size = New System.Drawing.Size(208, 22)
+        Me.OpenPDFToolStripMenuItem.Text = "Open P&DF..."
+        '
+        'ToolStripSeparator27
+        '
+        Me.ToolStripSeparator27.Name = "ToolStripSeparator27"
+        Me.ToolStripSeparator27.Size = New System.Drawing.Size(205, 6)
+        '
+        'OnScreenKeyboardToolStripMenuItem
+        '
+        Me.OnScreenKeyboardToolStripMenuItem.Name = "OnScreenKeyboardToolStripMenuItem"
+        Me.OnScreenKeyboardToolStripMenuItem.Size = New System.Drawing.Size(208, 22)
+        Me.OnScreenKeyboardToolStripMenuItem.Text = "On Screen Key&board"
+        '
+        'ToolStripSeparator16
+        '
+        Me.ToolStripSeparator16.Name = "ToolStripSeparator16"
+        Me.ToolStripSeparator16.Size = New System.Drawing.Size(205, 6)
+        '
+        'OptionToolStripMenuItem1
+        '
+        Me.OptionToolStripMenuItem1.Name = "OptionToolStripMenuItem1"
+        Me.OptionToolStripMenuItem1.Size = New System.Drawing.Size(208, 22)
+        Me.OptionToolStripMenuItem1.Text = "Internet Opti&ons"
+        '
+        'ToolStripSeparator26
+        '
+        Me.ToolStripSeparator26.Name = "ToolStripSeparator26"
+        Me.ToolStripSeparator26.Size = New System.Drawing.Size(205, 6)
+        '
+        'GetAllLinksToolStripMenuItem
+        '
+        Me.GetAllLinksToolStripMenuItem.Name = "GetAllLinksToolStripMenuItem"
+        Me.GetAllLinksToolStripMenuItem.Size = New System.Drawing.Size(208, 22)
+        Me.GetAllLinksToolStripMenuItem.Text = "Get All Links.."
+        '
+        'GetIPFromHostNameToolStripMenuItem
+        '
+        Me.GetIPFromHostNameToolStripMenuItem.Name = "GetIPFromHostNameToolStripMenuItem"
+        Me.GetIPFromHostNameToolStripMenuItem.Size = New System.Drawing.Size(208, 22)
+        Me.GetIPFromHostNameToolStripMenuItem.Text = "Get IP Fro&m Host Name..."
+        '
+        'ProxyGrabberToolStripMenuItem
+        '
+        Me.ProxyGrabberToolStripMenuItem.Name = "ProxyGrabberToolStripMenuItem"
+        Me.ProxyGrabberToolStripMenuItem.Size = New System.Drawing.Size(208, 22)
+        Me.ProxyGrabberToolStripMenuItem.Text = "Proxy Grabber"
+        '
+        'ViewToolStripMenuItem
+        '
+        Me.ViewToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolbarsToolStripMenuItem, Me.ToolStripSeparator12, Me.ToolStripMenuItem3, Me.ToolStripSeparator13, Me.ViewPageSourceToolStripMenuItem1, Me.ToolStripSeparator18, Me.FullScreenToolStripMenuItem, Me.NormalModeToolStripMenuItem, Me.ToolStripSeparator31, Me.ChangeThemeToolStripMenuItem})
+        Me.ViewToolStripMenuItem.Name = "ViewToolStripMenuItem"
+        Me.ViewToolStripMenuItem.Size = New System.Drawing.Size(44, 20)
+        Me.ViewToolStripMenuItem.Text = "Vie&w"
+        '
+        'ToolbarsToolStripMenuItem
+        '
+        Me.ToolbarsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.StatusBArToolStripMenuItem1, Me.NavigationToolbarToolStripMenuItem1, Me.MenuBarToolStripMenuItem2})
+        Me.ToolbarsToolStripMenuItem.Name = "ToolbarsToolStripMenuItem"
+        Me.ToolbarsToolStripMenuItem.Size = New System.Drawing.Size(167, 22)
+        Me.ToolbarsToolStripMenuItem.Text = "Toolbars"
+        '
+        'StatusBArToolStripMenuItem1
+        '
+        Me.StatusBArToolStripMenuItem1.BackColor = System.Drawing.SystemColors.Menu
+        Me.StatusBArToolStripMenuItem1.Checked = True
+        Me.StatusBArToolStripMenuItem1.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.StatusBArToolStripMenuItem1.Name = "StatusBArToolStripMenuItem1"
+        Me.StatusBArToolStripMenuItem1.Size = New System.Drawing.Size(176, 22)
+        Me.StatusBArToolStripMenuItem1.Text = "S&tatus Bar"
+        '
+        'NavigationToolbarToolStripMenuItem1
+        '
+        Me.NavigationToolbarToolStripMenuItem1.BackColor = System.Drawing.SystemColors.Menu
+        Me.NavigationToolbarToolStripMenuItem1.Checked = True
+        Me.NavigationToolbarToolStripMenuItem1.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.NavigationToolbarToolStripMenuItem1.Name = "NavigationToolbarToolStripMenuItem1"
+        Me.NavigationToolbarToolStripMenuItem1.Size = New System.Drawing.Size(176, 22)
+        Me.NavigationToolbarToolStripMenuItem1.Text = "Na&vigation Toolbar"
+        '
+        'MenuBarToolStripMenuItem2
+        '
+        Me.MenuBarToolStripMenuItem2.BackColor = System.Drawing.SystemColors.Menu
+        Me.MenuBarToolStripMenuItem2.Checked = True
+        Me.MenuBarToolStripMenuItem2.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.MenuBarToolStripMenuItem2.Name = "MenuBarToolStripMenuItem2"
+        Me.MenuBarToolStripMenuItem2.Size = New System.Drawing.Size(176, 22)
+        Me.MenuBarToolStripMenuItem2.Text = "Menu Ba&r"
+        '
+        'ToolStripSeparator12
+        '
+        Me.ToolStripSeparator12.Name = "ToolStripSeparator12"
+        Me.ToolStripSeparator12.Size = New System.Drawing.Size(164, 6)
+        '
+        'ToolStripMenuItem3
+        '
+        Me.ToolStripMenuItem3.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ZoomInnToolStripMenuItem, Me.ZoomOutToolStripMenuItem})
+        Me.ToolStripMenuItem3.Image = My.Resources.Resources.SEARCH
+        Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
+        Me.ToolStripMenuItem3.Size = New System.Drawing.Size(167, 22)
+        Me.ToolStripMenuItem3.Text = "Zoom"
+        '
+        'ZoomInnToolStripMenuItem
+        '
+        Me.ZoomInnToolStripMenuItem.BackColor = System.Drawing.SystemColors.Menu
+        Me.ZoomInnToolStripMenuItem.Name = "ZoomInnToolStripMenuItem"
+        Me.ZoomInnToolStripMenuItem.Size = New System.Drawing.Size(182, 22)
+        Me.ZoomInnToolStripMenuItem.Text = "Zoom Inn    Ctrl + + "
+        '
+        'ZoomOutToolStripMenuItem
+        '
+        Me.ZoomOutToolStripMenuItem.BackColor = System.Drawing.SystemColors.Menu
+        Me.ZoomOutToolStripMenuItem.Name = "ZoomOutToolStripMenuItem"
+        Me.ZoomOutToolStripMenuItem.Size = New System.Drawing.Size(182, 22)
+        Me.ZoomOutToolStripMenuItem.Text = "Zoom Out    Ctrl + -"
+        '
+        'ToolStripSeparator13
+        '
+        Me.ToolStripSeparator13.Name = "ToolStripSeparator13"
+        Me.ToolStripSeparator13.Size = New System.Drawing.Size(164, 6)
+        '
+        'ViewPageSourceToolStripMenuItem1
+        '
+        Me.ViewPageSourceToolStripMenuItem1.Image = My.Resources.Resources.view_
+        Me.ViewPageSourceToolStripMenuItem1.Name = "ViewPageSourceToolStripMenuItem1"
+        Me.ViewPageSourceToolStripMenuItem1.Size = New System.Drawing.Size(167, 22)
+        Me.ViewPageSourceToolStripMenuItem1.Text = "View Page Source"
+        '
+        'ToolStripSeparator18
+        '
+        Me.ToolStripSeparator18.Name = "ToolStripSeparator18"
+        Me.ToolStripSeparator18.Size = New System.Drawing.Size(164, 6)
+        '
+        'FullScreenToolStripMenuItem
+        '
+        Me.FullScreenToolStripMenuItem.Name = "FullScreenToolStripMenuItem"
+        Me.FullScreenToolStripMenuItem.Size = New System.Drawing.Size(167, 22)
+        Me.FullScreenToolStripMenuItem.Text = "Full Screen"
+        '
+        'NormalModeToolStripMenuItem
+        '
+        Me.NormalModeToolStripMenuItem.Name = "NormalModeToolStripMenuItem"
+        Me.NormalModeToolStripMenuItem.Size = New System.Drawing.Size(167, 22)
+        Me.NormalModeToolStripMenuItem.Text = "No&rmal Mode..."
+        '
+        'ToolStripSeparator31
+        '
+        Me.ToolStripSeparator31.Name = "ToolStripSeparator31"
+        Me.ToolStripSeparator31.Size = New System.Drawing.Size(164, 6)
+        '
+        'ChangeThemeToolStripMenuItem
+        '
+        Me.ChangeThemeToolStripMenuItem.Name = "ChangeThemeToolStripMenuItem"
+        Me.ChangeThemeToolStripMenuItem.Size = New System.Drawing.Size(167, 22)
+        Me.ChangeThemeToolStripMenuItem.Text = "Change Theme"
+        '
+        'BookmarksToolStripMenuItem
+        '
+        Me.BookmarksToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AddBookmarkToolStripMenuItem, Me.BookmarkThisPageToolStripMenuItem})
+        Me.BookmarksToolStripMenuItem.Name = "BookmarksToolStripMenuItem"
+        Me.BookmarksToolStripMenuItem.Size = New System.Drawing.Size(78, 20)
+        Me.BookmarksToolStripMenuItem.Text = "Book&marks"
+        '
+        'AddBookmarkToolStripMenuItem
+        '
+        Me.AddBookmarkToolStripMenuItem.Name = "AddBookmarkToolStripMenuItem"
+        Me.AddBookmarkToolStripMenuItem.Size = New System.Drawing.Size(182, 22)
+        Me.AddBookmarkToolStripMenuItem.Text = "Add Book&mark"
+        '
+        'BookmarkThisPageToolStripMenuItem
+        '
+        Me.BookmarkThisPageToolStripMenuItem.Name = "BookmarkThisPageToolStripMenuItem"
+        Me.BookmarkThisPageToolStripMenuItem.Size = New System.Drawing.Size(182, 22)
+        Me.BookmarkThisPageToolStripMenuItem.Text = "Bookmark This Page"
+        '
+        'HistoryToolStripMenuItem
+        '
+        Me.HistoryToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ShowAllHistoryToolStripMenuItem, Me.ViewAllBrowsersBrowswingHistoryToolStripMenuItem, Me.ToolStripSeparator6, Me.ClearAllBrowsingHistoryToolStripMenuItem, Me.ClearCookiesToolStripMenuItem1})
+        Me.HistoryToolStripMenuItem.Name = "HistoryToolStripMenuItem"
+        Me.HistoryToolStripMenuItem.Size = New System.Drawing.Size(57, 20)
+        Me.HistoryToolStripMenuItem.Text = "History"
+        '
+        'ShowAllHistoryToolStripMenuItem
+        '
+        Me.ShowAllHistoryToolStripMenuItem.Image = My.Resources.Resources.logo_favorites
+        Me.ShowAllHistoryToolStripMenuItem.Name = "ShowAllHistoryToolStripMenuItem"
+        Me.ShowAllHistoryToolStripMenuItem.Size = New System.Drawing.Size(271, 22)
+        Me.ShowAllHistoryToolStripMenuItem.Text = "Show All History"
+        '
+        'ViewAllBrowsersBrowswingHistoryToolStripMenuItem
+        '
+        Me.ViewAllBrowsersBrowswingHistoryToolStripMenuItem.Name = "ViewAllBrowsersBrowswingHistoryToolStripMenuItem"
+        Me.ViewAllBrowsersBrowswingHistoryToolStripMenuItem.Size = New System.Drawing.Size(271, 22)
+        Me.ViewAllBrowsersBrowswingHistoryToolStripMenuItem.Text = "View All Browser's Browswing History"
+        '
+        'ToolStripSeparator6
+        '
+        Me.ToolStripSeparator6.Name = "ToolStripSeparator6"
+        Me.ToolStripSeparator6.Size = New System.Drawing.Size(268, 6)
+        '
+        'ClearAllBrowsingHistoryToolStripMenuItem
+        '
+        Me.ClearAllBrowsingHistoryToolStripMenuItem.Name = "ClearAllBrowsingHistoryToolStripMenuItem"
+        Me.ClearAllBrowsingHistoryToolStripMenuItem.Size = New System.Drawing.Size(271, 22)
+        Me.ClearAllBrowsingHistoryToolStripMenuItem.Text = "Cl&ear All Brow&sing Hi&story"
+        '
+        'ClearCookiesToolStripMenuItem1
+        '
+        Me.ClearCookiesToolStripMenuItem1.Name = "ClearCookiesToolStripMenuItem1"
+        Me.ClearCookiesToolStripMenuItem1.Size = New System.Drawing.Size(271, 22)
+        Me.ClearCookiesToolStripMenuItem1.Text = "Cl&ear Cookies"
+        '
+        'HelpToolStripMenuItem
+        '
+        Me.HelpToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AboutGalbelorsBrowserToolStripMenuItem, Me.FeedbackToolStripMenuItem, Me.CheckForUpdatesToolStripMenuItem})
+        Me.HelpToolStripMenuItem.Name = "HelpToolStripMenuItem"
+        Me.HelpToolStripMenuItem.Size = New System.Drawing.Size(44, 20)
+        Me.HelpToolStripMenuItem.Text = "He&lp"
+        '
+        'AboutGalbelorsBrowserToolStripMenuItem
+        '
+        Me.AboutGalbelorsBrowserToolStripMenuItem.Name = "AboutGalbelorsBrowserToolStripMenuItem"
+        Me.AboutGalbelorsBrowserToolStripMenuItem.Size = New System.Drawing.Size(173, 22)
+        Me.AboutGalbelorsBrowserToolStripMenuItem.Text = "About Epsil&on"
+        '
+        'FeedbackToolStripMenuItem
+        '
+        Me.FeedbackToolStripMenuItem.Name = "FeedbackToolStripMenuItem"
+        Me.FeedbackToolStripMenuItem.Size = New System.Drawing.Size(173, 22)
+        Me.FeedbackToolStripMenuItem.Text = "Feedback"
+        '
+        'CheckForUpdatesToolStripMenuItem
+        '
+        Me.CheckForUpdatesToolStripMenuItem.Name = "CheckForUpdatesToolStripMenuItem"
+        Me.CheckForUpdatesToolStripMenuItem.Size = New System.Drawing.Size(173, 22)
+        Me.CheckForUpdatesToolStripMenuItem.Text = "Check For Up&dates"
+        '
+        'TextBox2
+        '
+        Me.TextBox2.Location = New System.Drawing.Point(532, -2)
+        Me.TextBox2.Name = "TextBox2"
+        Me.TextBox2.Size = New System.Drawing.Size(10, 20)
+        Me.TextBox2.TabIndex = 64
+        Me.TextBox2.Visible = False
+        '
+        'Form4
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoSize = True
+        Me.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.ClientSize = New System.Drawing.Size(1276, 773)
+        Me.ContextMenuStrip = Me.ContextMenuStrip1
+        Me.Controls.Add(Me.TextBox2)
+        Me.Controls.Add(Me.TextBox5)
+        Me.Controls.Add(Me.PictureBox1)
+        Me.Controls.Add(Me.TextBox1)
+        Me.Controls.Add(Me.TabControl1)
+        Me.Controls.Add(Me.StatusStrip1)
+        Me.Controls.Add(Me.ToolStrip1)
+        Me.Controls.Add(Me.MenuStrip1)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Name = "Form4"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Epsilon-Proxy"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        Me.ToolStrip1.ResumeLayout(False)
+        Me.ToolStrip1.PerformLayout()
+        Me.ContextMenuStrip1.ResumeLayout(False)
+        Me.StatusStrip1.ResumeLayout(False)
+        Me.StatusStrip1.PerformLayout()
+        CType(Me.TabControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ContextMenuStrip2.ResumeLayout(False)
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.MenuStrip1.ResumeLayout(False)
+        Me.MenuStrip1.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+End Class
