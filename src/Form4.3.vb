@@ -104,7 +104,7 @@ Partial Public Class Form4
 
     End Sub
     Private Sub ProxyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Form6.ShowDialog()
+        Form5.ShowDialog()
     End Sub
     Private Sub AboutGalbelorsBrowserToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Form2.ShowDialog()
@@ -152,10 +152,10 @@ Partial Public Class Form4
         Me.TabControl1.Controls.Remove(TabControl1.SelectedTab.AttachedControl)
     End Sub
     Private Sub FullScreenToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' This form is only hidden, not closed, so it stays loaded while Form3 is shown.
+        ' This form is only hidden, not closed, so it stays loaded while Form7 is shown.
         Me.Hide()
 
-        Form3.Show()
+        Form7.Show()
 
         MsgBox("Note: Full Screen Doesn't Support Proxy", vbCritical, "Note")
 

@@ -1,0 +1,80 @@
+' The page engine's stand-in, part 3 of 3: the plain view shown inside the WebBrowser control.
+' Not a renderer: it lists the page's title, its text and its links, top to bottom. A left click on
+' a link follows it (target=_blank asks for a new window); a right click makes the link the active
+' element and opens the page menu.
+Imports System.Drawing
+Imports System.Windows.Forms
+
+Public Class PageView
+    Inherits FlowLayoutPanel
+
+    Private ReadOnly engine As Engine
+    Private Const MaxText As Integer = 8000
+    Private Const MaxLinks As Integer = 300
+
+    Friend Sub New(engine As Engine)
+        Me.engine = engine
+        FlowDirection = FlowDirection.TopDown
+        WrapContents = False
+        AutoScroll = True
+        BackColor = Color.White
+        Padding = New Padding(8)
+        AddHandler MouseUp, AddressOf PlainMouseUp
+    End Sub
+
+    Friend Sub ShowPage(page As PageDoc)
+        SuspendLayout()
+        For Each c As Control In Controls.Cast(Of Control)().ToList()
+            c.Dispose()
+        Next
+        Controls.Clear()
+        AddText(page.Title, New Font(Font.FontFamily, 14, FontStyle.Bold), Color.Black)
+        AddText(page.Address, Font, Color.DimGray)
+        Dim text = PageDoc.TextOf(If(page.Node.Descendants("body").FirstOrDefault(), page.Node))
+        If text.Length > MaxText Then text = text.Substring(0, MaxText) & " ..."
+        AddText(text, Font, Color.Black)
+        Dim links = page.Links
+        If links.Count > 0 Then AddText("Links", New Font(Font, FontStyle.Bold), Color.Black)
+        For Each link As PageElement In links
+            If Controls.Count >= MaxLinks Then Exit For
+            Dim caption = link.InnerText.Replace(vbLf, " ").Trim()
+            Dim l As New LinkLabel With {.AutoSize = True, .Tag = link, .Text = If(caption = "", link.GetAttribute("href"), caption)}
+            AddHandler l.LinkClicked, AddressOf LinkClicked
+            AddHandler l.MouseUp, AddressOf LinkMouseUp
+            Controls.Add(l)
+        Next
+        ResumeLayout()
+        FitWidth()
+    End Sub
+
+    Private Sub AddText(text As String, font As Font, color As Color)
+        If String.IsNullOrEmpty(text) Then Return
+        Dim l As New Label With {.AutoSize = True, .Text = text, .Font = font, .ForeColor = color, .Margin = New Padding(3, 3, 3, 9)}
+        AddHandler l.MouseUp, AddressOf PlainMouseUp
+        Controls.Add(l)
+    End Sub
+
+    ' Long lines wrap at the view's width.
+    Private Sub FitWidth()
+        For Each c As Control In Controls
+            c.MaximumSize = New Size(Math.Max(100, ClientSize.Width - 40), 0)
+        Next
+    End Sub
+
+    Protected Overrides Sub OnResize(e As EventArgs)
+        MyBase.OnResize(e)
+        FitWidth()
+    End Sub
+
+    Private Sub LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+        If e.Button = MouseButtons.Left Then engine.FollowLink(CType(CType(sender, Control).Tag, PageElement))
+    End Sub
+
+    Private Sub LinkMouseUp(sender As Object, e As MouseEventArgs)
+        If e.Button = MouseButtons.Right Then engine.ShowMenu(CType(CType(sender, Control).Tag, PageElement))
+    End Sub
+
+    Private Sub PlainMouseUp(sender As Object, e As MouseEventArgs)
+        If e.Button = MouseButtons.Right Then engine.ShowMenu(Nothing)
+    End Sub
+End Class

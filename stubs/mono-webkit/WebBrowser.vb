@@ -1,0 +1,391 @@
+' The page engine's stand-in, part 1 of 3: Mono.WebKit.WebBrowser, the engine that Mono's
+' System.Windows.Forms.WebBrowser asks for when MONO_BROWSER_ENGINE=webkit.
+' This is a plain stand-in, not a renderer: it fetches a page (http/https through WebRequest, so
+' WebRequest.DefaultWebProxy applies; files from disk; about:blank), keeps each tab's history,
+' raises the engine events that Mono's WebBrowser turns into Navigating, Navigated, ProgressChanged,
+' StatusTextChanged, DocumentCompleted and NewWindow, and shows the page's title, text and links in
+' a PageView. There is no script engine: a javascript: address does nothing.
+'
+' Why a proxy: IWebBrowser has an event (CreateNewWindow) whose delegate returns a Boolean, and
+' Visual Basic cannot declare such an event (BC31084), so no VB class can say Implements IWebBrowser.
+' Instead WebBrowser is a ContextBoundObject whose ProxyAttribute hands Mono a transparent proxy that
+' agrees to be an IWebBrowser; each call on it is passed by name to the Engine below. Members the
+' Engine lacks (the ones nothing reaches) answer Nothing, False or 0.
+Imports System.IO
+Imports System.Net
+Imports System.Reflection
+Imports System.Runtime.Remoting
+Imports System.Runtime.Remoting.Activation
+Imports System.Runtime.Remoting.Messaging
+Imports System.Runtime.Remoting.Proxies
+Imports System.Text
+Imports System.Text.RegularExpressions
+Imports System.Threading
+Imports System.Windows.Forms
+Imports Mono.WebBrowser.DOM
+Imports MWB = Mono.WebBrowser
+
+''' <summary>The class Mono.WebBrowser.Manager creates from the assembly "mono-webkit".</summary>
+<EngineProxy>
+Public Class WebBrowser
+    Inherits ContextBoundObject
+End Class
+
+<AttributeUsage(AttributeTargets.Class)>
+Public Class EngineProxyAttribute
+    Inherits ProxyAttribute
+
+    Public Overrides Function CreateInstance(serverType As Type) As MarshalByRefObject
+        Return CType(New EngineProxy().GetTransparentProxy(), MarshalByRefObject)
+    End Function
+End Class
+
+''' <summary>Stands as the IWebBrowser and passes each call to the Engine method of the same name and parameters.</summary>
+Public Class EngineProxy
+    Inherits RealProxy
+    Implements IRemotingTypeInfo
+
+    Private ReadOnly target As New Engine()
+
+    Public Sub New()
+        MyBase.New(GetType(WebBrowser))
+    End Sub
+
+    Public Function CanCastTo(fromType As Type, o As Object) As Boolean Implements IRemotingTypeInfo.CanCastTo
+        Return fromType.IsAssignableFrom(GetType(WebBrowser)) OrElse fromType Is GetType(MWB.IWebBrowser)
+    End Function
+
+    Public Property TypeName As String = GetType(WebBrowser).FullName Implements IRemotingTypeInfo.TypeName
+
+    Public Overrides Function Invoke(msg As IMessage) As IMessage
+        Dim construction = TryCast(msg, IConstructionCallMessage)
+        If construction IsNot Nothing Then
+            Return Services.EnterpriseServicesHelper.CreateConstructionReturnMessage(construction, CType(GetTransparentProxy(), MarshalByRefObject))
+        End If
+        Dim c = CType(msg, IMethodCallMessage)
+        Dim called = CType(c.MethodBase, MethodInfo)
+        Dim types = called.GetParameters().Select(Function(p) p.ParameterType).ToArray()
+        Dim m = GetType(Engine).GetMethod(c.MethodName, BindingFlags.Public Or BindingFlags.Instance, Nothing, types, Nothing)
+        Try
+            Dim result As Object = Nothing
+            If m IsNot Nothing Then
+                result = m.Invoke(target, c.Args)
+            ElseIf called.ReturnType.IsValueType AndAlso called.ReturnType IsNot GetType(Void) Then
+                result = Activator.CreateInstance(called.ReturnType)
+            End If
+            Return New ReturnMessage(result, Nothing, 0, c.LogicalCallContext, c)
+        Catch ex As TargetInvocationException
+            Return New ReturnMessage(ex.InnerException, c)
+        End Try
+    End Function
+End Class
+
+''' <summary>The engine itself: what Mono's WebBrowser reaches through the IWebBrowser, and its INavigation.</summary>
+Public Class Engine
+    Implements INavigation
+
+    Friend Const ErrorTitle As String = "Internet Explorer cannot display the webpage"
+
+    Private host As Control          ' Mono's System.Windows.Forms.WebBrowser that owns this engine
+    Private view As PageView
+    Private page As PageDoc
+    Private serial As Integer        ' bumped by every navigation and Stop; stale fetches are dropped
+    Private request As WebRequest
+    Private ReadOnly history As New List(Of String)
+    Private position As Integer = -1
+
+    ' Mono's WebBrowserBase constructor calls this with its own window handle, then subscribes to the events.
+    Public Function Load(handle As IntPtr, width As Integer, height As Integer) As Boolean
+        host = Control.FromHandle(handle)
+        If host Is Nothing Then Return False
+        view = New PageView(Me) With {.Dock = DockStyle.Fill}
+        host.Controls.Add(view)
+        ' Runs before any handler the program adds, so DocumentTitle is set when theirs run.
+        Dim wb = TryCast(host, System.Windows.Forms.WebBrowser)
+        If wb IsNot Nothing Then AddHandler wb.DocumentCompleted, Sub(s, e) Touch(wb)
+        Return True
+    End Function
+
+    Public ReadOnly Property Document As IDocument
+        Get
+            Return page
+        End Get
+    End Property
+
+    Public ReadOnly Property Navigation As INavigation
+        Get
+            Return Me
+        End Get
+    End Property
+
+    Public Sub Shutdown()
+        Cancel()
+    End Sub
+
+    ' ---- navigation ----
+
+    Public Sub Go(url As String) Implements INavigation.Go
+        Open(url, -1)
+    End Sub
+
+    Public Sub Go(url As String, flags As LoadFlags) Implements INavigation.Go
+        Open(url, -1)
+    End Sub
+
+    Public Function Back() As Boolean Implements INavigation.Back
+        If Not CanGoBack Then KeepPage() : Return False
+        Open(history(position - 1), position - 1)
+        Return True
+    End Function
+
+    Public Function Forward() As Boolean Implements INavigation.Forward
+        If Not CanGoForward Then KeepPage() : Return False
+        Open(history(position + 1), position + 1)
+        Return True
+    End Function
+
+    Public Sub Reload() Implements INavigation.Reload
+        If position >= 0 Then Open(history(position), position)
+    End Sub
+
+    Public Sub Reload(opt As MWB.ReloadOption) Implements INavigation.Reload
+        Reload()
+    End Sub
+
+    Public Sub [Stop]() Implements INavigation.Stop
+        Cancel()
+        If page IsNot Nothing Then page.RaiseLoadStopped()
+        KeepPage()
+    End Sub
+
+    ''' <summary>Drops the load in flight: its request is aborted and its late results are ignored.</summary>
+    Private Sub Cancel()
+        serial += 1
+        Try
+            If request IsNot Nothing Then request.Abort()
+        Catch
+        End Try
+    End Sub
+
+    Public ReadOnly Property CanGoBack As Boolean Implements INavigation.CanGoBack
+        Get
+            Return position > 0
+        End Get
+    End Property
+
+    Public ReadOnly Property CanGoForward As Boolean Implements INavigation.CanGoForward
+        Get
+            Return position < history.Count - 1
+        End Get
+    End Property
+
+    Public ReadOnly Property HistoryCount As Integer Implements INavigation.HistoryCount
+        Get
+            Return history.Count
+        End Get
+    End Property
+
+    Public Sub Go(index As Integer) Implements INavigation.Go : End Sub
+    Public Sub Go(index As Integer, relative As Boolean) Implements INavigation.Go : End Sub
+    Public Sub Home() Implements INavigation.Home : End Sub
+
+    ''' <summary>
+    ''' The address as the engine loads it: Nothing for javascript: (no script engine), about:blank for
+    ''' an empty one, a file: URL for a path, and http:// in front of an address without a scheme.
+    ''' </summary>
+    Friend Shared Function Normalize(address As String) As String
+        Dim a = If(address, "").Trim()
+        If a = "" Then Return "about:blank"
+        If a.StartsWith("javascript:", StringComparison.OrdinalIgnoreCase) Then Return Nothing
+        If a.StartsWith("about:", StringComparison.OrdinalIgnoreCase) Then Return a.ToLowerInvariant()
+        Dim u As Uri = Nothing
+        If Path.IsPathRooted(a) AndAlso Not a.Contains("://") Then Return New Uri(Path.GetFullPath(a)).AbsoluteUri
+        If Uri.TryCreate(a, UriKind.Absolute, u) AndAlso (u.Scheme = "http" OrElse u.Scheme = "https" OrElse u.Scheme = "file") Then Return u.AbsoluteUri
+        If a.Contains("://") Then Return a
+        Return "http://" & a
+    End Function
+
+    ''' <summary>Starts a load; histIndex is -1 for a new history entry, or the entry Back/Forward/Reload revisit.</summary>
+    Private Sub Open(address As String, histIndex As Integer)
+        Dim url = Normalize(address)
+        If url Is Nothing Then KeepPage() : Return
+        Cancel()
+        Dim mine = serial
+        Post(Sub() Started(mine, url))
+        ThreadPool.QueueUserWorkItem(Sub(state) Fetch(mine, url, histIndex))
+    End Sub
+
+    Private Sub Started(mine As Integer, url As String)
+        If mine <> serial Then Return
+        RaiseEvent LoadStarted(Me, New MWB.LoadStartedEventArgs(url, ""))
+        RaiseEvent StatusChanged(Me, New MWB.StatusChangedEventArgs("Waiting for " & url & "...", 0))
+        RaiseEvent ProgressChanged(Me, New MWB.ProgressChangedEventArgs(10, 100))
+    End Sub
+
+    ' Worker thread: fetch, then hand the page to the UI thread.
+    Private Sub Fetch(mine As Integer, url As String, histIndex As Integer)
+        Dim html As String, final = url
+        Try
+            If url.StartsWith("about:") Then
+                html = "<html><head><title></title></head><body></body></html>"
+            ElseIf url.StartsWith("file:") Then
+                Dim file = New Uri(url).LocalPath
+                html = Decode(IO.File.ReadAllBytes(file), Nothing, file)
+            Else
+                Dim r = WebRequest.Create(url)
+                r.Timeout = 30000
+                Dim http = TryCast(r, HttpWebRequest)
+                If http IsNot Nothing Then http.UserAgent = "Mozilla/4.0 (compatible; MSIE 7.0; Mono stand-in)"
+                request = r
+                Using resp = r.GetResponse(), s = resp.GetResponseStream(), mem As New MemoryStream()
+                    s.CopyTo(mem)
+                    final = resp.ResponseUri.AbsoluteUri
+                    html = Decode(mem.ToArray(), resp.ContentType, final)
+                End Using
+            End If
+        Catch ex As Exception
+            html = "<html><head><title>" & ErrorTitle & "</title></head><body><h1>" & ErrorTitle & "</h1><p>" &
+                   WebUtility.HtmlEncode(url) & "</p><p>" & WebUtility.HtmlEncode(ex.Message) & "</p></body></html>"
+        End Try
+        Post(Sub() Finish(mine, final, html, histIndex))
+    End Sub
+
+    ''' <summary>Bytes as HTML: text/html as is, other text in a pre, an image or other file as a one-line page.</summary>
+    Private Shared Function Decode(data As Byte(), contentType As String, name As String) As String
+        Dim ct = If(contentType, "").ToLowerInvariant()
+        Dim ext = Path.GetExtension(name.Split("?"c)(0)).ToLowerInvariant()
+        If ct = "" Then
+            Select Case ext
+                Case ".htm", ".html", ".xhtml", ".shtml", "" : ct = "text/html"
+                Case ".txt", ".xml", ".css", ".js", ".vb", ".cs", ".log", ".csv" : ct = "text/plain"
+                Case ".png", ".gif", ".jpg", ".jpeg", ".bmp", ".ico", ".xbm", ".art" : ct = "image/" & ext.Substring(1)
+                Case Else : ct = "application/octet-stream"
+            End Select
+        End If
+        Dim enc As Encoding = Encoding.UTF8
+        Dim m = Regex.Match(ct & " " & Encoding.ASCII.GetString(data, 0, Math.Min(data.Length, 2048)), "charset=[""']?([\w-]+)", RegexOptions.IgnoreCase)
+        Try
+            If m.Success Then enc = Encoding.GetEncoding(m.Groups(1).Value)
+        Catch
+        End Try
+        Dim title = WebUtility.HtmlEncode(Path.GetFileName(Uri.UnescapeDataString(name.Split("?"c)(0))))
+        If ct.Contains("html") Then Return enc.GetString(data)
+        If ct.StartsWith("text/") OrElse ct.Contains("xml") OrElse ct.Contains("javascript") Then
+            Return "<html><head><title>" & title & "</title></head><body><pre>" & WebUtility.HtmlEncode(enc.GetString(data)) & "</pre></body></html>"
+        End If
+        Dim body = If(ct.StartsWith("image/"), "<img src=""" & WebUtility.HtmlEncode(name) & """>", "<p>" & title & " (" & ct & ", " & data.Length & " bytes)</p>")
+        Return "<html><head><title>" & title & "</title></head><body>" & body & "</body></html>"
+    End Function
+
+    ' UI thread: the page is in; raise the events in the order IE gives them.
+    Private Sub Finish(mine As Integer, url As String, html As String, histIndex As Integer)
+        If mine <> serial Then Return
+        request = Nothing
+        If histIndex < 0 Then
+            If position < history.Count - 1 Then history.RemoveRange(position + 1, history.Count - position - 1)
+            history.Add(url)
+            position = history.Count - 1
+        Else
+            position = histIndex
+            history(position) = url
+        End If
+        page = New PageDoc(html, url)
+        view.ShowPage(page)
+        Touch(TryCast(host, System.Windows.Forms.WebBrowser), True)
+        RaiseEvent LoadCommited(Me, New MWB.LoadCommitedEventArgs(url))
+        If mine <> serial Then Return
+        RaiseEvent StatusChanged(Me, New MWB.StatusChangedEventArgs("Done", 0))
+        RaiseEvent ProgressChanged(Me, New MWB.ProgressChangedEventArgs(100, 100))
+        If mine <> serial Then Return
+        RaiseEvent LoadFinished(Me, New MWB.LoadFinishedEventArgs(url))
+    End Sub
+
+    ' ---- Mono's WebBrowser: its Document (and so DocumentTitle) needs these nudges ----
+
+    Private Shared ReadOnly ReadyField As FieldInfo =
+        GetType(WebBrowserBase).GetField("documentReady", BindingFlags.Instance Or BindingFlags.NonPublic)
+
+    ''' <summary>
+    ''' Mono's WebBrowser makes its HtmlDocument only when Document is read after the load finished, and
+    ''' DocumentTitle stays empty until then. Reading Document here (with its internal documentReady flag
+    ''' briefly set) builds it now, so Navigated and DocumentCompleted handlers see the title.
+    ''' </summary>
+    Private Shared Sub Touch(wb As System.Windows.Forms.WebBrowser, Optional briefly As Boolean = False)
+        If wb Is Nothing Then Return
+        Try
+            If briefly AndAlso ReadyField IsNot Nothing Then ReadyField.SetValue(wb, True)
+            Dim unused = wb.Document
+            If briefly AndAlso ReadyField IsNot Nothing Then ReadyField.SetValue(wb, False)
+        Catch
+        End Try
+    End Sub
+
+    ''' <summary>Mono's WebBrowser forgets its document before every Navigate/GoBack/GoForward; when
+    ''' nothing loads (javascript:, no history, Stop) the shown page stays readable.</summary>
+    Private Sub KeepPage()
+        If page Is Nothing OrElse ReadyField Is Nothing Then Return
+        Try
+            ReadyField.SetValue(host, True)
+            Touch(TryCast(host, System.Windows.Forms.WebBrowser))
+        Catch
+        End Try
+    End Sub
+
+    Private Sub Post(work As Action)
+        Try
+            If host IsNot Nothing AndAlso Not host.IsDisposed Then host.BeginInvoke(work)
+        Catch
+        End Try
+    End Sub
+
+    ' ---- what the page view asks for ----
+
+    ''' <summary>A left click on a link: target=_blank asks for a new window (the link is the active element
+    ''' while the program's NewWindow handler reads it); otherwise, or if nobody cancels, it loads here.</summary>
+    Friend Sub FollowLink(link As PageElement)
+        page.ActiveElement = link
+        Dim href = link.GetAttribute("href")
+        If link.GetAttribute("target").ToLowerInvariant() = "_blank" AndAlso newWindowHandlers IsNot Nothing Then
+            Dim cancelled = False
+            For Each h As MWB.CreateNewWindowEventHandler In newWindowHandlers.GetInvocationList()
+                cancelled = h(Me, New MWB.CreateNewWindowEventArgs(False)) Or cancelled
+            Next
+            If cancelled Then Return
+        End If
+        Go(href)
+    End Sub
+
+    ''' <summary>A right click: the link (or Nothing for the body) becomes the active element, then the menu
+    ''' opens: Mono's own menu through ContextMenuShown when IsWebBrowserContextMenuEnabled, else the
+    ''' WebBrowser's ContextMenuStrip as the program set it.</summary>
+    Friend Sub ShowMenu(link As PageElement)
+        If page IsNot Nothing Then page.ActiveElement = link
+        Dim wb = TryCast(host, System.Windows.Forms.WebBrowser)
+        Dim pt = host.PointToClient(Control.MousePosition)
+        If wb IsNot Nothing AndAlso wb.IsWebBrowserContextMenuEnabled Then
+            RaiseEvent ContextMenuShown(Me, New MWB.ContextMenuEventArgs(pt.X, pt.Y))
+        ElseIf host.ContextMenuStrip IsNot Nothing Then
+            host.ContextMenuStrip.Show(host, pt)
+        End If
+    End Sub
+
+    ' ---- events Mono's WebBrowser subscribes to ----
+
+    ' Mono subscribes to IWebBrowser.CreateNewWindow through these (see the note at the top).
+    Private newWindowHandlers As MWB.CreateNewWindowEventHandler
+
+    Public Sub add_CreateNewWindow(value As MWB.CreateNewWindowEventHandler)
+        newWindowHandlers = CType([Delegate].Combine(newWindowHandlers, value), MWB.CreateNewWindowEventHandler)
+    End Sub
+
+    Public Sub remove_CreateNewWindow(value As MWB.CreateNewWindowEventHandler)
+        newWindowHandlers = CType([Delegate].Remove(newWindowHandlers, value), MWB.CreateNewWindowEventHandler)
+    End Sub
+
+    Public Event LoadStarted As MWB.LoadStartedEventHandler
+    Public Event LoadCommited As MWB.LoadCommitedEventHandler
+    Public Event LoadFinished As MWB.LoadFinishedEventHandler
+    Public Event ProgressChanged As MWB.ProgressChangedEventHandler
+    Public Event StatusChanged As MWB.StatusChangedEventHandler
+    Public Event ContextMenuShown As MWB.ContextMenuEventHandler
+End Class
