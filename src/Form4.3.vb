@@ -8,8 +8,8 @@ Partial Public Class Form4
     ''' </summary>
     Private WithEvents Wb As WebBrowser
     ''' <summary>
-    ''' The browser whose Navigated, DocumentCompleted and ControlAdded events update the address
-    ''' bar.
+    ''' The browser whose Navigated, ProgressChanged, DocumentCompleted and ControlAdded events
+    ''' update the address bar, and whose NewWindow opens the link in a new tab.
     ''' </summary>
     Public WithEvents brws As WebBrowser
 
@@ -49,15 +49,15 @@ Partial Public Class Form4
         Me.ToolStripProgressBar2.Value = e.CurrentProgress
         Me.ToolStripStatusLabel1.Text = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).StatusText
     End Sub
-    Private Sub ForwardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ForwardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ForwardToolStripMenuItem1.Click
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).GoForward()
     End Sub
 
-    Private Sub BackwardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BackwardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackToolStripMenuItem.Click
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).GoBack()
     End Sub
 
-    Private Sub StopToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub StopToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshToolStripMenuItem.Click
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Stop()
     End Sub
 
@@ -103,14 +103,14 @@ Partial Public Class Form4
         End Try
 
     End Sub
-    Private Sub ProxyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProxyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnabledProxyToolStripMenuItem.Click
         Form5.ShowDialog()
     End Sub
     Private Sub AboutGalbelorsBrowserToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Form2.ShowDialog()
     End Sub
 
-    Private Sub FeedbackToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FeedbackToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FeedbackToolStripMenuItem.Click
         Form8.ShowDialog()
     End Sub
 
@@ -230,7 +230,7 @@ Partial Public Class Form4
         Me.TabControl1.Controls.Remove(tab.AttachedControl)
         TabControl1.RecalcLayout()
     End Sub
-    Private Sub CloseTabToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CloseTabToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseTabToolStripMenuItem.Click, TabControl1.TabItemClose
         ' Same steps as ToolStripButton6_Click. Removing the panel is what takes the browser out
         ' of the form.
         Dim tab As TabItem = TabControl1.SelectedTab
@@ -249,17 +249,31 @@ Partial Public Class Form4
         End Try
     End Sub
 
-    Private Sub TabControl1_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TabControl1_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedTabChanged
+        On Error Resume Next
         ' Keeps the brws field pointing at the selected tab's browser, so the address-bar handlers
         ' follow whichever tab is in front.
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ScriptErrorsSuppressed = True
         Me.brws = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser)
+        ' Then, as Form7 does: the window title, the address bar and the site's favicon on the
+        ' Properties button, from the newly selected tab.
+        Text = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).DocumentTitle & " | Epsilon"
+        If ToolStripTextBox1.Text = ("about:blank") Then
+            Text = ("Epsilon")
+        End If
+        If Text = ("Internet Explorer cannot display the webpage | Epsilon") Then
+            Text = ("Epsilon cannot display the webpage")
+        End If
+        TextBox1.Text = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Url.AbsoluteUri
+        ToolStripTextBox1.Text = TextBox1.Text
+        Dim FavResp As System.Net.WebResponse = System.Net.WebRequest.Create("http://" & New Uri(ToolStripTextBox1.Text).Host & "/favicon.ico").GetResponse()
+        ToolStripButton9.Image = Image.FromStream(FavResp.GetResponseStream)
     End Sub
 
 
 
 
-    Private Sub ShowToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowAllHistoryToolStripMenuItem.Click
         Form11.Show()
     End Sub
 
@@ -267,7 +281,7 @@ Partial Public Class Form4
         Bookmarksvb.Show()
     End Sub
 
-    Private Sub ShowPropertiesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowPropertiesToolStripMenuItem.Click
+    Private Sub ShowPropertiesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowPropertiesToolStripMenuItem.Click, PageInfoToolStripMenuItem.Click, PageInfoToolStripMenuItem1.Click, ToolStripButton9.Click
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ShowPropertiesDialog()
     End Sub
 
@@ -336,21 +350,22 @@ Partial Public Class Form4
         Shell("rundll32.exe shell32.dll,Control_RunDLL inetcpl.cpl,,0", vbNormalFocus)
     End Sub
 
-    Private Sub ClearCookiesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ClearCookiesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearCookiesToolStripMenuItem1.Click
         System.Diagnostics.Process.Start("rundll32.exe", "InetCpl.cpl,ClearMyTracksByProcess 4351")
     End Sub
 
-    Private Sub StatusBarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-
+    Private Sub StatusBarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusBArToolStripMenuItem1.Click
+        StatusBArToolStripMenuItem1.Checked = Not StatusBArToolStripMenuItem1.Checked
+        StatusStrip1.Visible = StatusBArToolStripMenuItem1.Checked
     End Sub
 
-    Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton5.Click
+    Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton5.Click, NewTabToolStripMenuItem1.Click
         Try
 
             Dim tab As TabItem = Me.TabControl1.CreateTab("  About:Blank  ")
             Dim tab2 As TabControlPanel = CType(tab.AttachedControl, TabControlPanel)
-            ' This local brws hides the field of the same name, so the field is not set here, and
-            ' the address-bar handlers below do not follow this browser.
+            ' This local brws hides the field of the same name. The field follows this browser once
+            ' the tab is selected below (TabControl1_SelectedIndexChanged_1).
             Dim brws As WebBrowser = New WebBrowser()
             brws.Dock = DockStyle.Fill
             tab2.Controls.Add(brws)
@@ -470,8 +485,261 @@ Partial Public Class Form4
         Me.ToolStripTextBox1.Text = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Url.ToString
     End Sub
 
-    Private Sub brws_Navigated(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserNavigatedEventArgs) Handles brws.Navigated
+    Private Sub brws_Navigated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles brws.Navigated, brws.ProgressChanged
         On Error Resume Next
         Me.ToolStripTextBox1.Text = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Url.ToString
+    End Sub
+
+    Private Sub NewWindowsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewWindowsToolStripMenuItem.Click, NewWindowsToolStripMenuItem1.Click
+        ' A new proxy window, which asks for its proxy in Form5 as it loads.
+        Dim F As New Form4
+        F.Show()
+    End Sub
+
+    Private Sub NewSessionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewSessionToolStripMenuItem.Click
+        Me.Hide()
+        NewWindowsToolStripMenuItem_Click(sender, e)
+    End Sub
+
+    Private Sub MenuBarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuBarToolStripMenuItem.Click
+        MenuBarToolStripMenuItem.Checked = Not MenuBarToolStripMenuItem.Checked
+        MenuStrip1.Visible = MenuBarToolStripMenuItem.Checked
+        MenuBarToolStripMenuItem2.Checked = True
+    End Sub
+
+    Private Sub MenuBarToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuBarToolStripMenuItem2.Click
+        MenuBarToolStripMenuItem2.Checked = Not MenuBarToolStripMenuItem2.Checked
+        MenuStrip1.Visible = MenuBarToolStripMenuItem2.Checked
+        MenuBarToolStripMenuItem.Checked = False
+    End Sub
+
+    Private Sub NavigationToolbarToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NavigationToolbarToolStripMenuItem1.Click
+        NavigationToolbarToolStripMenuItem1.Checked = Not NavigationToolbarToolStripMenuItem1.Checked
+        ToolStrip1.Visible = NavigationToolbarToolStripMenuItem1.Checked
+    End Sub
+
+    Private Sub OpenLinkInNewTabToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenLinkInNewTabToolStripMenuItem.Click
+        On Error Resume Next
+        ' The link is read before ToolStripButton5_Click makes and selects the new tab.
+        Dim item As String = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Document.ActiveElement.GetAttribute("href")
+        ToolStripButton5_Click(sender, e)
+        CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ContextMenuStrip = ContextMenuStrip2
+        CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Navigate(item)
+    End Sub
+
+    Private Sub OpenInToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenInToolStripMenuItem.Click
+        Dim l As String = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Document.ActiveElement.GetAttribute("href")
+        Dim myform As New Form4
+        myform.Show()
+        CType(myform.TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Navigate(l)
+    End Sub
+
+    Private Sub CopyLinkLocationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyLinkLocationToolStripMenuItem.Click
+        On Error Resume Next
+        TextBox2.Text = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Document.ActiveElement.GetAttribute("href")
+        Clipboard.SetText(TextBox2.Text)
+    End Sub
+
+    Private Sub ViewPageSourceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewPageSourceToolStripMenuItem.Click, ViewPageSourceToolStripMenuItem1.Click
+        Form16.Show()
+    End Sub
+
+    Private Sub SavePageAsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SavePageAsToolStripMenuItem.Click, SavePageAsToolStripMenuItem1.Click
+        CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ShowSaveAsDialog()
+    End Sub
+
+    Private Sub SaveImageAsToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveImageAsToolStripMenuItem1.Click
+        ' Turns the page's own context menu back on, for its "Save image as".
+        CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).IsWebBrowserContextMenuEnabled = True
+    End Sub
+
+    Private Sub SaveImagesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveImagesToolStripMenuItem.Click, SaveImageAsToolStripMenuItem.Click
+        ' Saves every img of the page as img1.jpg, img2.jpg, ... in the chosen folder.
+        Dim elmCollection As HtmlElementCollection = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Document.GetElementsByTagName("img")
+        Dim current As Integer = 1
+        Dim Fld As New FolderBrowserDialog
+        If Fld.ShowDialog = Windows.Forms.DialogResult.OK Then
+            For Each elem As HtmlElement In elmCollection
+                Dim sChunks As IO.Stream = System.Net.WebRequest.Create(elem.GetAttribute("src").ToString).GetResponse().GetResponseStream()
+                Using fsImage As IO.Stream = IO.File.Create(Fld.SelectedPath + "/img" + current.ToString + ".jpg")
+                    Form7.CopyImageStream(sChunks, fsImage)
+                End Using
+                current = current + 1
+            Next
+        End If
+    End Sub
+
+    Private Sub InspectElementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InspectElementToolStripMenuItem.Click, InapectElementToolStripMenuItem.Click
+        CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Navigate("javascript:document.body.contentEditable='true'; document.designMode='on'; void 0")
+    End Sub
+
+    Private Sub OpenFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenFileToolStripMenuItem.Click
+        Dim OpenWebFile As New Windows.Forms.OpenFileDialog
+        Try
+            With OpenWebFile
+                .Filter = "HTML Files (*.html)|*.html|TextFiles(*.txt)|*.txt|Gif Files (*.gif)|*.gif|JPEG Files (*.jpg)|*.jpeg|PNG Files (*.png)|*.png|Art Files (*.art)|*.art|AU Fles (*." & _
+                           "au)|*.au|AIFF Files (*.aif|*.aiff|XBM Files (*.xbm)|*.xbm|All Files (*.*)|*.*"
+                .Title = " Open File "
+                .ShowDialog()
+            End With
+            If OpenWebFile.FileName > Nothing Then CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Navigate(OpenWebFile.FileName)
+        Catch ex As Exception
+            Throw New Exception(ex.Message.ToString)
+        End Try
+    End Sub
+
+    Private Sub OpenPDFToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenPDFToolStripMenuItem.Click
+        Dim fileDialog As New OpenFileDialog
+        Try
+            fileDialog.Filter = "PDF Files (*.pdf)|*.pdf"
+            fileDialog.Title = " Open File "
+            fileDialog.ShowDialog()
+            If (fileDialog.FileName > Nothing) Then CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Navigate(fileDialog.FileName)
+        Catch ex As Exception
+            Throw New Exception(ex.Message.ToString)
+        End Try
+    End Sub
+
+    Private Sub PrintToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripMenuItem1.Click, PrintToolStripMenuItem2.Click
+        CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ShowPrintDialog()
+    End Sub
+
+    Private Sub PrintPreviewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintPreviewToolStripMenuItem.Click, PrintPreviewToolStripMenuItem2.Click
+        CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ShowPrintPreviewDialog()
+    End Sub
+
+    Private Sub PageSetupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PageSetupToolStripMenuItem.Click
+        CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ShowPageSetupDialog()
+    End Sub
+
+    Private Sub PrintToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripMenuItem.Click
+    End Sub
+
+    Private Sub PrintScreenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintScreenToolStripMenuItem.Click
+    End Sub
+
+    Private Sub PrintScreenToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintScreenToolStripMenuItem1.Click
+        ' Captures the primary screen into the hidden PictureBox1, for Save Print Screen As.
+        Dim ScreenNow As Rectangle = Screen.PrimaryScreen.Bounds
+        Dim bmp As New Bitmap(ScreenNow.Width, ScreenNow.Height, Imaging.PixelFormat.Format32bppArgb)
+        Dim grp As Graphics = Graphics.FromImage(bmp)
+        grp.CopyFromScreen(ScreenNow.X, ScreenNow.Y, 0, 0, ScreenNow.Size, CopyPixelOperation.SourceCopy)
+        PictureBox1.Image = bmp
+    End Sub
+
+    Private Sub SavePrintScreenAsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SavePrintScreenAsToolStripMenuItem.Click
+        Dim savedialog As New SaveFileDialog
+        Try
+            savedialog.Title = ("Save File")
+            savedialog.FileName = ("*.jpeg")
+            savedialog.Filter = ("JPEG |*.jpeg")
+            If savedialog.ShowDialog = Windows.Forms.DialogResult.OK Then
+                PictureBox1.Image.Save(savedialog.FileName, Imaging.ImageFormat.Jpeg)
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub CheckConnectionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckConnectionToolStripMenuItem.Click
+        If My.Computer.Network.IsAvailable = True Then
+            MsgBox("Connection Is Avaliable", MsgBoxStyle.Information, "Connected")
+        Else
+            MsgBox("Connection Is Not Avaliable", MsgBoxStyle.Information, "Disconnect")
+        End If
+    End Sub
+
+    Private Sub OnScreenKeyboardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OnScreenKeyboardToolStripMenuItem.Click
+        System.Diagnostics.Process.Start("osk")
+    End Sub
+
+    Private Sub GetAllLinksToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetAllLinksToolStripMenuItem.Click
+        Form1.Show()
+    End Sub
+
+    Private Sub GetIPFromHostNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetIPFromHostNameToolStripMenuItem.Click
+        Form15.ShowDialog()
+    End Sub
+
+    Private Sub ProxyGrabberToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProxyGrabberToolStripMenuItem.Click
+        Form17.Show()
+    End Sub
+
+    Private Sub NormalModeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NormalModeToolStripMenuItem.Click
+        If Me.WindowState = FormWindowState.Normal And Me.FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable And Me.TopMost = False Then
+            MsgBox("Epsilon Is Already In Normal Mode", MsgBoxStyle.Information, Title:="Epsilon")
+        Else
+            Me.WindowState = FormWindowState.Normal
+            Me.FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable
+            Me.TopMost = False
+        End If
+    End Sub
+
+    Private Sub ChangeThemeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeThemeToolStripMenuItem.Click
+        TabControl1.ThemeAware = Not TabControl1.ThemeAware
+    End Sub
+
+    Private Sub AddBookmarkToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddBookmarkToolStripMenuItem.Click
+        Add_Bookmark.ShowDialog()
+    End Sub
+
+    Private Sub BookmarkThisPageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BookmarkThisPageToolStripMenuItem.Click, BookmarkThisPageToolStripMenuItem1.Click
+        ' Stored as "title  | url", like the history.
+        MsgBox(TabControl1.SelectedTab.Text & " Has Been Bookmarked!! ", MsgBoxStyle.Information, "Epsilon")
+        My.Settings.Bookmarks.Add(CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).DocumentTitle & "  | " & CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Url.ToString)
+        My.Settings.Save()
+    End Sub
+
+    Private Sub ViewAllBrowsersBrowswingHistoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewAllBrowsersBrowswingHistoryToolStripMenuItem.Click
+        System.Diagnostics.Process.Start(Environment.GetFolderPath(Environment.SpecialFolder.History))
+    End Sub
+
+    Private Sub ClearAllBrowsingHistoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearAllBrowsingHistoryToolStripMenuItem.Click
+        My.Settings.Hi.Clear()
+        Form11.ListBox1.Items.Clear()
+        My.Settings.Save()
+    End Sub
+
+    Private Sub CheckForUpdatesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckForUpdatesToolStripMenuItem.Click
+        CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Navigate("http://updates.example/")
+    End Sub
+
+    Private Sub MenuStrip1_ItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles MenuStrip1.ItemClicked
+    End Sub
+
+    Private Sub TabControl1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl1.Click
+    End Sub
+
+    Private Sub TabControl1_SelectedTabChanging(ByVal sender As System.Object, ByVal e As DevComponents.DotNetBar.TabStripTabChangingEventArgs) Handles TabControl1.SelectedTabChanging
+    End Sub
+
+    Private Sub Wb_Navigating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserNavigatingEventArgs) Handles Wb.Navigating
+    End Sub
+
+    Private Sub Wb_Navigated(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserNavigatedEventArgs) Handles Wb.Navigated
+        On Error Resume Next
+        ' Pages of the first tab go into the history as "title  | url", saved at once.
+        My.Settings.Hi.Add(CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).DocumentTitle & "  | " & CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Url.ToString)
+        My.Settings.Save()
+        ToolStripButton1.Enabled = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).CanGoBack
+        ToolStripButton2.Enabled = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).CanGoForward
+        If CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).IsWebBrowserContextMenuEnabled Then
+            CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).IsWebBrowserContextMenuEnabled = False
+            CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ContextMenuStrip = ContextMenuStrip2
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' A link that asks for a new window opens in a new tab instead. brws is the selected tab's
+    ''' browser, and is Wb while the first tab is selected, so Wb's own handler only cancels: one
+    ''' method handling both would open the link twice.
+    ''' </summary>
+    Private Sub brws_NewWindow(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles brws.NewWindow
+        OpenLinkInNewTabToolStripMenuItem_Click(sender, e)
+        e.Cancel = True
+    End Sub
+
+    Private Sub Wb_NewWindow(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Wb.NewWindow
+        e.Cancel = True
     End Sub
 End Class

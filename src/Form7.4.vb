@@ -119,7 +119,7 @@ Partial Public Class Form7
     ''' 10,000-byte image takes reads of 4096, 4096 and 1808. Neither stream is closed here; the
     ''' caller owns both.
     ''' </summary>
-    Private Shared Sub CopyImageStream(ByVal source As IO.Stream, ByVal target As IO.Stream)
+    Friend Shared Sub CopyImageStream(ByVal source As IO.Stream, ByVal target As IO.Stream)
         Dim buffer(4095) As Byte
         Dim read As Integer = source.Read(buffer, 0, buffer.Length)
         Do While read > 0

@@ -1,7 +1,8 @@
 Namespace My
 
-    ''' <summary>User settings: the bookmarks and the history, as "title  | url" strings, and the
-    ''' feedback address with the SMTP host and port that feedback is mailed through.</summary>
+    ''' <summary>User settings: the bookmarks and the history, as "title  | url" strings. Application
+    ''' settings: the feedback address and the SMTP host and port that feedback is mailed through
+    ''' (the applicationSettings section of Epsilon.exe.config can override them).</summary>
     Partial Friend NotInheritable Class MySettings
         Inherits Global.System.Configuration.ApplicationSettingsBase
 
@@ -12,6 +13,16 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        ''' <summary>
+        ''' Mono writes a string collection again only when the setting is assigned, so the two
+        ''' collections, which the program changes in place, are assigned before each save.
+        ''' </summary>
+        Public Overrides Sub Save()
+            Bookmarks = Bookmarks
+            Hi = Hi
+            MyBase.Save()
+        End Sub
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("<?xml version=""1.0"" encoding=""utf-16""?>" & _
@@ -37,37 +48,28 @@ Namespace My
             End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), _
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("feedback@epsilon.example")> _
-        Public Property FeedbackAddress() As String
+        Public ReadOnly Property FeedbackAddress() As String
             Get
                 Return CType(Me("FeedbackAddress"), String)
             End Get
-            Set(ByVal value As String)
-                Me("FeedbackAddress") = value
-            End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), _
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("localhost")> _
-        Public Property SmtpHost() As String
+        Public ReadOnly Property SmtpHost() As String
             Get
                 Return CType(Me("SmtpHost"), String)
             End Get
-            Set(ByVal value As String)
-                Me("SmtpHost") = value
-            End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), _
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("25")> _
-        Public Property SmtpPort() As Integer
+        Public ReadOnly Property SmtpPort() As Integer
             Get
                 Return CType(Me("SmtpPort"), Integer)
             End Get
-            Set(ByVal value As Integer)
-                Me("SmtpPort") = value
-            End Set
         End Property
     End Class
 

@@ -1,7 +1,7 @@
 ' The page engine's stand-in, part 2 of 3: the page as Mono's DOM interfaces see it.
-' This is a plain stand-in, not a browser engine: HtmlAgilityPack parses the fetched HTML, and these
-' classes hand Mono's System.Windows.Forms.HtmlDocument/HtmlElement what they ask for (title, url,
-' elements by tag name, attributes, the active element, the page's source). No script, no layout.
+' A plain stand-in, not a browser engine: HtmlAgilityPack parses the fetched HTML, and these classes
+' give Mono's HtmlDocument/HtmlElement what the program asks for: title, url, source, elements by
+' tag name, attributes (href and src made absolute), the active element. No script, no layout.
 ' Members that nothing reaches are one-line stubs.
 Imports System.Text
 Imports System.Text.RegularExpressions
@@ -20,27 +20,24 @@ Public MustInherit Class PageNode
         Me.Page = page
     End Sub
 
-    ' Mono's HtmlElement "=" compares elements through INode.Equals: same parsed node, same element.
+    ''' <summary>The elements under this node with a tag name ("*" for all), in document order.</summary>
+    Friend Function Find(tagName As String) As PageList
+        Dim list As New PageList()
+        Dim tag = If(tagName, "*").ToLowerInvariant()
+        For Each n In Node.Descendants()
+            If n.NodeType = Hap.HtmlNodeType.Element AndAlso (tag = "*" OrElse n.Name = tag) Then list.Add(New PageElement(n, Page))
+        Next
+        Return list
+    End Function
+
+    ' Mono's HtmlElement "=" asks INode.Equals: the same parsed node is the same element.
     Public Overrides Function Equals(obj As Object) As Boolean Implements INode.Equals
-        Dim other = TryCast(obj, PageNode)
-        Return other IsNot Nothing AndAlso other.Node Is Node
+        Return TypeOf obj Is PageNode AndAlso CType(obj, PageNode).Node Is Node
     End Function
 
     Public Overrides Function GetHashCode() As Integer Implements INode.GetHashCode
         Return Node.GetHashCode()
     End Function
-
-    Public ReadOnly Property Owner As IDocument Implements INode.Owner
-        Get
-            Return Page
-        End Get
-    End Property
-
-    Public ReadOnly Property LocalName As String Implements INode.LocalName
-        Get
-            Return Node.Name
-        End Get
-    End Property
 
     Public Function AppendChild(child As INode) As INode Implements INode.AppendChild : End Function
     Public Sub AttachEventHandler(eventName As String, handler As [Delegate]) Implements INode.AttachEventHandler : End Sub
@@ -56,7 +53,9 @@ Public MustInherit Class PageNode
     Public ReadOnly Property ChildNodes As INodeList Implements INode.ChildNodes
     Public ReadOnly Property FirstChild As INode Implements INode.FirstChild
     Public ReadOnly Property LastChild As INode Implements INode.LastChild
+    Public ReadOnly Property LocalName As String Implements INode.LocalName
     Public ReadOnly Property [Next] As INode Implements INode.Next
+    Public ReadOnly Property Owner As IDocument Implements INode.Owner
     Public ReadOnly Property Parent As INode Implements INode.Parent
     Public ReadOnly Property Previous As INode Implements INode.Previous
     Public ReadOnly Property [Type] As NodeType Implements INode.Type
@@ -74,16 +73,6 @@ Public MustInherit Class PageNode
     Public Event MouseUp As NodeEventHandler Implements INode.MouseUp
     Public Event OnBlur As NodeEventHandler Implements INode.OnBlur
     Public Event OnFocus As NodeEventHandler Implements INode.OnFocus
-
-    ''' <summary>The elements under a node with a tag name ("*" for all), in document order.</summary>
-    Friend Function Find(tagName As String) As PageList
-        Dim list As New PageList()
-        Dim tag = If(tagName, "*").ToLowerInvariant()
-        For Each n In Node.Descendants()
-            If n.NodeType = Hap.HtmlNodeType.Element AndAlso (tag = "*" OrElse n.Name = tag) Then list.Add(New PageElement(n, Page))
-        Next
-        Return list
-    End Function
 End Class
 
 ''' <summary>One element of the page. href and src read as absolute addresses, as IE gives them.</summary>
@@ -99,14 +88,8 @@ Public Class PageElement
         Dim raw = Node.GetAttributeValue(name, CStr(Nothing))
         If raw Is Nothing Then Return ""
         raw = Hap.HtmlEntity.DeEntitize(raw).Trim()
-        Select Case name.ToLowerInvariant()
-            Case "href", "src", "action" : Return Page.Resolve(raw)
-        End Select
-        Return raw
-    End Function
-
-    Public Function HasAttribute(name As String) As Boolean Implements IElement.HasAttribute
-        Return Node.Attributes.Contains(name)
+        Dim lower = name.ToLowerInvariant()
+        Return If(lower = "href" OrElse lower = "src", Page.Resolve(raw), raw)
     End Function
 
     Public Function GetElementsByTagName(id As String) As IElementCollection Implements IElement.GetElementsByTagName
@@ -117,38 +100,6 @@ Public Class PageElement
         Get
             Return If(Node.NodeType = Hap.HtmlNodeType.Document, "HTML", Node.Name.ToUpperInvariant())
         End Get
-    End Property
-
-    Public ReadOnly Property All As IElementCollection Implements IElement.All
-        Get
-            Return Find("*")
-        End Get
-    End Property
-
-    Public ReadOnly Property Children As IElementCollection Implements IElement.Children
-        Get
-            Dim list As New PageList()
-            For Each n In Node.ChildNodes
-                If n.NodeType = Hap.HtmlNodeType.Element Then list.Add(New PageElement(n, Page))
-            Next
-            Return list
-        End Get
-    End Property
-
-    Public Property InnerText As String Implements IElement.InnerText
-        Get
-            Return PageDoc.TextOf(Node)
-        End Get
-        Set(value As String)
-        End Set
-    End Property
-
-    Public Property InnerHTML As String Implements IElement.InnerHTML
-        Get
-            Return Node.InnerHtml
-        End Get
-        Set(value As String)
-        End Set
     End Property
 
     ' The root element gives the page's whole source, so WebBrowser.DocumentText is the page as fetched.
@@ -163,15 +114,18 @@ Public Class PageElement
     Public Overloads Function AppendChild(child As IElement) As IElement Implements IElement.AppendChild : End Function
     Public Sub Blur() Implements IElement.Blur : End Sub
     Public Sub Focus() Implements IElement.Focus : End Sub
-    Public Overrides Function GetHashCode() As Integer Implements IElement.GetHashCode
-        Return MyBase.GetHashCode()
-    End Function
+    Private Function ElementHash() As Integer Implements IElement.GetHashCode : End Function
+    Public Function HasAttribute(name As String) As Boolean Implements IElement.HasAttribute : End Function
     Public Sub ScrollIntoView(alignWithTop As Boolean) Implements IElement.ScrollIntoView : End Sub
     Public Sub SetAttribute(name As String, value As String) Implements IElement.SetAttribute : End Sub
+    Public ReadOnly Property All As IElementCollection Implements IElement.All
+    Public ReadOnly Property Children As IElementCollection Implements IElement.Children
     Public ReadOnly Property ClientHeight As Integer Implements IElement.ClientHeight
     Public ReadOnly Property ClientWidth As Integer Implements IElement.ClientWidth
     Public ReadOnly Property ContentStream As IO.Stream Implements IElement.ContentStream
     Public Property Disabled As Boolean Implements IElement.Disabled
+    Public Property InnerHTML As String Implements IElement.InnerHTML
+    Public Property InnerText As String Implements IElement.InnerText
     Public ReadOnly Property OffsetHeight As Integer Implements IElement.OffsetHeight
     Public ReadOnly Property OffsetLeft As Integer Implements IElement.OffsetLeft
     Public ReadOnly Property OffsetParent As IElement Implements IElement.OffsetParent
@@ -209,7 +163,7 @@ Public Class PageDoc
         Return d.DocumentNode
     End Function
 
-    Private Function First(tag As String) As Hap.HtmlNode
+    Friend Function First(tag As String) As Hap.HtmlNode
         Return Node.Descendants(tag).FirstOrDefault()
     End Function
 
@@ -223,7 +177,7 @@ Public Class PageDoc
     ''' <summary>An address on the page made absolute against the page (or its base element).</summary>
     Friend Function Resolve(href As String) As String
         Dim b = First("base")
-        Dim baseText = If(b IsNot Nothing, b.GetAttributeValue("href", Address), Address)
+        Dim baseText = If(b Is Nothing, Address, b.GetAttributeValue("href", Address))
         Dim baseUri As Uri = Nothing, result As Uri = Nothing
         If Uri.TryCreate(baseText, UriKind.Absolute, baseUri) AndAlso baseUri.Scheme <> "about" AndAlso
            Uri.TryCreate(baseUri, href, result) Then Return result.AbsoluteUri
@@ -240,23 +194,15 @@ Public Class PageDoc
     Private Shared Sub Walk(n As Hap.HtmlNode, sb As StringBuilder)
         If n.NodeType = Hap.HtmlNodeType.Text Then
             sb.Append(Regex.Replace(Hap.HtmlEntity.DeEntitize(n.InnerText), "\s+", " "))
-        ElseIf n.NodeType <> Hap.HtmlNodeType.Comment Then
-            Select Case n.Name
-                Case "script", "style", "head", "title", "noscript", "template" : Return
-            End Select
+        ElseIf n.NodeType <> Hap.HtmlNodeType.Comment AndAlso
+               Not {"script", "style", "head", "title", "noscript", "template"}.Contains(n.Name) Then
             For Each c In n.ChildNodes
                 Walk(c, sb)
             Next
-            Select Case n.Name
-                Case "p", "div", "br", "li", "tr", "h1", "h2", "h3", "h4", "h5", "h6", "table", "ul", "ol", "pre", "form", "section", "article", "header", "footer", "blockquote", "dt", "dd"
-                    sb.Append(vbLf)
-            End Select
+            If {"p", "div", "br", "li", "tr", "h1", "h2", "h3", "h4", "h5", "h6", "table", "ul", "ol", "pre",
+                "form", "section", "article", "header", "footer", "blockquote", "dt", "dd"}.Contains(n.Name) Then sb.Append(vbLf)
         End If
     End Sub
-
-    Private Function Elem(n As Hap.HtmlNode) As PageElement
-        Return If(n Is Nothing, Nothing, New PageElement(n, Me))
-    End Function
 
     Public Property Title As String Implements IDocument.Title
         Get
@@ -273,21 +219,16 @@ Public Class PageDoc
         End Get
     End Property
 
+    ' Nothing clicked yet: the body is active, as in IE.
     Public ReadOnly Property Active As IElement Implements IDocument.Active
         Get
-            Return If(ActiveElement, Body)
-        End Get
-    End Property
-
-    Public ReadOnly Property Body As IElement Implements IDocument.Body
-        Get
-            Return If(Elem(First("body")), DocumentElement)
+            Return If(ActiveElement, New PageElement(If(First("body"), Root), Me))
         End Get
     End Property
 
     Public ReadOnly Property DocumentElement As IElement Implements IDocument.DocumentElement
         Get
-            Return Elem(Root)
+            Return New PageElement(Root, Me)
         End Get
     End Property
 
@@ -295,70 +236,32 @@ Public Class PageDoc
         Return Find(id)
     End Function
 
-    Public Function GetElementById(id As String) As IElement Implements IDocument.GetElementById
-        Return Elem(Node.Descendants().FirstOrDefault(Function(n) n.GetAttributeValue("id", "") = id))
-    End Function
-
-    Public ReadOnly Property Images As IElementCollection Implements IDocument.Images
-        Get
-            Return Find("img")
-        End Get
-    End Property
-
-    Public ReadOnly Property Links As IElementCollection Implements IDocument.Links
-        Get
-            Dim list As New PageList()
-            For Each e As PageElement In Find("*")
-                If (e.Node.Name = "a" OrElse e.Node.Name = "area") AndAlso e.HasAttribute("href") Then list.Add(e)
-            Next
-            Return list
-        End Get
-    End Property
-
-    Public ReadOnly Property Forms As IElementCollection Implements IDocument.Forms
-        Get
-            Return Find("form")
-        End Get
-    End Property
-
-    Public ReadOnly Property Anchors As IElementCollection Implements IDocument.Anchors
-        Get
-            Return Find("a")
-        End Get
-    End Property
-
-    Public ReadOnly Property Domain As String Implements IDocument.Domain
-        Get
-            Dim u As Uri = Nothing
-            Return If(Uri.TryCreate(Address, UriKind.Absolute, u), u.Host, "")
-        End Get
-    End Property
-
-    Friend Sub RaiseLoadStopped()
-        RaiseEvent LoadStopped(Me, EventArgs.Empty)
-    End Sub
-
     Public Event LoadStopped As EventHandler Implements IDocument.LoadStopped
     Public Function CreateAttribute(name As String) As IAttribute Implements IDocument.CreateAttribute : End Function
     Public Function CreateElement(tagName As String) As IElement Implements IDocument.CreateElement : End Function
     Public Function GetElement(x As Integer, y As Integer) As IElement Implements IDocument.GetElement : End Function
-    Public Overrides Function GetHashCode() As Integer Implements IDocument.GetHashCode
-        Return MyBase.GetHashCode()
-    End Function
+    Public Function GetElementById(id As String) As IElement Implements IDocument.GetElementById : End Function
+    Private Function DocumentHash() As Integer Implements IDocument.GetHashCode : End Function
     Public Function InvokeScript(script As String) As String Implements IDocument.InvokeScript : End Function
     Public Sub Write(text As String) Implements IDocument.Write : End Sub
-    Public Property ActiveLinkColor As String = "" Implements IDocument.ActiveLinkColor
-    Public ReadOnly Property Applets As IElementCollection = New PageList() Implements IDocument.Applets
-    Public Property BackColor As String = "" Implements IDocument.BackColor
-    Public Property Background As String = "" Implements IDocument.Background
-    Public Property Charset As String = "utf-8" Implements IDocument.Charset
-    Public Property Cookie As String = "" Implements IDocument.Cookie
+    Public Property ActiveLinkColor As String Implements IDocument.ActiveLinkColor
+    Public ReadOnly Property Anchors As IElementCollection Implements IDocument.Anchors
+    Public ReadOnly Property Applets As IElementCollection Implements IDocument.Applets
+    Public Property BackColor As String Implements IDocument.BackColor
+    Public Property Background As String Implements IDocument.Background
+    Public ReadOnly Property Body As IElement Implements IDocument.Body
+    Public Property Charset As String Implements IDocument.Charset
+    Public Property Cookie As String Implements IDocument.Cookie
     Public ReadOnly Property DocType As IDocumentType Implements IDocument.DocType
-    Public Property ForeColor As String = "" Implements IDocument.ForeColor
+    Public ReadOnly Property Domain As String Implements IDocument.Domain
+    Public Property ForeColor As String Implements IDocument.ForeColor
+    Public ReadOnly Property Forms As IElementCollection Implements IDocument.Forms
+    Public ReadOnly Property Images As IElementCollection Implements IDocument.Images
     Public ReadOnly Property Implementation As IDOMImplementation Implements IDocument.Implementation
-    Public Property LinkColor As String = "" Implements IDocument.LinkColor
+    Public Property LinkColor As String Implements IDocument.LinkColor
+    Public ReadOnly Property Links As IElementCollection Implements IDocument.Links
     Public ReadOnly Property Stylesheets As IStylesheetList Implements IDocument.Stylesheets
-    Public Property VisitedLinkColor As String = "" Implements IDocument.VisitedLinkColor
+    Public Property VisitedLinkColor As String Implements IDocument.VisitedLinkColor
     Public ReadOnly Property Window As IWindow Implements IDocument.Window
 End Class
 
@@ -368,24 +271,13 @@ Public Class PageList
     Implements IElementCollection
 
     Private Property ElementAt(index As Integer) As IElement Implements IElementCollection.Item
-        Get
-            Return CType(MyBase.Item(index), IElement)
-        End Get
-        Set(value As IElement)
-            MyBase.Item(index) = value
-        End Set
+        Get : End Get
+        Set(value As IElement) : End Set
     End Property
 
     Private Property NodeAt(index As Integer) As INode Implements INodeList.Item
-        Get
-            Return CType(MyBase.Item(index), INode)
-        End Get
-        Set(value As INode)
-            MyBase.Item(index) = value
-        End Set
+        Get : End Get
+        Set(value As INode) : End Set
     End Property
-
-    Public Overrides Function GetHashCode() As Integer Implements IElementCollection.GetHashCode, INodeList.GetHashCode
-        Return MyBase.GetHashCode()
-    End Function
+    Private Function ListHash() As Integer Implements IElementCollection.GetHashCode, INodeList.GetHashCode : End Function
 End Class

@@ -30,15 +30,15 @@ Public Class PageView
         Controls.Clear()
         AddText(page.Title, New Font(Font.FontFamily, 14, FontStyle.Bold), Color.Black)
         AddText(page.Address, Font, Color.DimGray)
-        Dim text = PageDoc.TextOf(If(page.Node.Descendants("body").FirstOrDefault(), page.Node))
+        Dim text = PageDoc.TextOf(If(page.First("body"), page.Node))
         If text.Length > MaxText Then text = text.Substring(0, MaxText) & " ..."
         AddText(text, Font, Color.Black)
-        Dim links = page.Links
+        Dim links = page.Find("a").Cast(Of PageElement)().Where(Function(a) a.Node.Attributes.Contains("href")).ToList()
         If links.Count > 0 Then AddText("Links", New Font(Font, FontStyle.Bold), Color.Black)
-        For Each link As PageElement In links
+        For Each link In links
             If Controls.Count >= MaxLinks Then Exit For
-            Dim caption = link.InnerText.Replace(vbLf, " ").Trim()
-            Dim l As New LinkLabel With {.AutoSize = True, .Tag = link, .Text = If(caption = "", link.GetAttribute("href"), caption)}
+            Dim caption = PageDoc.TextOf(link.Node).Replace(vbLf, " ")
+            Dim l As New LinkLabel With {.AutoSize = True, .UseMnemonic = False, .Tag = link, .Text = If(caption = "", link.GetAttribute("href"), caption)}
             AddHandler l.LinkClicked, AddressOf LinkClicked
             AddHandler l.MouseUp, AddressOf LinkMouseUp
             Controls.Add(l)
@@ -49,7 +49,7 @@ Public Class PageView
 
     Private Sub AddText(text As String, font As Font, color As Color)
         If String.IsNullOrEmpty(text) Then Return
-        Dim l As New Label With {.AutoSize = True, .Text = text, .Font = font, .ForeColor = color, .Margin = New Padding(3, 3, 3, 9)}
+        Dim l As New Label With {.AutoSize = True, .UseMnemonic = False, .Text = text, .Font = font, .ForeColor = color, .Margin = New Padding(3, 3, 3, 9)}
         AddHandler l.MouseUp, AddressOf PlainMouseUp
         Controls.Add(l)
     End Sub

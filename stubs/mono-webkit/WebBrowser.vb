@@ -86,7 +86,7 @@ Public Class Engine
 
     Friend Const ErrorTitle As String = "Internet Explorer cannot display the webpage"
 
-    Private host As Control          ' Mono's System.Windows.Forms.WebBrowser that owns this engine
+    Private host As System.Windows.Forms.WebBrowser   ' Mono's control that owns this engine
     Private view As PageView
     Private page As PageDoc
     Private serial As Integer        ' bumped by every navigation and Stop; stale fetches are dropped
@@ -96,13 +96,12 @@ Public Class Engine
 
     ' Mono's WebBrowserBase constructor calls this with its own window handle, then subscribes to the events.
     Public Function Load(handle As IntPtr, width As Integer, height As Integer) As Boolean
-        host = Control.FromHandle(handle)
+        host = TryCast(Control.FromHandle(handle), System.Windows.Forms.WebBrowser)
         If host Is Nothing Then Return False
         view = New PageView(Me) With {.Dock = DockStyle.Fill}
         host.Controls.Add(view)
         ' Runs before any handler the program adds, so DocumentTitle is set when theirs run.
-        Dim wb = TryCast(host, System.Windows.Forms.WebBrowser)
-        If wb IsNot Nothing Then AddHandler wb.DocumentCompleted, Sub(s, e) Touch(wb)
+        AddHandler host.DocumentCompleted, Sub(s, e) Prime(True)
         Return True
     End Function
 
@@ -154,7 +153,6 @@ Public Class Engine
 
     Public Sub [Stop]() Implements INavigation.Stop
         Cancel()
-        If page IsNot Nothing Then page.RaiseLoadStopped()
         KeepPage()
     End Sub
 
@@ -291,7 +289,7 @@ Public Class Engine
         End If
         page = New PageDoc(html, url)
         view.ShowPage(page)
-        Touch(TryCast(host, System.Windows.Forms.WebBrowser), True)
+        Prime(False)
         RaiseEvent LoadCommited(Me, New MWB.LoadCommitedEventArgs(url))
         If mine <> serial Then Return
         RaiseEvent StatusChanged(Me, New MWB.StatusChangedEventArgs("Done", 0))
@@ -307,15 +305,15 @@ Public Class Engine
 
     ''' <summary>
     ''' Mono's WebBrowser makes its HtmlDocument only when Document is read after the load finished, and
-    ''' DocumentTitle stays empty until then. Reading Document here (with its internal documentReady flag
-    ''' briefly set) builds it now, so Navigated and DocumentCompleted handlers see the title.
+    ''' DocumentTitle stays empty until then. Reading Document here, with its internal documentReady flag
+    ''' set for the moment, builds it over the current page, so Navigated and DocumentCompleted handlers
+    ''' see the title; the flag is then left as ready says.
     ''' </summary>
-    Private Shared Sub Touch(wb As System.Windows.Forms.WebBrowser, Optional briefly As Boolean = False)
-        If wb Is Nothing Then Return
+    Private Sub Prime(ready As Boolean)
         Try
-            If briefly AndAlso ReadyField IsNot Nothing Then ReadyField.SetValue(wb, True)
-            Dim unused = wb.Document
-            If briefly AndAlso ReadyField IsNot Nothing Then ReadyField.SetValue(wb, False)
+            If ReadyField IsNot Nothing Then ReadyField.SetValue(host, True)
+            Dim unused = host.Document
+            If ReadyField IsNot Nothing Then ReadyField.SetValue(host, ready)
         Catch
         End Try
     End Sub
@@ -323,17 +321,12 @@ Public Class Engine
     ''' <summary>Mono's WebBrowser forgets its document before every Navigate/GoBack/GoForward; when
     ''' nothing loads (javascript:, no history, Stop) the shown page stays readable.</summary>
     Private Sub KeepPage()
-        If page Is Nothing OrElse ReadyField Is Nothing Then Return
-        Try
-            ReadyField.SetValue(host, True)
-            Touch(TryCast(host, System.Windows.Forms.WebBrowser))
-        Catch
-        End Try
+        If page IsNot Nothing Then Prime(True)
     End Sub
 
     Private Sub Post(work As Action)
         Try
-            If host IsNot Nothing AndAlso Not host.IsDisposed Then host.BeginInvoke(work)
+            If Not host.IsDisposed Then host.BeginInvoke(work)
         Catch
         End Try
     End Sub
@@ -345,7 +338,8 @@ Public Class Engine
     Friend Sub FollowLink(link As PageElement)
         page.ActiveElement = link
         Dim href = link.GetAttribute("href")
-        If link.GetAttribute("target").ToLowerInvariant() = "_blank" AndAlso newWindowHandlers IsNot Nothing Then
+        Dim target = link.GetAttribute("target").ToLowerInvariant()
+        If target <> "" AndAlso target <> "_self" AndAlso target <> "_top" AndAlso target <> "_parent" AndAlso newWindowHandlers IsNot Nothing Then
             Dim cancelled = False
             For Each h As MWB.CreateNewWindowEventHandler In newWindowHandlers.GetInvocationList()
                 cancelled = h(Me, New MWB.CreateNewWindowEventArgs(False)) Or cancelled
@@ -360,9 +354,8 @@ Public Class Engine
     ''' WebBrowser's ContextMenuStrip as the program set it.</summary>
     Friend Sub ShowMenu(link As PageElement)
         If page IsNot Nothing Then page.ActiveElement = link
-        Dim wb = TryCast(host, System.Windows.Forms.WebBrowser)
         Dim pt = host.PointToClient(Control.MousePosition)
-        If wb IsNot Nothing AndAlso wb.IsWebBrowserContextMenuEnabled Then
+        If host.IsWebBrowserContextMenuEnabled Then
             RaiseEvent ContextMenuShown(Me, New MWB.ContextMenuEventArgs(pt.X, pt.Y))
         ElseIf host.ContextMenuStrip IsNot Nothing Then
             host.ContextMenuStrip.Show(host, pt)
