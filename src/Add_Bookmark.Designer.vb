@@ -68,7 +68,6 @@ Partial Class Add_Bookmark
         Me.Button1.Size = New System.Drawing.Size(75, 23)
         Me.Button1.TabIndex = 4
         Me.Button1.Text = "Add"
-        Me.Button1.UseVisualStyleBackColor = True
         '
         'Add_Bookmark
         '

@@ -51,7 +51,6 @@ Partial Class Form15
         Me.Button1.Size = New System.Drawing.Size(75, 23)
         Me.Button1.TabIndex = 2
         Me.Button1.Text = "Get IP"
-        Me.Button1.UseVisualStyleBackColor = True
         '
         'ListBox1
         '

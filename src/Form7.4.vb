@@ -26,8 +26,10 @@ Partial Public Class Form7
         On Error Resume Next
         Dim elmCollection As HtmlElementCollection = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Document.GetElementsByTagName("img")
         Dim Fld As New FolderBrowserDialog
+        Dim current As Integer = 0
         If Fld.ShowDialog = Windows.Forms.DialogResult.OK Then
             For Each elem As HtmlElement In elmCollection
+                current = current + 1
                 Dim strLink As String = elem.GetAttribute("src").ToString
                 Dim reqObj As System.Net.WebRequest
                 Dim respObj As System.Net.HttpWebResponse
@@ -37,7 +39,7 @@ Partial Public Class Form7
                 sChunks = respObj.GetResponseStream
                 Dim rdSocket As IO.BinaryReader
                 Dim fsImage As IO.Stream
-                fsImage = IO.File.Create(Fld.SelectedPath + "/img" + ".jpg")
+                fsImage = IO.File.Create(Fld.SelectedPath + "/img" + current.ToString + ".jpg")
                 Using fsImage
                     CopyImageStream(sChunks, fsImage)
                 End Using

@@ -69,7 +69,6 @@ Partial Class happy
         Me.Button1.Size = New System.Drawing.Size(75, 23)
         Me.Button1.TabIndex = 4
         Me.Button1.Text = "Send"
-        Me.Button1.UseVisualStyleBackColor = True
         '
         'happy
         '

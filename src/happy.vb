@@ -12,9 +12,9 @@ Public Class happy
     ''' My.Settings.SmtpHost and SmtpPort, with the mood in the subject. The sad form sends through
     ''' this too. A failure is shown as a message and returns False, so the form stays open.
     ''' </summary>
-    Friend Shared Function SendFeedback(ByVal mood As String, ByVal from As String, ByVal message As String) As Boolean
+    Friend Shared Function SendFeedback(ByVal mood As String, ByVal fromAddress As String, ByVal message As String) As Boolean
         Try
-            Using mail As New MailMessage(from, My.Settings.FeedbackAddress, "Epsilon Feedback: " & mood, message)
+            Using mail As New MailMessage(fromAddress, My.Settings.FeedbackAddress, "Epsilon Feedback: " & mood, message)
                 Using smtp As New SmtpClient(My.Settings.SmtpHost, My.Settings.SmtpPort)
                     smtp.Send(mail)
                 End Using

@@ -1,7 +1,7 @@
 ' The page engine's stand-in, part 3 of 3: the plain view shown inside the WebBrowser control.
 ' Not a renderer: it lists the page's title, its text and its links, top to bottom. A left click on
 ' a link follows it (target=_blank asks for a new window); a right click makes the link the active
-' element and opens the page menu.
+' element before the page menu opens.
 Imports System.Drawing
 Imports System.Windows.Forms
 
@@ -19,7 +19,6 @@ Public Class PageView
         AutoScroll = True
         BackColor = Color.White
         Padding = New Padding(8)
-        AddHandler MouseUp, AddressOf PlainMouseUp
     End Sub
 
     Friend Sub ShowPage(page As PageDoc)
@@ -40,21 +39,19 @@ Public Class PageView
             Dim caption = PageDoc.TextOf(link.Node).Replace(vbLf, " ")
             Dim l As New LinkLabel With {.AutoSize = True, .UseMnemonic = False, .Tag = link, .Text = If(caption = "", link.GetAttribute("href"), caption)}
             AddHandler l.LinkClicked, AddressOf LinkClicked
-            AddHandler l.MouseUp, AddressOf LinkMouseUp
             Controls.Add(l)
         Next
-        ResumeLayout()
         FitWidth()
+        ResumeLayout()
     End Sub
 
     Private Sub AddText(text As String, font As Font, color As Color)
         If String.IsNullOrEmpty(text) Then Return
         Dim l As New Label With {.AutoSize = True, .UseMnemonic = False, .Text = text, .Font = font, .ForeColor = color, .Margin = New Padding(3, 3, 3, 9)}
-        AddHandler l.MouseUp, AddressOf PlainMouseUp
         Controls.Add(l)
     End Sub
 
-    ' Long lines wrap at the view's width.
+    ' Long lines wrap at the view's width. Callers suspend layout: one layout for all, not one each.
     Private Sub FitWidth()
         For Each c As Control In Controls
             c.MaximumSize = New Size(Math.Max(100, ClientSize.Width - 40), 0)
@@ -62,19 +59,20 @@ Public Class PageView
     End Sub
 
     Protected Overrides Sub OnResize(e As EventArgs)
-        MyBase.OnResize(e)
+        SuspendLayout()
         FitWidth()
+        ResumeLayout()
+        MyBase.OnResize(e)
     End Sub
 
     Private Sub LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
         If e.Button = MouseButtons.Left Then engine.FollowLink(CType(CType(sender, Control).Tag, PageElement))
     End Sub
 
-    Private Sub LinkMouseUp(sender As Object, e As MouseEventArgs)
-        If e.Button = MouseButtons.Right Then engine.ShowMenu(CType(CType(sender, Control).Tag, PageElement))
-    End Sub
-
-    Private Sub PlainMouseUp(sender As Object, e As MouseEventArgs)
-        If e.Button = MouseButtons.Right Then engine.ShowMenu(Nothing)
+    ' Mono passes a right click's WM_CONTEXTMENU from a label up to its parents, with the label's handle
+    ' in WParam; going on up, it reaches the WebBrowser, which opens its ContextMenuStrip.
+    Protected Overrides Sub WndProc(ByRef m As Message)
+        If m.Msg = &H7B AndAlso engine.ContextMenu(TryCast(FromHandle(m.WParam)?.Tag, PageElement)) Then Return
+        MyBase.WndProc(m)
     End Sub
 End Class

@@ -102,6 +102,10 @@ Public Class Engine
         host.Controls.Add(view)
         ' Runs before any handler the program adds, so DocumentTitle is set when theirs run.
         AddHandler host.DocumentCompleted, Sub(s, e) Prime(True)
+        ' Mono runs finalizers at exit, when a call through the proxy fails ("Method has no body"), so a
+        ' WebBrowser never disposed (a closed tab, a hidden window) would end the program with a fatal
+        ' error. Its finalizer frees nothing that the exit does not, so it is switched off.
+        GC.SuppressFinalize(host)
         Return True
     End Function
 
@@ -127,10 +131,6 @@ Public Class Engine
         Open(url, -1)
     End Sub
 
-    Public Sub Go(url As String, flags As LoadFlags) Implements INavigation.Go
-        Open(url, -1)
-    End Sub
-
     Public Function Back() As Boolean Implements INavigation.Back
         If Not CanGoBack Then KeepPage() : Return False
         Open(history(position - 1), position - 1)
@@ -143,12 +143,9 @@ Public Class Engine
         Return True
     End Function
 
-    Public Sub Reload() Implements INavigation.Reload
-        If position >= 0 Then Open(history(position), position)
-    End Sub
-
+    ' WebBrowser.Refresh comes here.
     Public Sub Reload(opt As MWB.ReloadOption) Implements INavigation.Reload
-        Reload()
+        If position >= 0 Then Open(history(position), position)
     End Sub
 
     Public Sub [Stop]() Implements INavigation.Stop
@@ -177,15 +174,12 @@ Public Class Engine
         End Get
     End Property
 
-    Public ReadOnly Property HistoryCount As Integer Implements INavigation.HistoryCount
-        Get
-            Return history.Count
-        End Get
-    End Property
-
+    Public Sub Reload() Implements INavigation.Reload : End Sub
+    Public Sub Go(url As String, flags As LoadFlags) Implements INavigation.Go : End Sub
     Public Sub Go(index As Integer) Implements INavigation.Go : End Sub
     Public Sub Go(index As Integer, relative As Boolean) Implements INavigation.Go : End Sub
     Public Sub Home() Implements INavigation.Home : End Sub
+    Public ReadOnly Property HistoryCount As Integer Implements INavigation.HistoryCount
 
     ''' <summary>
     ''' The address as the engine loads it: Nothing for javascript: (no script engine), about:blank for
@@ -216,6 +210,9 @@ Public Class Engine
     Private Sub Started(mine As Integer, url As String)
         If mine <> serial Then Return
         RaiseEvent LoadStarted(Me, New MWB.LoadStartedEventArgs(url, ""))
+        ' The shown page stays readable until the new one comes in (Mono refreshes the browsers when a
+        ' modal window opens, and a handler that showed one reads the page after it).
+        KeepPage()
         RaiseEvent StatusChanged(Me, New MWB.StatusChangedEventArgs("Waiting for " & url & "...", 0))
         RaiseEvent ProgressChanged(Me, New MWB.ProgressChangedEventArgs(10, 100))
     End Sub
@@ -302,16 +299,19 @@ Public Class Engine
 
     Private Shared ReadOnly ReadyField As FieldInfo =
         GetType(WebBrowserBase).GetField("documentReady", BindingFlags.Instance Or BindingFlags.NonPublic)
+    Private Shared ReadOnly DocumentField As FieldInfo =
+        GetType(System.Windows.Forms.WebBrowser).GetField("document", BindingFlags.Instance Or BindingFlags.NonPublic)
 
     ''' <summary>
     ''' Mono's WebBrowser makes its HtmlDocument only when Document is read after the load finished, and
     ''' DocumentTitle stays empty until then. Reading Document here, with its internal documentReady flag
-    ''' set for the moment, builds it over the current page, so Navigated and DocumentCompleted handlers
+    ''' set for the moment and the one it made for an earlier page dropped, builds it over the current page, so Navigated and DocumentCompleted handlers
     ''' see the title; the flag is then left as ready says.
     ''' </summary>
     Private Sub Prime(ready As Boolean)
         Try
             If ReadyField IsNot Nothing Then ReadyField.SetValue(host, True)
+            If DocumentField IsNot Nothing Then DocumentField.SetValue(host, Nothing)
             Dim unused = host.Document
             If ReadyField IsNot Nothing Then ReadyField.SetValue(host, ready)
         Catch
@@ -349,18 +349,16 @@ Public Class Engine
         Go(href)
     End Sub
 
-    ''' <summary>A right click: the link (or Nothing for the body) becomes the active element, then the menu
-    ''' opens: Mono's own menu through ContextMenuShown when IsWebBrowserContextMenuEnabled, else the
-    ''' WebBrowser's ContextMenuStrip as the program set it.</summary>
-    Friend Sub ShowMenu(link As PageElement)
+    ''' <summary>A right click: the link (or Nothing for the body) becomes the active element. With
+    ''' IsWebBrowserContextMenuEnabled, Mono's own page menu opens through ContextMenuShown and True says
+    ''' the click is taken; otherwise the WebBrowser opens its ContextMenuStrip as the program set it.</summary>
+    Friend Function ContextMenu(link As PageElement) As Boolean
         If page IsNot Nothing Then page.ActiveElement = link
+        If Not host.IsWebBrowserContextMenuEnabled Then Return False
         Dim pt = host.PointToClient(Control.MousePosition)
-        If host.IsWebBrowserContextMenuEnabled Then
-            RaiseEvent ContextMenuShown(Me, New MWB.ContextMenuEventArgs(pt.X, pt.Y))
-        ElseIf host.ContextMenuStrip IsNot Nothing Then
-            host.ContextMenuStrip.Show(host, pt)
-        End If
-    End Sub
+        RaiseEvent ContextMenuShown(Me, New MWB.ContextMenuEventArgs(pt.X, pt.Y))
+        Return True
+    End Function
 
     ' ---- events Mono's WebBrowser subscribes to ----
 

@@ -1,0 +1,162 @@
+Imports System.Reflection
+Imports Epsilon
+
+''' <summary>The browsing jobs through Form7's own handlers, with pages from a PageServer.</summary>
+Public Class BrowsingTests
+
+    Private Shared Sub Enter(ByVal f As Form7, ByVal address As String, Optional ByVal keys As Keys = Keys.Enter)
+        f.ToolStripTextBox1.Text = address
+        GetType(ToolStripControlHost).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.ToolStripTextBox1, {New KeyEventArgs(keys)})
+    End Sub
+
+    Private Shared Sub WaitForTab(ByVal f As Form7, ByVal text As String)
+        UI.WaitFor(Function() f.TabControl1.SelectedTab.Text = text)
+    End Sub
+
+    ''' <summary>Runs body on the default Form7 (the one the other windows read) with its home page loaded.</summary>
+    Private Shared Sub WithBrowser(ByVal body As Action(Of Form7, PageServer))
+        Using server As New PageServer
+            UI.Run(Sub()
+                       Dim f As Form7 = StartAndTabsTests.StartMainForm()
+                       Try
+                           WaitForTab(f, "www.google.com/")
+                           body(f, server)
+                       Finally
+                           f.Dispose()
+                       End Try
+                   End Sub)
+        End Using
+    End Sub
+
+    ''' <summary>The dialog that a CommonDialog shows, answered with OK after setting it up.</summary>
+    Private Shared Sub AnswerCommonDialog(ByVal setUp As Action(Of Object))
+        UI.OnModal(Sub(form)
+                       setUp(form.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form))
+                       form.DialogResult = DialogResult.OK
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StartLoadsHomePageAndErrorPageIsRenamed()
+        WithBrowser(Sub(f, server)
+                        Assert.Equal("www.google.com/", f.Text)
+                        Assert.Equal("http://www.google.com/", f.ToolStripTextBox1.Text)
+                        Assert.Equal("Done", f.ToolStripStatusLabel1.Text)
+                        Enter(f, "http://site.example/missing")
+                        WaitForTab(f, "Epsilon cannot display the webpage")
+                        Assert.Equal("Epsilon cannot display the webpage", f.Text)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AddressBarGoBackForwardAndRefresh()
+        WithBrowser(Sub(f, server)
+                        Enter(f, "http://site.example/one")
+                        WaitForTab(f, "site.example/one")
+                        f.ToolStripTextBox1.Text = "site.example/two"
+                        f.ToolStripButton8.PerformClick()
+                        WaitForTab(f, "site.example/two")
+                        Enter(f, "http://site", Keys.Enter Or Keys.Control)
+                        WaitForTab(f, "site.com/")
+                        Assert.True(f.ToolStripButton1.Enabled)
+                        f.ToolStripButton1.PerformClick()
+                        WaitForTab(f, "site.example/two")
+                        Assert.True(f.ToolStripButton2.Enabled)
+                        f.ForwardToolStripMenuItem.PerformClick()
+                        WaitForTab(f, "site.com/")
+                        Dim before As Integer = server.Requests.Where(Function(r) r = "site.com/").Count()
+                        f.ToolStripButton4.PerformClick()
+                        UI.WaitFor(Function() server.Requests.Where(Function(r) r = "site.com/").Count() > before)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub VisitIsRecordedAndBookmarked()
+        WithBrowser(Sub(f, server)
+                        Dim settings = Global.Epsilon.My.MySettings.Default
+                        Enter(f, "http://site.example/visit")
+                        WaitForTab(f, "site.example/visit")
+                        Assert.Contains("site.example/visit  | http://site.example/visit", settings.Hi.Cast(Of String))
+                        UI.OnModal(Sub(box) box.Close())
+                        f.BookmarkThisPageToolStripMenuItem.PerformClick()
+                        settings.Reload()
+                        Assert.Contains("site.example/visit  | http://site.example/visit", settings.Bookmarks.Cast(Of String))
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SearchItemsSearchForTheQuery()
+        WithBrowser(Sub(f, server)
+                        f.ToolStripTextBox2.Text = "cats"
+                        f.GoogleToolStripMenuItem.PerformClick()
+                        WaitForTab(f, "www.google.com/search?q=cats")
+                        f.YahooToolStripMenuItem.PerformClick()
+                        WaitForTab(f, "www.search.yahoo.com/search?p=cats")
+                        f.BingToolStripMenuItem.PerformClick()
+                        WaitForTab(f, "www.bing.com/search?q=cats")
+                        f.WikipediaToolStripMenuItem.PerformClick()
+                        WaitForTab(f, "www.en.wikipedia.org/wiki/Special:Search?search=cats")
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SourceLinksAndLinksInNewTabs()
+        WithBrowser(Sub(f, server)
+                        Dim windows = Global.Epsilon.My.MyProject.Forms
+                        Enter(f, "http://site.example/page")
+                        WaitForTab(f, "site.example/page")
+                        f.ViewPageSourceToolStripMenuItem1.PerformClick()
+                        Assert.Contains("<title>site.example/page</title>", windows.Form14.RichTextBoxEx1.Text)
+                        Assert.Equal("  Source Of site.example/page", windows.Form14.Text)
+                        windows.Form14.Dispose()
+                        f.GetAllLinksToolStripMenuItem.PerformClick()
+                        Assert.Equal({"http://site.example/next", "http://site.example/popup"}, windows.Form1.ListBox1.Items.Cast(Of String))
+                        windows.Form1.Dispose()
+
+                        ' A link that asks for a new window opens in a new tab.
+                        Dim popup As LinkLabel = FindLink(UI.Page(f.TabControl1), "popup")
+                        GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(popup, {New LinkLabelLinkClickedEventArgs(popup.Links(0), MouseButtons.Left)})
+                        Assert.Equal(2, f.TabControl1.Tabs.Count)
+                        WaitForTab(f, "site.example/popup")
+
+                        ' Switching back shows the first tab's title and address; its link opens in another tab.
+                        f.TabControl1.SelectedTab = f.TabControl1.Tabs(0)
+                        Assert.Equal("http://site.example/page", f.ToolStripTextBox1.Text)
+                        Assert.Equal("site.example/page | Epsilon", f.Text)
+                        f.AsToolStripMenuItem.PerformClick()
+                        Assert.Equal(3, f.TabControl1.Tabs.Count)
+                        WaitForTab(f, "site.example/popup")
+                    End Sub)
+    End Sub
+
+    Private Shared Function FindLink(ByVal parent As Control, ByVal text As String) As LinkLabel
+        For Each c As Control In parent.Controls
+            If TypeOf c Is LinkLabel AndAlso c.Text = text Then Return c
+            Dim inner As LinkLabel = FindLink(c, text)
+            If inner IsNot Nothing Then Return inner
+        Next
+        Return Nothing
+    End Function
+
+    <Fact>
+    Public Sub SaveImagesAndOpenFile()
+        WithBrowser(Sub(f, server)
+                        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "epsilon-images-" & Guid.NewGuid().ToString("N"))
+                        IO.Directory.CreateDirectory(folder)
+                        Enter(f, "http://site.example/pictures/")
+                        WaitForTab(f, "site.example/pictures/")
+                        AnswerCommonDialog(Sub(dialog) CType(dialog, FolderBrowserDialog).SelectedPath = folder)
+                        f.SaveImagesToolStripMenuItem.PerformClick()
+                        Assert.Equal({"img1.jpg", "img2.jpg"}, IO.Directory.GetFiles(folder).Select(Function(p) IO.Path.GetFileName(p)).OrderBy(Function(n) n))
+                        Assert.Contains("site.example/pictures/two.png", server.Requests)
+
+                        Dim file As String = IO.Path.Combine(folder, "local.html")
+                        IO.File.WriteAllText(file, "<html><head><title>Local file</title></head><body>here</body></html>")
+                        AnswerCommonDialog(Sub(dialog) CType(dialog, OpenFileDialog).FileName = file)
+                        f.OpenFileToolStripMenuItem.PerformClick()
+                        WaitForTab(f, "Local file")
+                        IO.Directory.Delete(folder, True)
+                    End Sub)
+    End Sub
+
+End Class
