@@ -1,40 +1,9 @@
-Imports System.Net
 Imports System.Reflection
-Imports System.Threading
 Imports Epsilon
 Imports Epsilon.My
 
 ''' <summary>Form4, the proxy window, opened as the program opens it: Form7's Tools > Proxy.</summary>
 Public Class Form4Tests
-
-    ''' <summary>Serves "Page A" at /a and "Page B" at /b on 127.0.0.1; anything else is 404.</summary>
-    Private Shared Function Serve(ByRef root As String) As HttpListener
-        Dim free As New Sockets.TcpListener(IPAddress.Loopback, 0)
-        free.Start()
-        root = "http://127.0.0.1:" & CType(free.LocalEndpoint, IPEndPoint).Port & "/"
-        free.Stop()
-        Dim server As New HttpListener
-        server.Prefixes.Add(root)
-        server.Start()
-        Dim t As New Thread(Sub() Answer(server))
-        t.IsBackground = True
-        t.Start()
-        Return server
-    End Function
-
-    Private Shared Sub Answer(ByVal server As HttpListener)
-        Try
-            Do
-                Dim c As HttpListenerContext = server.GetContext()
-                Dim name As String = c.Request.Url.AbsolutePath.Trim("/"c)
-                If name <> "a" AndAlso name <> "b" Then c.Response.StatusCode = 404
-                Dim body As Byte() = Text.Encoding.UTF8.GetBytes("<html><head><title>Page " & name.ToUpper() & "</title></head><body><a href=""/b"">B</a></body></html>")
-                c.Response.OutputStream.Write(body, 0, body.Length)
-                c.Response.Close()
-            Loop
-        Catch
-        End Try
-    End Sub
 
     ''' <summary>Tools > Proxy on main, answering Form5 with host and port.</summary>
     Private Shared Function OpenForm4(ByVal main As Form7) As Form4
@@ -63,8 +32,8 @@ Public Class Form4Tests
         Dim settings = MySettings.Default
         Dim history As String() = settings.Hi.Cast(Of String).ToArray()
         Dim marks As String() = settings.Bookmarks.Cast(Of String).ToArray()
-        Dim root As String = Nothing
-        Using server As HttpListener = Serve(root)
+        Dim root As String = "http://site.example/"
+        Using server As New PageServer
             UI.Run(Sub()
                        Dim main As New Form7
                        main.Show()
@@ -94,18 +63,18 @@ Public Class Form4Tests
         WithForm4(
             Sub(f4, root)
                 Dim settings = MySettings.Default
-                Go(f4, root & "a", "Page A")
-                Go(f4, root & "b", "Page B")
-                Assert.Contains("Page A  | " & root & "a", settings.Hi.Cast(Of String))
-                Assert.Contains("Page B  | " & root & "b", settings.Hi.Cast(Of String))
+                Go(f4, root & "a", "site.example/a")
+                Go(f4, root & "b", "site.example/b")
+                Assert.Contains("site.example/a  | " & root & "a", settings.Hi.Cast(Of String))
+                Assert.Contains("site.example/b  | " & root & "b", settings.Hi.Cast(Of String))
                 Assert.True(f4.ToolStripButton1.Enabled)
 
                 ' Back and Forward from the tab strip's menu.
                 f4.BackToolStripMenuItem.PerformClick()
-                Go(f4, root & "a", "Page A", False)
+                Go(f4, root & "a", "site.example/a", False)
                 Assert.True(f4.ToolStripButton2.Enabled)
                 f4.ForwardToolStripMenuItem1.PerformClick()
-                Go(f4, root & "b", "Page B", False)
+                Go(f4, root & "b", "site.example/b", False)
 
                 ' Bookmarks > Bookmark This Page, which says so in a message box.
                 Dim told As Boolean = False
@@ -115,14 +84,14 @@ Public Class Form4Tests
                            End Sub)
                 f4.BookmarkThisPageToolStripMenuItem.PerformClick()
                 Assert.True(told)
-                Assert.Contains("Page B  | " & root & "b", settings.Bookmarks.Cast(Of String))
+                Assert.Contains("site.example/b  | " & root & "b", settings.Bookmarks.Cast(Of String))
 
                 ' View > View Page Source shows Form16 with the page's source.
                 f4.ViewPageSourceToolStripMenuItem1.PerformClick()
                 Using source As Form16 = MyProject.Forms.Form16
                     Assert.True(source.Visible)
-                    Assert.Equal("  Source Of Page B", source.Text)
-                    Assert.Contains("<title>Page B</title>", source.RichTextBoxEx1.Text)
+                    Assert.Equal("  Source Of site.example/b", source.Text)
+                    Assert.Contains("<title>site.example/b</title>", source.RichTextBoxEx1.Text)
                 End Using
 
                 ' View > Toolbars > Status Bar hides and shows the status bar.
@@ -138,7 +107,7 @@ Public Class Form4Tests
     Public Sub NewAndClosedTabsAndProxyDialog()
         WithForm4(
             Sub(f4, root)
-                Go(f4, root & "a", "Page A")
+                Go(f4, root & "a", "site.example/a")
                 Dim first As WebBrowser = UI.Page(f4.TabControl1)
 
                 ' File > New Tab and the tab strip's New Tab; brws follows the selected tab.
