@@ -4,17 +4,17 @@ Imports Epsilon
 ''' <summary>The browsing jobs through Form7's own handlers, with pages from a PageServer.</summary>
 Public Class BrowsingTests
 
-    Private Shared Sub Enter(ByVal f As Form7, ByVal address As String, Optional ByVal keys As Keys = Keys.Enter)
+    Friend Shared Sub Enter(ByVal f As Form7, ByVal address As String, Optional ByVal keys As Keys = Keys.Enter)
         f.ToolStripTextBox1.Text = address
         GetType(ToolStripControlHost).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.ToolStripTextBox1, {New KeyEventArgs(keys)})
     End Sub
 
-    Private Shared Sub WaitForTab(ByVal f As Form7, ByVal text As String)
+    Friend Shared Sub WaitForTab(ByVal f As Form7, ByVal text As String)
         UI.WaitFor(Function() f.TabControl1.SelectedTab.Text = text)
     End Sub
 
     ''' <summary>Runs body on the default Form7 (the one the other windows read) with its home page loaded.</summary>
-    Private Shared Sub WithBrowser(ByVal body As Action(Of Form7, PageServer))
+    Friend Shared Sub WithBrowser(ByVal body As Action(Of Form7, PageServer))
         Using server As New PageServer
             UI.Run(Sub()
                        Dim f As Form7 = StartAndTabsTests.StartMainForm()
@@ -28,11 +28,19 @@ Public Class BrowsingTests
         End Using
     End Sub
 
-    ''' <summary>The dialog that a CommonDialog shows, answered with OK after setting it up.</summary>
-    Private Shared Sub AnswerCommonDialog(ByVal setUp As Action(Of Object))
+    ''' <summary>Answers the next folder dialog with folder.</summary>
+    Friend Shared Sub AnswerFolderDialog(ByVal folder As String)
         UI.OnModal(Sub(form)
-                       setUp(form.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form))
+                       CType(form.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form), FolderBrowserDialog).SelectedPath = folder
                        form.DialogResult = DialogResult.OK
+                   End Sub)
+    End Sub
+
+    ''' <summary>Answers the next file dialog as a user would: the path as its file name, then Save or Open.</summary>
+    Friend Shared Sub AnswerFileDialog(ByVal path As String)
+        UI.OnModal(Sub(form)
+                       form.Controls.OfType(Of ComboBox).Single(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+                       form.Controls.OfType(Of Button).Single(Function(c) c.Text = "Save" OrElse c.Text = "Open").PerformClick()
                    End Sub)
     End Sub
 
@@ -145,14 +153,14 @@ Public Class BrowsingTests
                         IO.Directory.CreateDirectory(folder)
                         Enter(f, "http://site.example/pictures/")
                         WaitForTab(f, "site.example/pictures/")
-                        AnswerCommonDialog(Sub(dialog) CType(dialog, FolderBrowserDialog).SelectedPath = folder)
+                        AnswerFolderDialog(folder)
                         f.SaveImagesToolStripMenuItem.PerformClick()
                         Assert.Equal({"img1.jpg", "img2.jpg"}, IO.Directory.GetFiles(folder).Select(Function(p) IO.Path.GetFileName(p)).OrderBy(Function(n) n))
                         Assert.Contains("site.example/pictures/two.png", server.Requests)
 
                         Dim file As String = IO.Path.Combine(folder, "local.html")
                         IO.File.WriteAllText(file, "<html><head><title>Local file</title></head><body>here</body></html>")
-                        AnswerCommonDialog(Sub(dialog) CType(dialog, OpenFileDialog).FileName = file)
+                        AnswerFileDialog(file)
                         f.OpenFileToolStripMenuItem.PerformClick()
                         WaitForTab(f, "Local file")
                         IO.Directory.Delete(folder, True)

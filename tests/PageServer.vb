@@ -39,7 +39,7 @@ Friend Class PageServer
                 Else
                     If url.AbsolutePath = "/missing" OrElse url.AbsolutePath = "/favicon.ico" Then c.Response.StatusCode = 404
                     body = Text.Encoding.UTF8.GetBytes("<html><head><title>" & url.Host & url.PathAndQuery & "</title></head><body>" &
-                        "<a href=""/next"">next</a> <a href=""/popup"" target=""_blank"">popup</a> <img src=""/one.png""><img src=""two.png""></body></html>")
+                        "<a href=""/next"">next</a> <a href=""/popup"" target=""_blank"">popup</a> <img src=""/one.png""><img src=""two.png""> Proxies: 127.0.0.2:8080, 127.0.0.3:3128</body></html>")
                 End If
                 c.Response.OutputStream.Write(body, 0, body.Length)
                 c.Response.Close()
