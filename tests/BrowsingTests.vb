@@ -157,6 +157,11 @@ Public Class BrowsingTests
                         f.SaveImagesToolStripMenuItem.PerformClick()
                         Assert.Equal({"img1.jpg", "img2.jpg"}, IO.Directory.GetFiles(folder).Select(Function(p) IO.Path.GetFileName(p)).OrderBy(Function(n) n))
                         Assert.Contains("site.example/pictures/two.png", server.Requests)
+                        ' The page menu's "Save all images from this webpage" numbers them the same way.
+                        Dim second As String = IO.Directory.CreateDirectory(IO.Path.Combine(folder, "all")).FullName
+                        AnswerFolderDialog(second)
+                        f.SaveImageAsToolStripMenuItem.PerformClick()
+                        Assert.Equal({"img1.jpg", "img2.jpg"}, IO.Directory.GetFiles(second).Select(Function(p) IO.Path.GetFileName(p)).OrderBy(Function(n) n))
 
                         Dim file As String = IO.Path.Combine(folder, "local.html")
                         IO.File.WriteAllText(file, "<html><head><title>Local file</title></head><body>here</body></html>")
