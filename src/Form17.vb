@@ -10,6 +10,7 @@ Public Class Form17
         Dim myResponse As HttpWebResponse = myRequest.GetResponse
         Dim myStreamReader As New StreamReader(myResponse.GetResponseStream())
         Dim fullPageSource As String = myStreamReader.ReadToEnd()
+        myResponse.Close()
         Dim myRegex As New Regex("[0-9]{1,3}\.[0-9]{1,3}\.[0-9]{1,3}\.[0-9]{1,3}:[0-9]{1,4}")
         Dim myMatchCollection As MatchCollection = myRegex.Matches(fullPageSource)
         For Each myMatch As Match In myMatchCollection

@@ -45,6 +45,7 @@ Partial Public Class Form4
         ElseIf ToolStripStatusLabel1.Text = ("Done") Then
             Dim FavResp As System.Net.WebResponse = System.Net.WebRequest.Create("http://" & page.Url.Host & "/favicon.ico").GetResponse()
             TabControl1.SelectedTab.Image = Image.FromStream(FavResp.GetResponseStream)
+            FavResp.Close()
         Else
             TabControl1.SelectedTab.Icon = Me.Icon
         End If

@@ -268,6 +268,7 @@ Partial Public Class Form4
         ToolStripTextBox1.Text = TextBox1.Text
         Dim FavResp As System.Net.WebResponse = System.Net.WebRequest.Create("http://" & New Uri(ToolStripTextBox1.Text).Host & "/favicon.ico").GetResponse()
         ToolStripButton9.Image = Image.FromStream(FavResp.GetResponseStream)
+        FavResp.Close()
     End Sub
 
 
@@ -564,6 +565,7 @@ Partial Public Class Form4
                 Using fsImage As IO.Stream = IO.File.Create(Fld.SelectedPath + "/img" + current.ToString + ".jpg")
                     Form7.CopyImageStream(sChunks, fsImage)
                 End Using
+                sChunks.Close()
                 current = current + 1
             Next
         End If

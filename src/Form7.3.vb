@@ -180,6 +180,7 @@ Partial Public Class Form7
                 ' A response that is not an image throws here. The error is skipped, so the tab
                 ' keeps its previous icon.
                 Dim bmpWebsiteIcon As Image = Image.FromStream(stream)
+                FavResp.Close()
                 ToolStripButton11.Image = bmpWebsiteIcon
                 TabControl1.SelectedTab.Image = ToolStripButton11.Image
             Else
@@ -325,6 +326,7 @@ Partial Public Class Form7
         Dim FavResp As HttpWebResponse = FavReq.GetResponse()
         Dim stream As System.IO.Stream = FavResp.GetResponseStream
         Dim bmpWebsiteIcon As Image = Image.FromStream(stream)
+        FavResp.Close()
         ' Only the toolbar button gets this icon; the tab's own image is set in Done.
         ToolStripButton11.Image = bmpWebsiteIcon
     End Sub

@@ -43,6 +43,7 @@ Partial Public Class Form7
                 Using fsImage
                     CopyImageStream(sChunks, fsImage)
                 End Using
+                respObj.Close()
             Next
         End If
 
@@ -111,6 +112,7 @@ Partial Public Class Form7
                 Using fsImage
                     CopyImageStream(sChunks, fsImage)
                 End Using
+                respObj.Close()
                 current = current + 1
             Next
         End If

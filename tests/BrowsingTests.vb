@@ -44,6 +44,14 @@ Public Class BrowsingTests
                    End Sub)
     End Sub
 
+    ''' <summary>The folder holds img1.jpg ... img3.jpg (the test page's three images), each whole.</summary>
+    Friend Shared Sub AssertSavedImages(ByVal folder As String)
+        Assert.Equal({"img1.jpg", "img2.jpg", "img3.jpg"}, IO.Directory.GetFiles(folder).Select(Function(p) IO.Path.GetFileName(p)).OrderBy(Function(n) n))
+        For Each file As String In IO.Directory.GetFiles(folder)
+            Assert.Equal(PageServer.Png, IO.File.ReadAllBytes(file))
+        Next
+    End Sub
+
     <Fact>
     Public Sub StartLoadsHomePageAndErrorPageIsRenamed()
         WithBrowser(Sub(f, server)
@@ -89,6 +97,30 @@ Public Class BrowsingTests
                         f.BookmarkThisPageToolStripMenuItem.PerformClick()
                         settings.Reload()
                         Assert.Contains("site.example/visit  | http://site.example/visit", settings.Bookmarks.Cast(Of String))
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PagesAndTabsOfOneSiteLoadInARowWithTheirFavicon()
+        WithBrowser(Sub(f, server)
+                        For Each page As String In {"one", "two", "three"}
+                            Enter(f, "http://site.example/" & page)
+                            WaitForTab(f, "site.example/" & page)
+                            Assert.Equal("http://site.example/" & page, f.ToolStripTextBox1.Text)
+                        Next
+                        Assert.Equal(New Drawing.Size(2, 2), f.TabControl1.SelectedTab.Image.Size)
+                        Assert.Equal(New Drawing.Size(2, 2), f.ToolStripButton11.Image.Size)
+
+                        ' Each switch between two tabs of the site reads its favicon again, without a wait.
+                        f.ToolStripButton5.PerformClick()
+                        Enter(f, "http://site.example/four")
+                        WaitForTab(f, "site.example/four")
+                        Dim watch As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
+                        For Each index As Integer In {0, 1, 0, 1}
+                            f.TabControl1.SelectedTab = f.TabControl1.Tabs(index)
+                            Assert.Equal("http://site.example/" & If(index = 0, "three", "four"), f.ToolStripTextBox1.Text)
+                        Next
+                        Assert.InRange(watch.Elapsed.TotalSeconds, 0, 20)
                     End Sub)
     End Sub
 
@@ -155,13 +187,13 @@ Public Class BrowsingTests
                         WaitForTab(f, "site.example/pictures/")
                         AnswerFolderDialog(folder)
                         f.SaveImagesToolStripMenuItem.PerformClick()
-                        Assert.Equal({"img1.jpg", "img2.jpg"}, IO.Directory.GetFiles(folder).Select(Function(p) IO.Path.GetFileName(p)).OrderBy(Function(n) n))
+                        AssertSavedImages(folder)
                         Assert.Contains("site.example/pictures/two.png", server.Requests)
                         ' The page menu's "Save all images from this webpage" numbers them the same way.
                         Dim second As String = IO.Directory.CreateDirectory(IO.Path.Combine(folder, "all")).FullName
                         AnswerFolderDialog(second)
                         f.SaveImageAsToolStripMenuItem.PerformClick()
-                        Assert.Equal({"img1.jpg", "img2.jpg"}, IO.Directory.GetFiles(second).Select(Function(p) IO.Path.GetFileName(p)).OrderBy(Function(n) n))
+                        AssertSavedImages(second)
 
                         Dim file As String = IO.Path.Combine(folder, "local.html")
                         IO.File.WriteAllText(file, "<html><head><title>Local file</title></head><body>here</body></html>")

@@ -86,6 +86,13 @@ Public Class Form4Tests
                 Assert.True(told)
                 Assert.Contains("site.example/b  | " & root & "b", settings.Bookmarks.Cast(Of String))
 
+                ' File > Save Images saves each of the page's images.
+                Dim folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "epsilon-f4-" & Guid.NewGuid().ToString("N"))).FullName
+                BrowsingTests.AnswerFolderDialog(folder)
+                f4.SaveImagesToolStripMenuItem.PerformClick()
+                BrowsingTests.AssertSavedImages(folder)
+                IO.Directory.Delete(folder, True)
+
                 ' View > View Page Source shows Form16 with the page's source.
                 f4.ViewPageSourceToolStripMenuItem1.PerformClick()
                 Using source As Form16 = MyProject.Forms.Form16

@@ -32,6 +32,11 @@ Public Class MenuTests
     <Fact>
     Public Sub ProxyGrabberListsAndSavesProxies()
         BrowsingTests.WithBrowser(Sub(f, server)
+                                      ' Opened and closed twice before: each time reads the page anew.
+                                      For i As Integer = 1 To 2
+                                          f.ProxyGrabberToolStripMenuItem.PerformClick()
+                                          Global.Epsilon.My.MyProject.Forms.Form17.Dispose()
+                                      Next
                                       f.ProxyGrabberToolStripMenuItem.PerformClick()
                                       Dim grabber As Form17 = Global.Epsilon.My.MyProject.Forms.Form17
                                       Try

@@ -4,6 +4,7 @@ Imports System.Threading
 ''' <summary>
 ''' Serves the tests' pages on this machine and, as the proxy of every web request, stands in for
 ''' the hosts that the program names. A page's title is its host and path; /missing is a 404.
+''' Every .png and /favicon.ico is the same small PNG. Like most web servers, it sends each length.
 ''' </summary>
 Friend Class PageServer
     Implements IDisposable
@@ -11,6 +12,14 @@ Friend Class PageServer
     Private ReadOnly Listener As New HttpListener
     Private ReadOnly OldProxy As IWebProxy = WebRequest.DefaultWebProxy
     Public ReadOnly Requests As New Concurrent.ConcurrentQueue(Of String)
+    Public Shared ReadOnly Png As Byte() = MakePng()
+
+    Private Shared Function MakePng() As Byte()
+        Using image As New Drawing.Bitmap(2, 2), stream As New IO.MemoryStream
+            image.Save(stream, Drawing.Imaging.ImageFormat.Png)
+            Return stream.ToArray()
+        End Using
+    End Function
 
     Public Sub New()
         Dim free As New Sockets.TcpListener(IPAddress.Loopback, 0)
@@ -31,16 +40,14 @@ Friend Class PageServer
                 Dim url As Uri = c.Request.Url
                 Requests.Enqueue(url.Host & url.PathAndQuery)
                 Dim body As Byte()
-                If url.AbsolutePath.EndsWith(".png") Then
-                    Using image As New Drawing.Bitmap(2, 2), png As New IO.MemoryStream
-                        image.Save(png, Drawing.Imaging.ImageFormat.Png)
-                        body = png.ToArray()
-                    End Using
+                If url.AbsolutePath.EndsWith(".png") OrElse url.AbsolutePath = "/favicon.ico" Then
+                    body = Png
                 Else
-                    If url.AbsolutePath = "/missing" OrElse url.AbsolutePath = "/favicon.ico" Then c.Response.StatusCode = 404
+                    If url.AbsolutePath = "/missing" Then c.Response.StatusCode = 404
                     body = Text.Encoding.UTF8.GetBytes("<html><head><title>" & url.Host & url.PathAndQuery & "</title></head><body>" &
-                        "<a href=""/next"">next</a> <a href=""/popup"" target=""_blank"">popup</a> <img src=""/one.png""><img src=""two.png""> Proxies: 127.0.0.2:8080, 127.0.0.3:3128</body></html>")
+                        "<a href=""/next"">next</a> <a href=""/popup"" target=""_blank"">popup</a> <img src=""/one.png""><img src=""two.png""><img src=""three.png""> Proxies: 127.0.0.2:8080, 127.0.0.3:3128</body></html>")
                 End If
+                c.Response.ContentLength64 = body.Length
                 c.Response.OutputStream.Write(body, 0, body.Length)
                 c.Response.Close()
             Loop
