@@ -90,13 +90,25 @@ Public Class BrowsingTests
     Public Sub VisitIsRecordedAndBookmarked()
         WithBrowser(Sub(f, server)
                         Dim settings = Global.Epsilon.My.MySettings.Default
-                        Enter(f, "http://site.example/visit")
-                        WaitForTab(f, "site.example/visit")
-                        Assert.Contains("site.example/visit  | http://site.example/visit", settings.Hi.Cast(Of String))
-                        UI.OnModal(Sub(box) box.Close())
+                        Dim entry As String = "site.example/slow  | http://site.example/slow"
+                        Dim visits As Func(Of Integer) = Function() settings.Hi.Cast(Of String).Count(Function(h) h.EndsWith("| http://site.example/slow"))
+                        Dim before As Integer = visits()
+                        Dim marked As Integer = settings.Bookmarks.Cast(Of String).Count(Function(b) b = entry)
+                        Enter(f, "http://site.example/slow")
+                        WaitForTab(f, "site.example/slow")
+                        Assert.Contains(entry, settings.Hi.Cast(Of String))
+                        Dim icons As Integer = server.Requests.Where(Function(r) r = "site.example/favicon.ico").Count()
+                        ' The message box's OK button is clicked. Mono refreshes the pages as the box opens and
+                        ' closes: the page is fetched again, but that is no new visit.
+                        UI.OnModal(Sub(box) UI.Click(box.Controls.OfType(Of Button).Single()))
                         f.BookmarkThisPageToolStripMenuItem.PerformClick()
                         settings.Reload()
-                        Assert.Contains("site.example/visit  | http://site.example/visit", settings.Bookmarks.Cast(Of String))
+                        Assert.Equal(marked + 1, settings.Bookmarks.Cast(Of String).Count(Function(b) b = entry))
+                        UI.WaitFor(Function() server.Requests.Where(Function(r) r = "site.example/slow").Count() > 1)
+                        Dim settled As Date = Date.Now.AddSeconds(1)
+                        UI.WaitFor(Function() Date.Now > settled)
+                        Assert.Equal(before + 1, visits())
+                        Assert.Equal(icons, server.Requests.Where(Function(r) r = "site.example/favicon.ico").Count())
                     End Sub)
     End Sub
 

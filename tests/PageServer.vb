@@ -4,7 +4,8 @@ Imports System.Threading
 ''' <summary>
 ''' Serves the tests' pages on this machine and, as the proxy of every web request, stands in for
 ''' the hosts that the program names. A page's title is its host and path; /missing is a 404.
-''' Every .png and /favicon.ico is the same small PNG. Like most web servers, it sends each length.
+''' Every .png and /favicon.ico is the same small PNG; /slow comes after half a second. Like most web
+''' servers, it sends each length.
 ''' </summary>
 Friend Class PageServer
     Implements IDisposable
@@ -39,6 +40,7 @@ Friend Class PageServer
                 Dim c As HttpListenerContext = Listener.GetContext()
                 Dim url As Uri = c.Request.Url
                 Requests.Enqueue(url.Host & url.PathAndQuery)
+                If url.AbsolutePath = "/slow" Then Thread.Sleep(500)
                 Dim body As Byte()
                 If url.AbsolutePath.EndsWith(".png") OrElse url.AbsolutePath = "/favicon.ico" Then
                     body = Png

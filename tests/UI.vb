@@ -62,6 +62,16 @@ Friend Module UI
         poll.Start()
     End Sub
 
+    ''' <summary>Clicks the middle of control as the mouse does: the button messages go through the
+    ''' window's message queue (Mono's internal XplatUI.PostMessage), not straight to its handler.</summary>
+    Public Sub Click(ByVal control As Control)
+        Dim message As Type = GetType(Control).Assembly.GetType("System.Windows.Forms.Msg")
+        Dim post As Reflection.MethodInfo = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethod("PostMessage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static, Nothing, {GetType(IntPtr), message, GetType(IntPtr), GetType(IntPtr)}, Nothing)
+        Dim where As New IntPtr((control.Height \ 2) << 16 Or (control.Width \ 2))
+        post.Invoke(Nothing, {control.Handle, [Enum].ToObject(message, &H201), New IntPtr(1), where})
+        post.Invoke(Nothing, {control.Handle, [Enum].ToObject(message, &H202), IntPtr.Zero, where})
+    End Sub
+
     ''' <summary>The browser of the selected tab, as the program finds it.</summary>
     Public Function Page(ByVal tabs As DevComponents.DotNetBar.TabControl) As WebBrowser
         Return CType(tabs.SelectedTab.AttachedControl.Controls(0), WebBrowser)

@@ -91,6 +91,7 @@ Public Class Engine
     Private page As PageDoc
     Private serial As Integer        ' bumped by every navigation and Stop; stale fetches are dropped
     Private request As WebRequest
+    Private loading As Boolean       ' a navigation is in flight; a reload leaves it to finish
     Private ReadOnly history As New List(Of String)
     Private position As Integer = -1
 
@@ -143,9 +144,15 @@ Public Class Engine
         Return True
     End Function
 
-    ' WebBrowser.Refresh comes here.
+    ' WebBrowser.Refresh comes here, after Mono's WebBrowser has dropped its document (and Mono refreshes
+    ' every browser when a modal window opens and closes). As in IE, the page is fetched again and shown
+    ' without Navigating, Navigated or DocumentCompleted, and the shown page stays readable meanwhile.
     Public Sub Reload(opt As MWB.ReloadOption) Implements INavigation.Reload
-        If position >= 0 Then Open(history(position), position)
+        KeepPage()
+        If position < 0 OrElse loading Then Return
+        Cancel()
+        Dim mine = serial, url = history(position), index = position
+        ThreadPool.QueueUserWorkItem(Sub(state) Fetch(mine, url, index, True))
     End Sub
 
     Public Sub [Stop]() Implements INavigation.Stop
@@ -156,6 +163,7 @@ Public Class Engine
     ''' <summary>Drops the load in flight: its request is aborted and its late results are ignored.</summary>
     Private Sub Cancel()
         serial += 1
+        loading = False
         Try
             If request IsNot Nothing Then request.Abort()
         Catch
@@ -202,6 +210,7 @@ Public Class Engine
         Dim url = Normalize(address)
         If url Is Nothing Then KeepPage() : Return
         Cancel()
+        loading = True
         Dim mine = serial
         Post(Sub() Started(mine, url))
         ThreadPool.QueueUserWorkItem(Sub(state) Fetch(mine, url, histIndex))
@@ -210,15 +219,14 @@ Public Class Engine
     Private Sub Started(mine As Integer, url As String)
         If mine <> serial Then Return
         RaiseEvent LoadStarted(Me, New MWB.LoadStartedEventArgs(url, ""))
-        ' The shown page stays readable until the new one comes in (Mono refreshes the browsers when a
-        ' modal window opens, and a handler that showed one reads the page after it).
+        ' The shown page stays readable until the new one comes in.
         KeepPage()
         RaiseEvent StatusChanged(Me, New MWB.StatusChangedEventArgs("Waiting for " & url & "...", 0))
         RaiseEvent ProgressChanged(Me, New MWB.ProgressChangedEventArgs(10, 100))
     End Sub
 
     ' Worker thread: fetch, then hand the page to the UI thread.
-    Private Sub Fetch(mine As Integer, url As String, histIndex As Integer)
+    Private Sub Fetch(mine As Integer, url As String, histIndex As Integer, Optional quiet As Boolean = False)
         Dim html As String, final = url
         Try
             If url.StartsWith("about:") Then
@@ -242,7 +250,7 @@ Public Class Engine
             html = "<html><head><title>" & ErrorTitle & "</title></head><body><h1>" & ErrorTitle & "</h1><p>" &
                    WebUtility.HtmlEncode(url) & "</p><p>" & WebUtility.HtmlEncode(ex.Message) & "</p></body></html>"
         End Try
-        Post(Sub() Finish(mine, final, html, histIndex))
+        Post(Sub() Finish(mine, final, html, histIndex, quiet))
     End Sub
 
     ''' <summary>Bytes as HTML: text/html as is, other text in a pre, an image or other file as a one-line page.</summary>
@@ -272,10 +280,11 @@ Public Class Engine
         Return "<html><head><title>" & title & "</title></head><body>" & body & "</body></html>"
     End Function
 
-    ' UI thread: the page is in; raise the events in the order IE gives them.
-    Private Sub Finish(mine As Integer, url As String, html As String, histIndex As Integer)
+    ' UI thread: the page is in; raise the events in the order IE gives them (none for a reload, which is quiet).
+    Private Sub Finish(mine As Integer, url As String, html As String, histIndex As Integer, quiet As Boolean)
         If mine <> serial Then Return
         request = Nothing
+        loading = False
         If histIndex < 0 Then
             If position < history.Count - 1 Then history.RemoveRange(position + 1, history.Count - position - 1)
             history.Add(url)
@@ -286,7 +295,8 @@ Public Class Engine
         End If
         page = New PageDoc(html, url)
         view.ShowPage(page)
-        Prime(False)
+        Prime(quiet)
+        If quiet Then Return
         RaiseEvent LoadCommited(Me, New MWB.LoadCommitedEventArgs(url))
         If mine <> serial Then Return
         RaiseEvent StatusChanged(Me, New MWB.StatusChangedEventArgs("Done", 0))
