@@ -89,7 +89,7 @@ Public Class Engine
     Private host As System.Windows.Forms.WebBrowser   ' Mono's control that owns this engine
     Private view As PageView
     Private page As PageDoc
-    Private serial As Integer        ' bumped by every navigation and Stop; stale fetches are dropped
+    Private serial As Integer        ' bumped by every navigation, reload and Stop; stale fetches are dropped
     Private request As WebRequest
     Private loading As Boolean       ' a navigation is in flight; a reload leaves it to finish
     Private ReadOnly history As New List(Of String)
