@@ -11,7 +11,7 @@ Public Class Form17
         Dim myStreamReader As New StreamReader(myResponse.GetResponseStream())
         Dim fullPageSource As String = myStreamReader.ReadToEnd()
         myResponse.Close()
-        Dim myRegex As New Regex("[0-9]{1,3}\.[0-9]{1,3}\.[0-9]{1,3}\.[0-9]{1,3}:[0-9]{1,4}")
+        Dim myRegex As New Regex("[0-9]{1,3}\.[0-9]{1,3}\.[0-9]{1,3}\.[0-9]{1,3}:[0-9]{1,5}")
         Dim myMatchCollection As MatchCollection = myRegex.Matches(fullPageSource)
         For Each myMatch As Match In myMatchCollection
             ' Each occurrence is added, so an address repeated on the page is listed repeatedly;

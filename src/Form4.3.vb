@@ -9,7 +9,8 @@ Partial Public Class Form4
     Private WithEvents Wb As WebBrowser
     ''' <summary>
     ''' The browser whose Navigated, ProgressChanged, DocumentCompleted and ControlAdded events
-    ''' update the address bar, and whose NewWindow opens the link in a new tab.
+    ''' update the address bar (Navigated the history too), and whose NewWindow opens the link in a
+    ''' new tab.
     ''' </summary>
     Public WithEvents brws As WebBrowser
 
@@ -18,10 +19,14 @@ Partial Public Class Form4
         Dim IP_Options As New STRUCT_INTERNET_PROXY_INFO
         IP_Options.dwAccessType = 3
         IP_Options.Proxy = Marshal.StringToHGlobalAnsi(StrProxy)
-        IP_Options.ProxyBypass = Marshal.StringToHGlobalAnsi("Local")
+        IP_Options.ProxyBypass = Marshal.StringToHGlobalAnsi("<local>")
         Dim ipotr As IntPtr = Marshal.AllocCoTaskMem(Marshal.SizeOf(IP_Options))
         Marshal.StructureToPtr(IP_Options, ipotr, True)
         Dim bret = InternetSetOption(IntPtr.Zero, 38, ipotr, Marshal.SizeOf(IP_Options))
+        ' WinINet keeps its own copy of the settings, so the buffers are freed.
+        Marshal.FreeHGlobal(IP_Options.Proxy)
+        Marshal.FreeHGlobal(IP_Options.ProxyBypass)
+        Marshal.FreeCoTaskMem(ipotr)
 
     End Sub
     Public WithEvents oDoc As HtmlDocument
@@ -221,22 +226,25 @@ Partial Public Class Form4
     End Sub
 
     Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click
-        ' Requires a selected tab. With none left, tab is Nothing and reading AttachedControl
-        ' throws, and nothing here catches it. The tab is removed from Tabs, then its panel from
-        ' Controls, so the browser is no longer shown. RecalcLayout then redraws the strip.
+        ' With no tab left there is nothing to close. The tab is removed from Tabs, then its panel
+        ' from Controls and disposed, which ends its browser. RecalcLayout then redraws the strip.
         Dim tab As TabItem = TabControl1.SelectedTab
+        If tab Is Nothing Then Exit Sub
 
         TabControl1.Tabs.Remove(tab)
         Me.TabControl1.Controls.Remove(tab.AttachedControl)
+        tab.AttachedControl.Dispose()
         TabControl1.RecalcLayout()
     End Sub
     Private Sub CloseTabToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseTabToolStripMenuItem.Click, TabControl1.TabItemClose
         ' Same steps as ToolStripButton6_Click. Removing the panel is what takes the browser out
         ' of the form.
         Dim tab As TabItem = TabControl1.SelectedTab
+        If tab Is Nothing Then Exit Sub
 
         TabControl1.Tabs.Remove(tab)
         Me.TabControl1.Controls.Remove(tab.AttachedControl)
+        tab.AttachedControl.Dispose()
         TabControl1.RecalcLayout()
 
     End Sub
@@ -352,7 +360,7 @@ Partial Public Class Form4
     End Sub
 
     Private Sub ClearCookiesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearCookiesToolStripMenuItem1.Click
-        System.Diagnostics.Process.Start("rundll32.exe", "InetCpl.cpl,ClearMyTracksByProcess 4351")
+        System.Diagnostics.Process.Start("rundll32.exe", "InetCpl.cpl,ClearMyTracksByProcess 2")
     End Sub
 
     Private Sub StatusBarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusBArToolStripMenuItem1.Click
@@ -421,25 +429,27 @@ Partial Public Class Form4
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ScriptErrorsSuppressed = True
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).IsWebBrowserContextMenuEnabled = False
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ContextMenuStrip = ContextMenuStrip2
-        'Event Handling
+        'Event Handling, removed first so that a browser keeps one handler of each
+        RemoveHandler CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ProgressChanged, AddressOf Loading
+        RemoveHandler CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).DocumentCompleted, AddressOf Done
         AddHandler CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ProgressChanged, AddressOf Loading
         AddHandler CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).DocumentCompleted, AddressOf Done
     End Sub
 
     Private Sub GoogleToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GoogleToolStripMenuItem.Click
-        CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Navigate("www.google.com/search?q=" & ToolStripTextBox2.Text)
+        CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Navigate("www.google.com/search?q=" & Uri.EscapeDataString(ToolStripTextBox2.Text))
     End Sub
 
     Private Sub YahooToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles YahooToolStripMenuItem.Click
-        CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Navigate("www.search.yahoo.com/search?p=" & ToolStripTextBox2.Text)
+        CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Navigate("www.search.yahoo.com/search?p=" & Uri.EscapeDataString(ToolStripTextBox2.Text))
     End Sub
 
     Private Sub BingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BingToolStripMenuItem.Click
-        CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Navigate("www.bing.com/search?q=" & ToolStripTextBox2.Text)
+        CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Navigate("www.bing.com/search?q=" & Uri.EscapeDataString(ToolStripTextBox2.Text))
     End Sub
 
     Private Sub WikipediaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WikipediaToolStripMenuItem.Click
-        CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Navigate("www.en.wikipedia.org/wiki/Special:Search?search=" & ToolStripTextBox2.Text)
+        CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Navigate("www.en.wikipedia.org/wiki/Special:Search?search=" & Uri.EscapeDataString(ToolStripTextBox2.Text))
     End Sub
 
     Private Sub toolStripTextBox1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ToolStripTextBox1.KeyDown
@@ -453,6 +463,8 @@ Partial Public Class Form4
             CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).IsWebBrowserContextMenuEnabled = False
             CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ContextMenuStrip = ContextMenuStrip2
 
+            RemoveHandler CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ProgressChanged, AddressOf Loading
+            RemoveHandler CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).DocumentCompleted, AddressOf Done
             AddHandler CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ProgressChanged, AddressOf Loading
             AddHandler CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).DocumentCompleted, AddressOf Done
 
@@ -465,6 +477,8 @@ Partial Public Class Form4
             CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).IsWebBrowserContextMenuEnabled = False
             CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ContextMenuStrip = ContextMenuStrip2
 
+            RemoveHandler CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ProgressChanged, AddressOf Loading
+            RemoveHandler CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).DocumentCompleted, AddressOf Done
             AddHandler CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ProgressChanged, AddressOf Loading
             AddHandler CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).DocumentCompleted, AddressOf Done
 
@@ -505,7 +519,7 @@ Partial Public Class Form4
     Private Sub MenuBarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuBarToolStripMenuItem.Click
         MenuBarToolStripMenuItem.Checked = Not MenuBarToolStripMenuItem.Checked
         MenuStrip1.Visible = MenuBarToolStripMenuItem.Checked
-        MenuBarToolStripMenuItem2.Checked = True
+        MenuBarToolStripMenuItem2.Checked = MenuBarToolStripMenuItem.Checked
     End Sub
 
     Private Sub MenuBarToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuBarToolStripMenuItem2.Click
@@ -579,7 +593,7 @@ Partial Public Class Form4
         Dim OpenWebFile As New Windows.Forms.OpenFileDialog
         Try
             With OpenWebFile
-                .Filter = "HTML Files (*.html)|*.html|TextFiles(*.txt)|*.txt|Gif Files (*.gif)|*.gif|JPEG Files (*.jpg)|*.jpeg|PNG Files (*.png)|*.png|Art Files (*.art)|*.art|AU Fles (*." & _
+                .Filter = "HTML Files (*.html)|*.html|TextFiles(*.txt)|*.txt|Gif Files (*.gif)|*.gif|JPEG Files (*.jpg)|*.jpg;*.jpeg|PNG Files (*.png)|*.png|Art Files (*.art)|*.art|AU Fles (*." & _
                            "au)|*.au|AIFF Files (*.aif|*.aiff|XBM Files (*.xbm)|*.xbm|All Files (*.*)|*.*"
                 .Title = " Open File "
                 .ShowDialog()
@@ -626,6 +640,8 @@ Partial Public Class Form4
         Dim bmp As New Bitmap(ScreenNow.Width, ScreenNow.Height, Imaging.PixelFormat.Format32bppArgb)
         Dim grp As Graphics = Graphics.FromImage(bmp)
         grp.CopyFromScreen(ScreenNow.X, ScreenNow.Y, 0, 0, ScreenNow.Size, CopyPixelOperation.SourceCopy)
+        grp.Dispose()
+        If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
         PictureBox1.Image = bmp
     End Sub
 
@@ -639,7 +655,7 @@ Partial Public Class Form4
                 PictureBox1.Image.Save(savedialog.FileName, Imaging.ImageFormat.Jpeg)
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Epsilon")
         End Try
     End Sub
 
@@ -686,7 +702,8 @@ Partial Public Class Form4
     End Sub
 
     Private Sub BookmarkThisPageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BookmarkThisPageToolStripMenuItem.Click, BookmarkThisPageToolStripMenuItem1.Click
-        ' Stored as "title  | url", like the history.
+        ' Stored as "title  | url", like the history. A never navigated tab has no Url to store.
+        If CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Url Is Nothing Then Exit Sub
         MsgBox(TabControl1.SelectedTab.Text & " Has Been Bookmarked!! ", MsgBoxStyle.Information, "Epsilon")
         My.Settings.Bookmarks.Add(CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).DocumentTitle & "  | " & CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Url.ToString)
         My.Settings.Save()
@@ -718,9 +735,9 @@ Partial Public Class Form4
     Private Sub Wb_Navigating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserNavigatingEventArgs) Handles Wb.Navigating
     End Sub
 
-    Private Sub Wb_Navigated(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserNavigatedEventArgs) Handles Wb.Navigated
+    Private Sub Wb_Navigated(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserNavigatedEventArgs) Handles brws.Navigated
         On Error Resume Next
-        ' Pages of the first tab go into the history as "title  | url", saved at once.
+        ' Pages of the selected tab (brws) go into the history as "title  | url", saved at once.
         My.Settings.Hi.Add(CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).DocumentTitle & "  | " & CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Url.ToString)
         My.Settings.Save()
         ToolStripButton1.Enabled = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).CanGoBack

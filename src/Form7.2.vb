@@ -42,8 +42,8 @@ Partial Public Class Form7
             Dim TI As DevComponents.DotNetBar.TabItem = TabControl1.CreateTab("")
             Dim TP As DevComponents.DotNetBar.TabControlPanel = CType(TI.AttachedControl, DevComponents.DotNetBar.TabControlPanel)
 
-            ' Wb refers only to this first tab's browser. Later tabs keep their browsers only
-            ' inside their panels.
+            ' Wb starts as this first tab's browser and then follows the selected tab
+            ' (TabControl1_SelectedTabChanged), so its Navigated and NewWindow handlers serve every tab.
             Wb = New WebBrowser()
             Wb.Dock = DockStyle.Fill
             TP.Controls.Add(Wb)
@@ -196,14 +196,15 @@ Partial Public Class Form7
     Private Sub ToolStripButton6_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton6.Click
 
 
-        ' Read the tab before removing it. This requires a selected tab, since
-        ' tindex.AttachedControl is used after the removal.
+        ' Read the tab before removing it. With no tab left there is nothing to close.
         Dim tindex As DevComponents.DotNetBar.TabItem = Me.TabControl1.SelectedTab
+        If tindex Is Nothing Then Exit Sub
 
         Me.TabControl1.Tabs.Remove(tindex)
         ' The panel is removed from the control as well as the tab list; removing only the TabItem
-        ' would leave its panel and browser in Controls.
+        ' would leave its panel and browser in Controls. Disposing it ends its browser.
         Me.TabControl1.Controls.Remove(tindex.AttachedControl)
+        tindex.AttachedControl.Dispose()
         Me.TabControl1.RecalcLayout()
 
     End Sub
@@ -212,9 +213,11 @@ Partial Public Class Form7
 
 
         Dim tindex As DevComponents.DotNetBar.TabItem = Me.TabControl1.SelectedTab
+        If tindex Is Nothing Then Exit Sub
 
         Me.TabControl1.Tabs.Remove(tindex)
         Me.TabControl1.Controls.Remove(tindex.AttachedControl)
+        tindex.AttachedControl.Dispose()
         Me.TabControl1.RecalcLayout()
 
     End Sub
@@ -251,7 +254,7 @@ Partial Public Class Form7
 
                 ' Entries come in description|pattern pairs, and their order sets the FilterIndex
                 ' values.
-                .Filter = "HTML Files (*.html)|*.html|TextFiles(*.txt)|*.txt|Gif Files (*.gif)|*.gif|JPEG Files (*.jpg)|*.jpeg|PNG Files (*.png)|*.png|Art Files (*.art)|*.art|AU Fles (*." & _
+                .Filter = "HTML Files (*.html)|*.html|TextFiles(*.txt)|*.txt|Gif Files (*.gif)|*.gif|JPEG Files (*.jpg)|*.jpg;*.jpeg|PNG Files (*.png)|*.png|Art Files (*.art)|*.art|AU Fles (*." & _
                            "au)|*.au|AIFF Files (*.aif|*.aiff|XBM Files (*.xbm)|*.xbm|All Files (*.*)|*.*"
 
                 .Title = " Open File "
@@ -439,13 +442,14 @@ Partial Public Class Form7
     Private Sub BookmarkThisPageToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles BookmarkThisPageToolStripMenuItem.Click
 
 
+        ' A tab that was never navigated has no Url, so there is nothing to bookmark.
+        If CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Url Is Nothing Then Exit Sub
         ' The message shows the tab text, which can differ from the DocumentTitle that gets
         ' stored.
         MsgBox(TabControl1.SelectedTab.Text & " Has Been Bookmarked!! ", MsgBoxStyle.Information, "Epsilon")
 
         ' Each entry is stored as "title  | url", so code that reads bookmarks must split on that
-        ' separator. Url is Nothing before any navigation, and by then the message above has
-        ' already been shown.
+        ' separator.
         My.Settings.Bookmarks.Add(CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).DocumentTitle & "  | " & CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Url.ToString)
 
         ' Saved immediately, so the bookmark persists even if the application exits abnormally

@@ -20,8 +20,9 @@ Partial Public Class Form7
 
     Private Sub ClearCookiesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearCookiesToolStripMenuItem.Click
         ' Clearing runs in a separate rundll32 process through the Windows Internet Options
-        ' control panel. Process.Start returns without waiting for it to finish.
-        Process.Start("rundll32.exe", "InetCpl.cpl,ClearMyTracksByProcess 4351")
+        ' control panel; flag 2 clears the cookies alone. Process.Start returns without waiting
+        ' for it to finish.
+        Process.Start("rundll32.exe", "InetCpl.cpl,ClearMyTracksByProcess 2")
     End Sub
 
     Private Sub FeedbackToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FeedbackToolStripMenuItem.Click
@@ -69,25 +70,28 @@ Partial Public Class Form7
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ScriptErrorsSuppressed = True
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).IsWebBrowserContextMenuEnabled = False
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ContextMenuStrip = ContextMenuStrip2
+        ' Removed first, so that a browser keeps one handler of each however often it navigates.
+        RemoveHandler CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ProgressChanged, AddressOf Loading
+        RemoveHandler CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).DocumentCompleted, AddressOf Done
         AddHandler CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ProgressChanged, AddressOf Loading
         AddHandler CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).DocumentCompleted, AddressOf Done
 
     End Sub
 
     Private Sub GoogleToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GoogleToolStripMenuItem.Click
-        CType(TabControl1.SelectedTab.AttachedControl.Controls(0), webbrowser).Navigate("www.google.com/search?q=" & ToolStripTextBox2.Text)
+        CType(TabControl1.SelectedTab.AttachedControl.Controls(0), webbrowser).Navigate("www.google.com/search?q=" & Uri.EscapeDataString(ToolStripTextBox2.Text))
     End Sub
 
     Private Sub YahooToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles YahooToolStripMenuItem.Click
-        CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Navigate("www.search.yahoo.com/search?p=" & ToolStripTextBox2.Text)
+        CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Navigate("www.search.yahoo.com/search?p=" & Uri.EscapeDataString(ToolStripTextBox2.Text))
     End Sub
 
     Private Sub BingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BingToolStripMenuItem.Click
-        CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Navigate("www.bing.com/search?q=" & ToolStripTextBox2.Text)
+        CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Navigate("www.bing.com/search?q=" & Uri.EscapeDataString(ToolStripTextBox2.Text))
     End Sub
 
     Private Sub WikipediaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WikipediaToolStripMenuItem.Click
-        CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Navigate("www.en.wikipedia.org/wiki/Special:Search?search=" & ToolStripTextBox2.Text)
+        CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Navigate("www.en.wikipedia.org/wiki/Special:Search?search=" & Uri.EscapeDataString(ToolStripTextBox2.Text))
     End Sub
     Private Sub NewWindowsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewWindowsToolStripMenuItem.Click
         ' Each window is its own Form7 with its own tabs. Only My.Settings history and bookmarks
@@ -106,7 +110,7 @@ Partial Public Class Form7
             TabPanel.Controls.Add(WebBrowser)
             TabControl1.SelectedTab = TabItem
             CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).IsWebBrowserContextMenuEnabled = False
-            CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ContextMenuStrip = ContextMenuStrip1
+            CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ContextMenuStrip = ContextMenuStrip2
             AddHandler CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ProgressChanged, AddressOf Loading
             AddHandler CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).DocumentCompleted, AddressOf Done
             CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ScriptErrorsSuppressed = True
@@ -124,9 +128,8 @@ Partial Public Class Form7
     Private Sub MenuBarToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuBarToolStripMenuItem1.Click
         MenuBarToolStripMenuItem1.Checked = Not MenuBarToolStripMenuItem1.Checked
         MenuStrip1.Visible = MenuBarToolStripMenuItem1.Checked
-        ' The two menu-bar items are kept apart: this one toggles the bar and forces the other to
-        ' checked, while the other clears this one.
-        MenuBarToolStripMenuItem2.Checked = True
+        ' The View menu's Menu Bar item follows, so both show whether the bar is visible.
+        MenuBarToolStripMenuItem2.Checked = MenuBarToolStripMenuItem1.Checked
     End Sub
 
 
@@ -223,10 +226,10 @@ Partial Public Class Form7
     Private Sub Loading(ByVal sender As Object, ByVal e As WebBrowserProgressChangedEventArgs)
         Try
 
-            ' Maximum is set before Value so the new value is checked against the new range. Any
-            ' failure, such as a value outside 0 to Maximum, is swallowed.
+            ' Maximum is set before Value so the new value is checked against the new range. The
+            ' browser reports -1 when a load ends, and can pass Maximum, so Value is kept within it.
             ToolStripProgressBar2.Maximum = e.MaximumProgress
-            ToolStripProgressBar2.Value = e.CurrentProgress
+            ToolStripProgressBar2.Value = Math.Max(0, Math.Min(e.CurrentProgress, e.MaximumProgress))
             ToolStripStatusLabel1.Text = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).StatusText
             ToolStripTextBox1.Text = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), Windows.Forms.WebBrowser).Url.ToString
         Catch ex As Exception
@@ -303,6 +306,8 @@ Partial Public Class Form7
     Private Sub TabControl1_SelectedTabChanged(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.TabStripTabChangedEventArgs) Handles TabControl1.SelectedTabChanged
 
         On Error Resume Next
+        ' Wb's handlers (history, Back and Forward, new windows) follow the tab in front.
+        Wb = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser)
         Text = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).DocumentTitle & " | Epsilon"
         If ToolStripTextBox1.Text = ("about:blank") Then
             Text = ("Epsilon")
@@ -333,10 +338,12 @@ Partial Public Class Form7
 
     Private Sub TabControl1_TabItemClose(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.TabStripActionEventArgs) Handles TabControl1.TabItemClose
         ' Removes the selected tab and its panel. Removing the panel takes the tab's browser out
-        ' of the form's control tree, and RecalcLayout redraws the strip.
+        ' of the form's control tree, disposing it ends that browser, and RecalcLayout redraws
+        ' the strip.
         Dim it As DevComponents.DotNetBar.TabItem = TabControl1.SelectedTab
         TabControl1.Tabs.Remove(it)
         TabControl1.Controls.Remove(it.AttachedControl)
+        it.AttachedControl.Dispose()
         TabControl1.RecalcLayout()
     End Sub
 
@@ -346,7 +353,8 @@ Partial Public Class Form7
 
     Private Sub BookmarkThisPageToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BookmarkThisPageToolStripMenuItem1.Click
         ' The message shows the tab caption, but the stored entry uses the document title and URL
-        ' in the same "title  | url" form as the history.
+        ' in the same "title  | url" form as the history. A never navigated tab has no Url to store.
+        If CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Url Is Nothing Then Exit Sub
         MsgBox(TabControl1.SelectedTab.Text & " Has Been Bookmarked!! ", MsgBoxStyle.Information, "Epsilon")
         My.Settings.Bookmarks.Add(CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).DocumentTitle & "  | " & CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Url.ToString)
         My.Settings.Save()
@@ -403,7 +411,10 @@ Partial Public Class Form7
 
         ' The screen origin maps to bitmap pixel 0,0, so the bitmap size equals the screen size.
         grp.CopyFromScreen(ScreenNow.X, ScreenNow.Y, 0, 0, ScreenNow.Size, CopyPixelOperation.SourceCopy)
+        grp.Dispose()
 
+        ' The earlier capture is released as the new one takes its place.
+        If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
         PictureBox1.Image = bmp
     End Sub
 
@@ -416,13 +427,13 @@ Partial Public Class Form7
             savedialog.FileName = ("*.jpeg")
             savedialog.Filter = ("JPEG |*.jpeg")
             If savedialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-                ' Before any capture, PictureBox1.Image is Nothing and Save throws. The empty
-                ' Catch turns that into no action.
+                ' Before any capture, PictureBox1.Image is Nothing and Save throws. That, like a
+                ' failed write, is reported below.
                 PictureBox1.Image.Save(savedialog.FileName, Imaging.ImageFormat.Jpeg)
 
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Epsilon")
         End Try
 
     End Sub
@@ -441,6 +452,8 @@ Partial Public Class Form7
             CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ScriptErrorsSuppressed = True
             CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).IsWebBrowserContextMenuEnabled = False
             CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ContextMenuStrip = ContextMenuStrip2
+            RemoveHandler CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ProgressChanged, AddressOf Loading
+            RemoveHandler CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).DocumentCompleted, AddressOf Done
             AddHandler CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ProgressChanged, AddressOf Loading
             AddHandler CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).DocumentCompleted, AddressOf Done
         ElseIf e.KeyCode = System.Windows.Forms.Keys.Return Then
@@ -448,6 +461,8 @@ Partial Public Class Form7
             CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ScriptErrorsSuppressed = True
             CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).IsWebBrowserContextMenuEnabled = False
             CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ContextMenuStrip = ContextMenuStrip2
+            RemoveHandler CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ProgressChanged, AddressOf Loading
+            RemoveHandler CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).DocumentCompleted, AddressOf Done
             AddHandler CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ProgressChanged, AddressOf Loading
             AddHandler CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).DocumentCompleted, AddressOf Done
         End If

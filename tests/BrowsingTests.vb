@@ -166,9 +166,22 @@ Public Class BrowsingTests
                         windows.Form1.Dispose()
 
                         ' A link that asks for a new window opens in a new tab.
-                        Dim popup As LinkLabel = FindLink(UI.Page(f.TabControl1), "popup")
-                        GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(popup, {New LinkLabelLinkClickedEventArgs(popup.Links(0), MouseButtons.Left)})
+                        Dim click As Action(Of String) = Sub(text)
+                                                             Dim link As LinkLabel = FindLink(UI.Page(f.TabControl1), text)
+                                                             GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0), MouseButtons.Left)})
+                                                         End Sub
+                        click("popup")
                         Assert.Equal(2, f.TabControl1.Tabs.Count)
+                        WaitForTab(f, "site.example/popup")
+                        Assert.False(f.ToolStripButton1.Enabled)
+
+                        ' In that tab too, a visit goes into the history, Back comes on, and a popup opens a tab.
+                        click("next")
+                        WaitForTab(f, "site.example/next")
+                        Assert.Contains("site.example/next  | http://site.example/next", Global.Epsilon.My.MySettings.Default.Hi.Cast(Of String))
+                        Assert.True(f.ToolStripButton1.Enabled)
+                        click("popup")
+                        Assert.Equal(3, f.TabControl1.Tabs.Count)
                         WaitForTab(f, "site.example/popup")
 
                         ' Switching back shows the first tab's title and address; its link opens in another tab.
@@ -176,7 +189,7 @@ Public Class BrowsingTests
                         Assert.Equal("http://site.example/page", f.ToolStripTextBox1.Text)
                         Assert.Equal("site.example/page | Epsilon", f.Text)
                         f.AsToolStripMenuItem.PerformClick()
-                        Assert.Equal(3, f.TabControl1.Tabs.Count)
+                        Assert.Equal(4, f.TabControl1.Tabs.Count)
                         WaitForTab(f, "site.example/popup")
                     End Sub)
     End Sub

@@ -122,12 +122,17 @@ Public Class Form4Tests
                 Assert.Equal(2, f4.TabControl1.Tabs.Count)
                 Assert.Equal("about:blank", f4.ToolStripTextBox1.Text)
                 Assert.Same(UI.Page(f4.TabControl1), f4.brws)
+                ' Its pages go into the history too.
+                Go(f4, root & "c", "site.example/c")
+                Assert.Contains("site.example/c  | " & root & "c", MySettings.Default.Hi.Cast(Of String))
                 f4.NewTabToolStripMenuItem.PerformClick()
                 Assert.Equal(3, f4.TabControl1.Tabs.Count)
 
                 ' Close Tab from the tab strip's menu, then the second tab's own close button.
+                Dim closed As Control = f4.TabControl1.SelectedTab.AttachedControl
                 f4.CloseTabToolStripMenuItem.PerformClick()
                 Assert.Equal(2, f4.TabControl1.Tabs.Count)
+                Assert.True(closed.IsDisposed)
                 GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f4.TabControl1, {New MouseEventArgs(MouseButtons.Left, 1, 388, 14, 0)})
                 Assert.Equal(1, f4.TabControl1.Tabs.Count)
 
@@ -141,6 +146,12 @@ Public Class Form4Tests
                 f4.EnabledProxyToolStripMenuItem.PerformClick()
                 Assert.Equal("127.0.0.2", MyProject.Forms.Form5.TextBox1.Text)
                 Assert.Equal("3128", MyProject.Forms.Form5.TextBox2.Text)
+
+                ' Once the last tab is closed, Close Tab has nothing left to close.
+                f4.ToolStripButton6.PerformClick()
+                Assert.Empty(f4.TabControl1.Tabs)
+                f4.ToolStripButton6.PerformClick()
+                f4.CloseTabToolStripMenuItem.PerformClick()
             End Sub)
     End Sub
 

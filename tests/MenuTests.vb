@@ -42,7 +42,7 @@ Public Class MenuTests
                                       Try
                                           Assert.Contains("proxy-ip-list.com/", server.Requests)
                                           Dim found As String() = grabber.ListBox1.Items.Cast(Of Object).Select(Function(i) i.ToString()).ToArray()
-                                          Assert.Equal({"127.0.0.2:8080", "127.0.0.3:3128"}, found)
+                                          Assert.Equal({"127.0.0.2:8080", "127.0.0.3:3128", "127.0.0.4:10080"}, found)
                                           Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
                                           BrowsingTests.AnswerFileDialog(file)
                                           grabber.ButtonX1.PerformClick()
@@ -61,6 +61,29 @@ Public Class MenuTests
                                           grabber.Dispose()
                                       End Try
                                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ClearCookiesAsksWindowsToClearOnlyTheCookies()
+        ' A script named rundll32.exe, first on the PATH, records what the program asks of Windows.
+        Dim folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "epsilon-bin-" & Guid.NewGuid().ToString("N"))).FullName
+        Dim record As String = IO.Path.Combine(folder, "arguments")
+        IO.File.WriteAllText(IO.Path.Combine(folder, "rundll32.exe"), "#!/bin/sh" & vbLf & "echo ""$@"" > " & record & vbLf)
+        Diagnostics.Process.Start("chmod", "+x " & IO.Path.Combine(folder, "rundll32.exe")).WaitForExit()
+        Dim path As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", folder & IO.Path.PathSeparator & path)
+        Try
+            UI.Run(Sub()
+                       Using f As New Form7
+                           f.ClearCookiesToolStripMenuItem.PerformClick()
+                       End Using
+                   End Sub)
+            UI.WaitFor(Function() IO.File.Exists(record) AndAlso IO.File.ReadAllText(record).EndsWith(vbLf))
+            Assert.Equal("InetCpl.cpl,ClearMyTracksByProcess 2", IO.File.ReadAllText(record).Trim())
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+            IO.Directory.Delete(folder, True)
+        End Try
     End Sub
 
     <Fact>

@@ -47,7 +47,7 @@ Friend Class PageServer
                 Else
                     If url.AbsolutePath = "/missing" Then c.Response.StatusCode = 404
                     body = Text.Encoding.UTF8.GetBytes("<html><head><title>" & url.Host & url.PathAndQuery & "</title></head><body>" &
-                        "<a href=""/next"">next</a> <a href=""/popup"" target=""_blank"">popup</a> <img src=""/one.png""><img src=""two.png""><img src=""three.png""> Proxies: 127.0.0.2:8080, 127.0.0.3:3128</body></html>")
+                        "<a href=""/next"">next</a> <a href=""/popup"" target=""_blank"">popup</a> <img src=""/one.png""><img src=""two.png""><img src=""three.png""> Proxies: 127.0.0.2:8080, 127.0.0.3:3128, 127.0.0.4:10080</body></html>")
                 End If
                 c.Response.ContentLength64 = body.Length
                 c.Response.OutputStream.Write(body, 0, body.Length)

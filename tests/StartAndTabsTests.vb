@@ -43,6 +43,18 @@ Public Class StartAndTabsTests
                        Assert.True(second.AttachedControl.Visible)
                        Assert.False(first.AttachedControl.Visible)
 
+                       ' The new tab has no page yet: Bookmark This Page says nothing and stores nothing.
+                       Dim marks As Integer = Global.Epsilon.My.MySettings.Default.Bookmarks.Count
+                       Dim told As Boolean = False
+                       Using UI.OnModal(Sub(box)
+                                            told = True
+                                            box.Close()
+                                        End Sub)
+                           f.BookmarkThisPageToolStripMenuItem.PerformClick()
+                       End Using
+                       Assert.False(told)
+                       Assert.Equal(marks, Global.Epsilon.My.MySettings.Default.Bookmarks.Count)
+
                        f.NewTabToolStripMenuItem1.PerformClick()
                        Assert.Equal(3, f.TabControl1.Tabs.Count)
 
@@ -61,6 +73,13 @@ Public Class StartAndTabsTests
                        Assert.Equal(1, f.TabControl1.Tabs.Count)
                        Assert.Same(first, f.TabControl1.SelectedTab)
                        Assert.DoesNotContain(second.AttachedControl, f.TabControl1.Controls.Cast(Of Control))
+                       Assert.True(second.AttachedControl.IsDisposed)
+
+                       ' Once the last tab is closed, Close Tab has nothing left to close.
+                       f.ToolStripButton6.PerformClick()
+                       Assert.Empty(f.TabControl1.Tabs)
+                       f.ToolStripButton6.PerformClick()
+                       f.CloseTabToolStripMenuItem.PerformClick()
                    Finally
                        f.Dispose()
                    End Try

@@ -49,8 +49,9 @@ Friend Module UI
         Application.DoEvents()
     End Sub
 
-    ''' <summary>When the next modal window opens, hands it to answer (which should close it).</summary>
-    Public Sub OnModal(ByVal answer As Action(Of Form))
+    ''' <summary>When the next modal window opens, hands it to answer (which should close it). Disposing
+    ''' the result stops the wait.</summary>
+    Public Function OnModal(ByVal answer As Action(Of Form)) As IDisposable
         Dim known As New List(Of Form)(Application.OpenForms.Cast(Of Form))
         Dim poll As New Windows.Forms.Timer With {.Interval = 100}
         AddHandler poll.Tick, Sub()
@@ -60,7 +61,8 @@ Friend Module UI
                                   answer(shown)
                               End Sub
         poll.Start()
-    End Sub
+        Return poll
+    End Function
 
     ''' <summary>Clicks the middle of control as the mouse does: the button messages go through the
     ''' window's message queue (Mono's internal XplatUI.PostMessage), not straight to its handler.</summary>
