@@ -166,10 +166,7 @@ Public Class BrowsingTests
                         windows.Form1.Dispose()
 
                         ' A link that asks for a new window opens in a new tab.
-                        Dim click As Action(Of String) = Sub(text)
-                                                             Dim link As LinkLabel = FindLink(UI.Page(f.TabControl1), text)
-                                                             GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0), MouseButtons.Left)})
-                                                         End Sub
+                        Dim click As Action(Of String) = Sub(text) UI.ClickLink(FindLink(UI.Page(f.TabControl1), text))
                         click("popup")
                         Assert.Equal(2, f.TabControl1.Tabs.Count)
                         WaitForTab(f, "site.example/popup")

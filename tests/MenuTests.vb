@@ -153,15 +153,13 @@ Public Class MenuTests
                                       UI.OnModal(Sub(dialog)
                                                      about = dialog
                                                      Assert.Equal("Version " & GetType(Form2).Assembly.GetName().Version.ToString(), CType(dialog, Form2).Label2.Text)
-                                                     Dim link As LinkLabel = CType(dialog, Form2).LinkLabel1
-                                                     GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+                                                     UI.ClickLink(CType(dialog, Form2).LinkLabel1)
                                                      dialog.Close()
                                                  End Sub)
                                       f.AboutGalbelorsBrowserToolStripMenuItem.PerformClick()
                                       Dim thanksWindow As thanks = Global.Epsilon.My.MyProject.Forms.thanks
                                       Assert.True(thanksWindow.Visible)
-                                      Dim person As LinkLabel = thanksWindow.LinkLabel1
-                                      GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(person, {New LinkLabelLinkClickedEventArgs(person.Links(0))})
+                                      UI.ClickLink(thanksWindow.LinkLabel1)
                                       Dim opened As Form7 = Application.OpenForms.OfType(Of Form7).Single(Function(w) w IsNot f)
                                       UI.WaitFor(Function() opened.ToolStripTextBox1.Text = "https://www.facebook.com/nolan.reyes.example")
                                       opened.Dispose()

@@ -74,6 +74,11 @@ Friend Module UI
         post.Invoke(Nothing, {control.Handle, [Enum].ToObject(message, &H202), IntPtr.Zero, where})
     End Sub
 
+    ''' <summary>Follows link as a left click does.</summary>
+    Public Sub ClickLink(ByVal link As LinkLabel)
+        GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0), MouseButtons.Left)})
+    End Sub
+
     ''' <summary>The browser of the selected tab, as the program finds it.</summary>
     Public Function Page(ByVal tabs As DevComponents.DotNetBar.TabControl) As WebBrowser
         Return CType(tabs.SelectedTab.AttachedControl.Controls(0), WebBrowser)

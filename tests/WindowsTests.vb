@@ -1,13 +1,8 @@
 Imports System.Net
 Imports System.Net.Sockets
-Imports System.Reflection
 Imports Epsilon
 
 Public Class WindowsTests
-
-    Private Shared Sub ClickLink(ByVal link As LinkLabel)
-        GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
-    End Sub
 
     <Fact>
     Public Sub HistoryIsListedAndCleared()
@@ -125,7 +120,7 @@ Public Class WindowsTests
                                                      form.RichTextBox1.Text = "Works well"
                                                      form.Button1.PerformClick()
                                                  End Sub)
-                                      ClickLink(CType(choice, Form8).LinkLabel2)
+                                      UI.ClickLink(CType(choice, Form8).LinkLabel2)
                                   End Sub)
                        f.FeedbackToolStripMenuItem.PerformClick()
                    Finally
