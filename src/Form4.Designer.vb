@@ -18,8 +18,8 @@ Partial Class Form4
         Me.ForwardToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.BackToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator17 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ReloaadToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.RefreshToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ReloadToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.StopToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator8 = New System.Windows.Forms.ToolStripSeparator()
         Me.MenuBarToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripButton1 = New System.Windows.Forms.ToolStripButton()
@@ -57,7 +57,7 @@ Partial Class Form4
         Me.ToolStripSeparator29 = New System.Windows.Forms.ToolStripSeparator()
         Me.BookmarkThisPageToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator30 = New System.Windows.Forms.ToolStripSeparator()
-        Me.InapectElementToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.InspectElementToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.CopyLinkLocationToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.TextBox1 = New System.Windows.Forms.TextBox()
         Me.TextBox5 = New System.Windows.Forms.TextBox()
@@ -72,7 +72,7 @@ Partial Class Form4
         Me.BackwardToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
         Me.StopToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.RefresjaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.RefreshToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
         Me.SaveImagesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator25 = New System.Windows.Forms.ToolStripSeparator()
@@ -93,7 +93,7 @@ Partial Class Form4
         Me.ToolStripSeparator10 = New System.Windows.Forms.ToolStripSeparator()
         Me.SelectAllToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator11 = New System.Windows.Forms.ToolStripSeparator()
-        Me.FndToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.FindToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.OptionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.PrintToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.PrintToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
@@ -120,12 +120,12 @@ Partial Class Form4
         Me.ProxyGrabberToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ViewToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolbarsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.StatusBArToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.StatusBarToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.NavigationToolbarToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.MenuBarToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator12 = New System.Windows.Forms.ToolStripSeparator()
         Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ZoomInnToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ZoomInToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ZoomOutToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator13 = New System.Windows.Forms.ToolStripSeparator()
         Me.ViewPageSourceToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
@@ -139,7 +139,7 @@ Partial Class Form4
         Me.BookmarkThisPageToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HistoryToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ShowAllHistoryToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ViewAllBrowsersBrowswingHistoryToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ViewAllBrowsersBrowsingHistoryToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator6 = New System.Windows.Forms.ToolStripSeparator()
         Me.ClearAllBrowsingHistoryToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ClearCookiesToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
@@ -170,7 +170,7 @@ Partial Class Form4
         '
         'ContextMenuStrip1
         '
-        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewWindowsToolStripMenuItem, Me.ToolStripSeparator7, Me.NewTabToolStripMenuItem, Me.CloseTabToolStripMenuItem, Me.ToolStripSeparator9, Me.ForwardToolStripMenuItem1, Me.BackToolStripMenuItem, Me.ToolStripSeparator17, Me.ReloaadToolStripMenuItem, Me.RefreshToolStripMenuItem, Me.ToolStripSeparator8, Me.MenuBarToolStripMenuItem})
+        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewWindowsToolStripMenuItem, Me.ToolStripSeparator7, Me.NewTabToolStripMenuItem, Me.CloseTabToolStripMenuItem, Me.ToolStripSeparator9, Me.ForwardToolStripMenuItem1, Me.BackToolStripMenuItem, Me.ToolStripSeparator17, Me.ReloadToolStripMenuItem, Me.StopToolStripMenuItem1, Me.ToolStripSeparator8, Me.MenuBarToolStripMenuItem})
         Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
         Me.ContextMenuStrip1.Size = New System.Drawing.Size(146, 204)
         '
@@ -222,17 +222,17 @@ Partial Class Form4
         Me.ToolStripSeparator17.Name = "ToolStripSeparator17"
         Me.ToolStripSeparator17.Size = New System.Drawing.Size(142, 6)
         '
-        'ReloaadToolStripMenuItem
+        'ReloadToolStripMenuItem
         '
-        Me.ReloaadToolStripMenuItem.Name = "ReloaadToolStripMenuItem"
-        Me.ReloaadToolStripMenuItem.Size = New System.Drawing.Size(145, 22)
-        Me.ReloaadToolStripMenuItem.Text = "Relo&ad"
+        Me.ReloadToolStripMenuItem.Name = "ReloadToolStripMenuItem"
+        Me.ReloadToolStripMenuItem.Size = New System.Drawing.Size(145, 22)
+        Me.ReloadToolStripMenuItem.Text = "Relo&ad"
         '
-        'RefreshToolStripMenuItem
+        'StopToolStripMenuItem1
         '
-        Me.RefreshToolStripMenuItem.Name = "RefreshToolStripMenuItem"
-        Me.RefreshToolStripMenuItem.Size = New System.Drawing.Size(145, 22)
-        Me.RefreshToolStripMenuItem.Text = "St&op"
+        Me.StopToolStripMenuItem1.Name = "StopToolStripMenuItem1"
+        Me.StopToolStripMenuItem1.Size = New System.Drawing.Size(145, 22)
+        Me.StopToolStripMenuItem1.Text = "St&op"
         '
         'ToolStripSeparator8
         '
@@ -436,7 +436,7 @@ Partial Class Form4
         'ContextMenuStrip2
         '
         Me.ContextMenuStrip2.BackColor = System.Drawing.Color.LightGray
-        Me.ContextMenuStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenLinkInNewTabToolStripMenuItem, Me.OpenInToolStripMenuItem, Me.ToolStripSeparator21, Me.PageInfoToolStripMenuItem1, Me.ToolStripSeparator24, Me.ViewPageSourceToolStripMenuItem, Me.ToolStripSeparator23, Me.SavePageAsToolStripMenuItem1, Me.ToolStripSeparator22, Me.SaveImageAsToolStripMenuItem1, Me.SaveImageAsToolStripMenuItem, Me.ToolStripSeparator29, Me.BookmarkThisPageToolStripMenuItem1, Me.ToolStripSeparator30, Me.InapectElementToolStripMenuItem, Me.CopyLinkLocationToolStripMenuItem})
+        Me.ContextMenuStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenLinkInNewTabToolStripMenuItem, Me.OpenInToolStripMenuItem, Me.ToolStripSeparator21, Me.PageInfoToolStripMenuItem1, Me.ToolStripSeparator24, Me.ViewPageSourceToolStripMenuItem, Me.ToolStripSeparator23, Me.SavePageAsToolStripMenuItem1, Me.ToolStripSeparator22, Me.SaveImageAsToolStripMenuItem1, Me.SaveImageAsToolStripMenuItem, Me.ToolStripSeparator29, Me.BookmarkThisPageToolStripMenuItem1, Me.ToolStripSeparator30, Me.InspectElementToolStripMenuItem1, Me.CopyLinkLocationToolStripMenuItem})
         Me.ContextMenuStrip2.Name = "ContextMenuStrip2"
         Me.ContextMenuStrip2.Size = New System.Drawing.Size(263, 260)
         '
@@ -521,11 +521,11 @@ Partial Class Form4
         Me.ToolStripSeparator30.Name = "ToolStripSeparator30"
         Me.ToolStripSeparator30.Size = New System.Drawing.Size(259, 6)
         '
-        'InapectElementToolStripMenuItem
+        'InspectElementToolStripMenuItem1
         '
-        Me.InapectElementToolStripMenuItem.Name = "InapectElementToolStripMenuItem"
-        Me.InapectElementToolStripMenuItem.Size = New System.Drawing.Size(262, 22)
-        Me.InapectElementToolStripMenuItem.Text = "Inapect Element"
+        Me.InspectElementToolStripMenuItem1.Name = "InspectElementToolStripMenuItem1"
+        Me.InspectElementToolStripMenuItem1.Size = New System.Drawing.Size(262, 22)
+        Me.InspectElementToolStripMenuItem1.Text = "Inapect Element"
         '
         'CopyLinkLocationToolStripMenuItem
         '
@@ -573,7 +573,7 @@ Partial Class Form4
         '
         'FileToolStripMenuItem
         '
-        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewTabToolStripMenuItem1, Me.NewWindowsToolStripMenuItem1, Me.NewSessionToolStripMenuItem, Me.ToolStripSeparator1, Me.ForwardToolStripMenuItem, Me.BackwardToolStripMenuItem, Me.ToolStripSeparator2, Me.StopToolStripMenuItem, Me.RefresjaToolStripMenuItem, Me.ToolStripSeparator3, Me.SaveImagesToolStripMenuItem, Me.ToolStripSeparator25, Me.InspectElementToolStripMenuItem, Me.ToolStripSeparator28, Me.OpenFileToolStripMenuItem, Me.SavePageAsToolStripMenuItem, Me.ToolStripSeparator4, Me.PrintToolStripMenuItem1, Me.PrintPreviewToolStripMenuItem, Me.ToolStripSeparator5, Me.ShowPropertiesToolStripMenuItem, Me.ExitToolStripMenuItem})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewTabToolStripMenuItem1, Me.NewWindowsToolStripMenuItem1, Me.NewSessionToolStripMenuItem, Me.ToolStripSeparator1, Me.ForwardToolStripMenuItem, Me.BackwardToolStripMenuItem, Me.ToolStripSeparator2, Me.StopToolStripMenuItem, Me.RefreshToolStripMenuItem, Me.ToolStripSeparator3, Me.SaveImagesToolStripMenuItem, Me.ToolStripSeparator25, Me.InspectElementToolStripMenuItem, Me.ToolStripSeparator28, Me.OpenFileToolStripMenuItem, Me.SavePageAsToolStripMenuItem, Me.ToolStripSeparator4, Me.PrintToolStripMenuItem1, Me.PrintPreviewToolStripMenuItem, Me.ToolStripSeparator5, Me.ShowPropertiesToolStripMenuItem, Me.ExitToolStripMenuItem})
         Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
         Me.FileToolStripMenuItem.Size = New System.Drawing.Size(37, 20)
         Me.FileToolStripMenuItem.Text = "F&ile"
@@ -632,11 +632,11 @@ Partial Class Form4
         Me.StopToolStripMenuItem.Size = New System.Drawing.Size(296, 22)
         Me.StopToolStripMenuItem.Text = "S&top"
         '
-        'RefresjaToolStripMenuItem
+        'RefreshToolStripMenuItem
         '
-        Me.RefresjaToolStripMenuItem.Name = "RefresjaToolStripMenuItem"
-        Me.RefresjaToolStripMenuItem.Size = New System.Drawing.Size(296, 22)
-        Me.RefresjaToolStripMenuItem.Text = "Refre&sh"
+        Me.RefreshToolStripMenuItem.Name = "RefreshToolStripMenuItem"
+        Me.RefreshToolStripMenuItem.Size = New System.Drawing.Size(296, 22)
+        Me.RefreshToolStripMenuItem.Text = "Refre&sh"
         '
         'ToolStripSeparator3
         '
@@ -724,7 +724,7 @@ Partial Class Form4
         '
         'EditToolStripMenuItem
         '
-        Me.EditToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CopyToolStripMenuItem, Me.CopyToolStripMenuItem1, Me.PasteToolStripMenuItem, Me.ToolStripSeparator10, Me.SelectAllToolStripMenuItem, Me.ToolStripSeparator11, Me.FndToolStripMenuItem})
+        Me.EditToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CopyToolStripMenuItem, Me.CopyToolStripMenuItem1, Me.PasteToolStripMenuItem, Me.ToolStripSeparator10, Me.SelectAllToolStripMenuItem, Me.ToolStripSeparator11, Me.FindToolStripMenuItem})
         Me.EditToolStripMenuItem.Name = "EditToolStripMenuItem"
         Me.EditToolStripMenuItem.Size = New System.Drawing.Size(39, 20)
         Me.EditToolStripMenuItem.Text = "E&dit"
@@ -764,11 +764,11 @@ Partial Class Form4
         Me.ToolStripSeparator11.Name = "ToolStripSeparator11"
         Me.ToolStripSeparator11.Size = New System.Drawing.Size(119, 6)
         '
-        'FndToolStripMenuItem
+        'FindToolStripMenuItem
         '
-        Me.FndToolStripMenuItem.Name = "FndToolStripMenuItem"
-        Me.FndToolStripMenuItem.Size = New System.Drawing.Size(122, 22)
-        Me.FndToolStripMenuItem.Text = "Find"
+        Me.FindToolStripMenuItem.Name = "FindToolStripMenuItem"
+        Me.FindToolStripMenuItem.Size = New System.Drawing.Size(122, 22)
+        Me.FindToolStripMenuItem.Text = "Find"
         '
         'OptionToolStripMenuItem
         '
@@ -927,19 +927,19 @@ Partial Class Form4
         '
         'ToolbarsToolStripMenuItem
         '
-        Me.ToolbarsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.StatusBArToolStripMenuItem1, Me.NavigationToolbarToolStripMenuItem1, Me.MenuBarToolStripMenuItem2})
+        Me.ToolbarsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.StatusBarToolStripMenuItem1, Me.NavigationToolbarToolStripMenuItem1, Me.MenuBarToolStripMenuItem2})
         Me.ToolbarsToolStripMenuItem.Name = "ToolbarsToolStripMenuItem"
         Me.ToolbarsToolStripMenuItem.Size = New System.Drawing.Size(167, 22)
         Me.ToolbarsToolStripMenuItem.Text = "Toolbars"
         '
-        'StatusBArToolStripMenuItem1
+        'StatusBarToolStripMenuItem1
         '
-        Me.StatusBArToolStripMenuItem1.BackColor = System.Drawing.SystemColors.Menu
-        Me.StatusBArToolStripMenuItem1.Checked = True
-        Me.StatusBArToolStripMenuItem1.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.StatusBArToolStripMenuItem1.Name = "StatusBArToolStripMenuItem1"
-        Me.StatusBArToolStripMenuItem1.Size = New System.Drawing.Size(176, 22)
-        Me.StatusBArToolStripMenuItem1.Text = "S&tatus Bar"
+        Me.StatusBarToolStripMenuItem1.BackColor = System.Drawing.SystemColors.Menu
+        Me.StatusBarToolStripMenuItem1.Checked = True
+        Me.StatusBarToolStripMenuItem1.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.StatusBarToolStripMenuItem1.Name = "StatusBarToolStripMenuItem1"
+        Me.StatusBarToolStripMenuItem1.Size = New System.Drawing.Size(176, 22)
+        Me.StatusBarToolStripMenuItem1.Text = "S&tatus Bar"
         '
         'NavigationToolbarToolStripMenuItem1
         '
@@ -966,18 +966,18 @@ Partial Class Form4
         '
         'ToolStripMenuItem3
         '
-        Me.ToolStripMenuItem3.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ZoomInnToolStripMenuItem, Me.ZoomOutToolStripMenuItem})
+        Me.ToolStripMenuItem3.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ZoomInToolStripMenuItem, Me.ZoomOutToolStripMenuItem})
         Me.ToolStripMenuItem3.Image = My.Resources.Resources.SEARCH
         Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
         Me.ToolStripMenuItem3.Size = New System.Drawing.Size(167, 22)
         Me.ToolStripMenuItem3.Text = "Zoom"
         '
-        'ZoomInnToolStripMenuItem
+        'ZoomInToolStripMenuItem
         '
-        Me.ZoomInnToolStripMenuItem.BackColor = System.Drawing.SystemColors.Menu
-        Me.ZoomInnToolStripMenuItem.Name = "ZoomInnToolStripMenuItem"
-        Me.ZoomInnToolStripMenuItem.Size = New System.Drawing.Size(182, 22)
-        Me.ZoomInnToolStripMenuItem.Text = "Zoom Inn    Ctrl + + "
+        Me.ZoomInToolStripMenuItem.BackColor = System.Drawing.SystemColors.Menu
+        Me.ZoomInToolStripMenuItem.Name = "ZoomInToolStripMenuItem"
+        Me.ZoomInToolStripMenuItem.Size = New System.Drawing.Size(182, 22)
+        Me.ZoomInToolStripMenuItem.Text = "Zoom Inn    Ctrl + + "
         '
         'ZoomOutToolStripMenuItem
         '
@@ -1047,7 +1047,7 @@ Partial Class Form4
         '
         'HistoryToolStripMenuItem
         '
-        Me.HistoryToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ShowAllHistoryToolStripMenuItem, Me.ViewAllBrowsersBrowswingHistoryToolStripMenuItem, Me.ToolStripSeparator6, Me.ClearAllBrowsingHistoryToolStripMenuItem, Me.ClearCookiesToolStripMenuItem1})
+        Me.HistoryToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ShowAllHistoryToolStripMenuItem, Me.ViewAllBrowsersBrowsingHistoryToolStripMenuItem, Me.ToolStripSeparator6, Me.ClearAllBrowsingHistoryToolStripMenuItem, Me.ClearCookiesToolStripMenuItem1})
         Me.HistoryToolStripMenuItem.Name = "HistoryToolStripMenuItem"
         Me.HistoryToolStripMenuItem.Size = New System.Drawing.Size(57, 20)
         Me.HistoryToolStripMenuItem.Text = "History"
@@ -1059,11 +1059,11 @@ Partial Class Form4
         Me.ShowAllHistoryToolStripMenuItem.Size = New System.Drawing.Size(271, 22)
         Me.ShowAllHistoryToolStripMenuItem.Text = "Show All History"
         '
-        'ViewAllBrowsersBrowswingHistoryToolStripMenuItem
+        'ViewAllBrowsersBrowsingHistoryToolStripMenuItem
         '
-        Me.ViewAllBrowsersBrowswingHistoryToolStripMenuItem.Name = "ViewAllBrowsersBrowswingHistoryToolStripMenuItem"
-        Me.ViewAllBrowsersBrowswingHistoryToolStripMenuItem.Size = New System.Drawing.Size(271, 22)
-        Me.ViewAllBrowsersBrowswingHistoryToolStripMenuItem.Text = "View All Browser's Browswing History"
+        Me.ViewAllBrowsersBrowsingHistoryToolStripMenuItem.Name = "ViewAllBrowsersBrowsingHistoryToolStripMenuItem"
+        Me.ViewAllBrowsersBrowsingHistoryToolStripMenuItem.Size = New System.Drawing.Size(271, 22)
+        Me.ViewAllBrowsersBrowsingHistoryToolStripMenuItem.Text = "View All Browser's Browswing History"
         '
         'ToolStripSeparator6
         '

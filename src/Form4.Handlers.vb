@@ -62,11 +62,11 @@ Partial Public Class Form4
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).GoBack()
     End Sub
 
-    Private Sub StopToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshToolStripMenuItem.Click
+    Private Sub StopToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StopToolStripMenuItem1.Click
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Stop()
     End Sub
 
-    Private Sub RefresjaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RefreshToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Refresh()
     End Sub
 
@@ -172,10 +172,10 @@ Partial Public Class Form4
     Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Refresh()
     End Sub
-    Private Sub RefresjaToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefresjaToolStripMenuItem.Click
+    Private Sub RefreshToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshToolStripMenuItem.Click
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Refresh()
     End Sub
-    Private Sub ReloaadToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReloaadToolStripMenuItem.Click
+    Private Sub ReloadToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReloadToolStripMenuItem.Click
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Refresh()
     End Sub
 
@@ -310,14 +310,14 @@ Partial Public Class Form4
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Document.ExecCommand("SelectAll", False, vbNull)
     End Sub
 
-    Private Sub FndToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FndToolStripMenuItem.Click
+    Private Sub FindToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindToolStripMenuItem.Click
         ' Focus must move to the browser first, or the Ctrl+F keystroke goes to whichever control
         ' has focus instead.
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Focus()
         System.Windows.Forms.SendKeys.Send("^f")
     End Sub
 
-    Private Sub ZoomInnToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZoomInnToolStripMenuItem.Click
+    Private Sub ZoomInToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZoomInToolStripMenuItem.Click
         Try
 
             Dim oDoc_ As Object = Nothing
@@ -363,9 +363,9 @@ Partial Public Class Form4
         System.Diagnostics.Process.Start("rundll32.exe", "InetCpl.cpl,ClearMyTracksByProcess 2")
     End Sub
 
-    Private Sub StatusBarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusBArToolStripMenuItem1.Click
-        StatusBArToolStripMenuItem1.Checked = Not StatusBArToolStripMenuItem1.Checked
-        StatusStrip1.Visible = StatusBArToolStripMenuItem1.Checked
+    Private Sub StatusBarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusBarToolStripMenuItem1.Click
+        StatusBarToolStripMenuItem1.Checked = Not StatusBarToolStripMenuItem1.Checked
+        StatusStrip1.Visible = StatusBarToolStripMenuItem1.Checked
     End Sub
 
     Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton5.Click, NewTabToolStripMenuItem1.Click
@@ -585,7 +585,7 @@ Partial Public Class Form4
         End If
     End Sub
 
-    Private Sub InspectElementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InspectElementToolStripMenuItem.Click, InapectElementToolStripMenuItem.Click
+    Private Sub InspectElementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InspectElementToolStripMenuItem.Click, InspectElementToolStripMenuItem1.Click
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Navigate("javascript:document.body.contentEditable='true'; document.designMode='on'; void 0")
     End Sub
 
@@ -709,7 +709,7 @@ Partial Public Class Form4
         My.Settings.Save()
     End Sub
 
-    Private Sub ViewAllBrowsersBrowswingHistoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewAllBrowsersBrowswingHistoryToolStripMenuItem.Click
+    Private Sub ViewAllBrowsersBrowsingHistoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewAllBrowsersBrowsingHistoryToolStripMenuItem.Click
         System.Diagnostics.Process.Start(Environment.GetFolderPath(Environment.SpecialFolder.History))
     End Sub
 

@@ -3,7 +3,7 @@ Partial Class Form4
 
     Friend WithEvents ViewPageSourceToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolbarsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents StatusBArToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusBarToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents NavigationToolbarToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuBarToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
@@ -28,9 +28,9 @@ Partial Class Form4
     Friend WithEvents BookmarkThisPageToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SaveImagesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator25 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents InapectElementToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InspectElementToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ShowAllHistoryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ViewAllBrowsersBrowswingHistoryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewAllBrowsersBrowsingHistoryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator26 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents GetAllLinksToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents GetIPFromHostNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -21,7 +21,7 @@ Partial Class Form7
         Me.ForwardToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.BackToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator17 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ReloaadToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ReloadToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.StopToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator9 = New System.Windows.Forms.ToolStripSeparator()
         Me.MenuBarToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
@@ -60,7 +60,7 @@ Partial Class Form7
         Me.BookmarkThisPageToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator33 = New System.Windows.Forms.ToolStripSeparator()
         Me.InspectElementToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.CopyLinkLoactionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.CopyLinkLocationToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
         Me.TabItem1 = New DevComponents.DotNetBar.TabItem(Me.components)
         Me.TabControlPanel2 = New DevComponents.DotNetBar.TabControlPanel()
@@ -86,7 +86,7 @@ Partial Class Form7
         Me.BackwardToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
         Me.StopToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.RefresjaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.RefreshToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator28 = New System.Windows.Forms.ToolStripSeparator()
         Me.SaveImagesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
@@ -108,7 +108,7 @@ Partial Class Form7
         Me.ToolStripSeparator14 = New System.Windows.Forms.ToolStripSeparator()
         Me.SelectAllToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator12 = New System.Windows.Forms.ToolStripSeparator()
-        Me.FndToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.FindToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.OptionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.PrintToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.PrintToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
@@ -116,7 +116,7 @@ Partial Class Form7
         Me.PrintScreenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.PrintScreenToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.SavePrintScreenAsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.PAgeSrtupToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.PageSetupToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator6 = New System.Windows.Forms.ToolStripSeparator()
         Me.ProxyToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator25 = New System.Windows.Forms.ToolStripSeparator()
@@ -140,7 +140,7 @@ Partial Class Form7
         Me.MenuBarToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator11 = New System.Windows.Forms.ToolStripSeparator()
         Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ZoomInnToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ZoomInToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ZoomOutToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator16 = New System.Windows.Forms.ToolStripSeparator()
         Me.ViewPageSourceToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
@@ -155,7 +155,7 @@ Partial Class Form7
         Me.ShowBookmarksToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HistoryToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ShowToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ViewAllBrowsersBrowswingHistoryToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ViewAllBrowsersBrowsingHistoryToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator18 = New System.Windows.Forms.ToolStripSeparator()
         Me.ClearAllBrowsingHistoryToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ClearCookiesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -210,7 +210,7 @@ Partial Class Form7
         '
         'ContextMenuStrip1
         '
-        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewWindowsToolStripMenuItem, Me.ToolStripSeparator7, Me.NewTabToolStripMenuItem, Me.CloseTabToolStripMenuItem, Me.ToolStripSeparator8, Me.ForwardToolStripMenuItem1, Me.BackToolStripMenuItem, Me.ToolStripSeparator17, Me.ReloaadToolStripMenuItem, Me.StopToolStripMenuItem1, Me.ToolStripSeparator9, Me.MenuBarToolStripMenuItem1, Me.AToolStripMenuItem})
+        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewWindowsToolStripMenuItem, Me.ToolStripSeparator7, Me.NewTabToolStripMenuItem, Me.CloseTabToolStripMenuItem, Me.ToolStripSeparator8, Me.ForwardToolStripMenuItem1, Me.BackToolStripMenuItem, Me.ToolStripSeparator17, Me.ReloadToolStripMenuItem, Me.StopToolStripMenuItem1, Me.ToolStripSeparator9, Me.MenuBarToolStripMenuItem1, Me.AToolStripMenuItem})
         Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
         Me.ContextMenuStrip1.Size = New System.Drawing.Size(146, 226)
         '
@@ -262,11 +262,11 @@ Partial Class Form7
         Me.ToolStripSeparator17.Name = "ToolStripSeparator17"
         Me.ToolStripSeparator17.Size = New System.Drawing.Size(142, 6)
         '
-        'ReloaadToolStripMenuItem
+        'ReloadToolStripMenuItem
         '
-        Me.ReloaadToolStripMenuItem.Name = "ReloaadToolStripMenuItem"
-        Me.ReloaadToolStripMenuItem.Size = New System.Drawing.Size(145, 22)
-        Me.ReloaadToolStripMenuItem.Text = "Rel&oad"
+        Me.ReloadToolStripMenuItem.Name = "ReloadToolStripMenuItem"
+        Me.ReloadToolStripMenuItem.Size = New System.Drawing.Size(145, 22)
+        Me.ReloadToolStripMenuItem.Text = "Rel&oad"
         '
         'StopToolStripMenuItem1
         '
@@ -446,7 +446,7 @@ Partial Class Form7
         'ContextMenuStrip2
         '
         Me.ContextMenuStrip2.BackColor = System.Drawing.Color.LightGray
-        Me.ContextMenuStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AsToolStripMenuItem, Me.OpenInANewWindowToolStripMenuItem, Me.ToolStripSeparator20, Me.PageInfoToolStripMenuItem1, Me.ToolStripSeparator21, Me.ViewPageSourceToolStripMenuItem, Me.ToolStripSeparator23, Me.SavePageAsToolStripMenuItem1, Me.ToolStripSeparator22, Me.SaveImagesToolStripMenuItem1, Me.SaveImageAsToolStripMenuItem, Me.ToolStripSeparator30, Me.BookmarkThisPageToolStripMenuItem1, Me.ToolStripSeparator33, Me.InspectElementToolStripMenuItem, Me.ToolStripSeparator35, Me.CopyLinkLoactionToolStripMenuItem})
+        Me.ContextMenuStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AsToolStripMenuItem, Me.OpenInANewWindowToolStripMenuItem, Me.ToolStripSeparator20, Me.PageInfoToolStripMenuItem1, Me.ToolStripSeparator21, Me.ViewPageSourceToolStripMenuItem, Me.ToolStripSeparator23, Me.SavePageAsToolStripMenuItem1, Me.ToolStripSeparator22, Me.SaveImagesToolStripMenuItem1, Me.SaveImageAsToolStripMenuItem, Me.ToolStripSeparator30, Me.BookmarkThisPageToolStripMenuItem1, Me.ToolStripSeparator33, Me.InspectElementToolStripMenuItem, Me.ToolStripSeparator35, Me.CopyLinkLocationToolStripMenuItem})
         Me.ContextMenuStrip2.Name = "ContextMenuStrip2"
         Me.ContextMenuStrip2.Size = New System.Drawing.Size(263, 288)
         '
@@ -537,11 +537,11 @@ Partial Class Form7
         Me.InspectElementToolStripMenuItem.Size = New System.Drawing.Size(262, 22)
         Me.InspectElementToolStripMenuItem.Text = "Inspect Element"
         '
-        'CopyLinkLoactionToolStripMenuItem
+        'CopyLinkLocationToolStripMenuItem
         '
-        Me.CopyLinkLoactionToolStripMenuItem.Name = "CopyLinkLoactionToolStripMenuItem"
-        Me.CopyLinkLoactionToolStripMenuItem.Size = New System.Drawing.Size(262, 22)
-        Me.CopyLinkLoactionToolStripMenuItem.Text = "Copy Link Lo&action"
+        Me.CopyLinkLocationToolStripMenuItem.Name = "CopyLinkLocationToolStripMenuItem"
+        Me.CopyLinkLocationToolStripMenuItem.Size = New System.Drawing.Size(262, 22)
+        Me.CopyLinkLocationToolStripMenuItem.Text = "Copy Link Lo&action"
         '
         'ImageList1
         '
@@ -721,7 +721,7 @@ Partial Class Form7
         '
         'FileToolStripMenuItem
         '
-        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewTabToolStripMenuItem1, Me.NewWindowsToolStripMenuItem1, Me.NewSessionToolStripMenuItem, Me.ToolStripSeparator10, Me.ForwardToolStripMenuItem, Me.BackwardToolStripMenuItem, Me.ToolStripSeparator4, Me.StopToolStripMenuItem, Me.RefresjaToolStripMenuItem, Me.ToolStripSeparator28, Me.SaveImagesToolStripMenuItem, Me.ToolStripSeparator2, Me.InspectElementToolStripMenuItem1, Me.ToolStripSeparator32, Me.OpenFileToolStripMenuItem, Me.SavePageAsToolStripMenuItem, Me.ToolStripSeparator1, Me.PageSetupToolStripMenuItem, Me.PrintPreviewToolStripMenuItem, Me.ToolStripSeparator27, Me.ShowPropertiesToolStripMenuItem, Me.ToolStripSeparator3, Me.ExitToolStripMenuItem})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewTabToolStripMenuItem1, Me.NewWindowsToolStripMenuItem1, Me.NewSessionToolStripMenuItem, Me.ToolStripSeparator10, Me.ForwardToolStripMenuItem, Me.BackwardToolStripMenuItem, Me.ToolStripSeparator4, Me.StopToolStripMenuItem, Me.RefreshToolStripMenuItem, Me.ToolStripSeparator28, Me.SaveImagesToolStripMenuItem, Me.ToolStripSeparator2, Me.InspectElementToolStripMenuItem1, Me.ToolStripSeparator32, Me.OpenFileToolStripMenuItem, Me.SavePageAsToolStripMenuItem, Me.ToolStripSeparator1, Me.PageSetupToolStripMenuItem, Me.PrintPreviewToolStripMenuItem, Me.ToolStripSeparator27, Me.ShowPropertiesToolStripMenuItem, Me.ToolStripSeparator3, Me.ExitToolStripMenuItem})
         Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
         Me.FileToolStripMenuItem.Size = New System.Drawing.Size(37, 20)
         Me.FileToolStripMenuItem.Text = "F&ile"
@@ -780,11 +780,11 @@ Partial Class Form7
         Me.StopToolStripMenuItem.Size = New System.Drawing.Size(239, 22)
         Me.StopToolStripMenuItem.Text = "S&top"
         '
-        'RefresjaToolStripMenuItem
+        'RefreshToolStripMenuItem
         '
-        Me.RefresjaToolStripMenuItem.Name = "RefresjaToolStripMenuItem"
-        Me.RefresjaToolStripMenuItem.Size = New System.Drawing.Size(239, 22)
-        Me.RefresjaToolStripMenuItem.Text = "Refre&sh"
+        Me.RefreshToolStripMenuItem.Name = "RefreshToolStripMenuItem"
+        Me.RefreshToolStripMenuItem.Size = New System.Drawing.Size(239, 22)
+        Me.RefreshToolStripMenuItem.Text = "Refre&sh"
         '
         'ToolStripSeparator28
         '
@@ -877,7 +877,7 @@ Partial Class Form7
         '
         'EditToolStripMenuItem
         '
-        Me.EditToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CopyToolStripMenuItem, Me.CopyToolStripMenuItem1, Me.PasteToolStripMenuItem, Me.ToolStripSeparator14, Me.SelectAllToolStripMenuItem, Me.ToolStripSeparator12, Me.FndToolStripMenuItem})
+        Me.EditToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CopyToolStripMenuItem, Me.CopyToolStripMenuItem1, Me.PasteToolStripMenuItem, Me.ToolStripSeparator14, Me.SelectAllToolStripMenuItem, Me.ToolStripSeparator12, Me.FindToolStripMenuItem})
         Me.EditToolStripMenuItem.Name = "EditToolStripMenuItem"
         Me.EditToolStripMenuItem.Size = New System.Drawing.Size(39, 20)
         Me.EditToolStripMenuItem.Text = "E&dit"
@@ -918,11 +918,11 @@ Partial Class Form7
         Me.ToolStripSeparator12.Name = "ToolStripSeparator12"
         Me.ToolStripSeparator12.Size = New System.Drawing.Size(119, 6)
         '
-        'FndToolStripMenuItem
+        'FindToolStripMenuItem
         '
-        Me.FndToolStripMenuItem.Name = "FndToolStripMenuItem"
-        Me.FndToolStripMenuItem.Size = New System.Drawing.Size(122, 22)
-        Me.FndToolStripMenuItem.Text = "Find"
+        Me.FindToolStripMenuItem.Name = "FindToolStripMenuItem"
+        Me.FindToolStripMenuItem.Size = New System.Drawing.Size(122, 22)
+        Me.FindToolStripMenuItem.Text = "Find"
         '
         'OptionToolStripMenuItem
         '
@@ -933,7 +933,7 @@ Partial Class Form7
         '
         'PrintToolStripMenuItem
         '
-        Me.PrintToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PrintToolStripMenuItem1, Me.PrintPreviewToolStripMenuItem1, Me.PrintScreenToolStripMenuItem, Me.PAgeSrtupToolStripMenuItem})
+        Me.PrintToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PrintToolStripMenuItem1, Me.PrintPreviewToolStripMenuItem1, Me.PrintScreenToolStripMenuItem, Me.PageSetupToolStripMenuItem1})
         Me.PrintToolStripMenuItem.Image = My.Resources.Resources.index1
         Me.PrintToolStripMenuItem.Name = "PrintToolStripMenuItem"
         Me.PrintToolStripMenuItem.Size = New System.Drawing.Size(208, 22)
@@ -975,12 +975,12 @@ Partial Class Form7
         Me.SavePrintScreenAsToolStripMenuItem.Size = New System.Drawing.Size(186, 22)
         Me.SavePrintScreenAsToolStripMenuItem.Text = "Save Print Scre&en As.."
         '
-        'PAgeSrtupToolStripMenuItem
+        'PageSetupToolStripMenuItem1
         '
-        Me.PAgeSrtupToolStripMenuItem.BackColor = System.Drawing.SystemColors.Menu
-        Me.PAgeSrtupToolStripMenuItem.Name = "PAgeSrtupToolStripMenuItem"
-        Me.PAgeSrtupToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
-        Me.PAgeSrtupToolStripMenuItem.Text = "Page Set&up"
+        Me.PageSetupToolStripMenuItem1.BackColor = System.Drawing.SystemColors.Menu
+        Me.PageSetupToolStripMenuItem1.Name = "PageSetupToolStripMenuItem1"
+        Me.PageSetupToolStripMenuItem1.Size = New System.Drawing.Size(152, 22)
+        Me.PageSetupToolStripMenuItem1.Text = "Page Set&up"
         '
         'ToolStripSeparator6
         '
@@ -1120,18 +1120,18 @@ Partial Class Form7
         '
         'ToolStripMenuItem3
         '
-        Me.ToolStripMenuItem3.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ZoomInnToolStripMenuItem, Me.ZoomOutToolStripMenuItem})
+        Me.ToolStripMenuItem3.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ZoomInToolStripMenuItem, Me.ZoomOutToolStripMenuItem})
         Me.ToolStripMenuItem3.Image = My.Resources.Resources.SEARCH
         Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
         Me.ToolStripMenuItem3.Size = New System.Drawing.Size(167, 22)
         Me.ToolStripMenuItem3.Text = "Zoom"
         '
-        'ZoomInnToolStripMenuItem
+        'ZoomInToolStripMenuItem
         '
-        Me.ZoomInnToolStripMenuItem.BackColor = System.Drawing.SystemColors.Menu
-        Me.ZoomInnToolStripMenuItem.Name = "ZoomInnToolStripMenuItem"
-        Me.ZoomInnToolStripMenuItem.Size = New System.Drawing.Size(182, 22)
-        Me.ZoomInnToolStripMenuItem.Text = "Zoom Inn    Ctrl + + "
+        Me.ZoomInToolStripMenuItem.BackColor = System.Drawing.SystemColors.Menu
+        Me.ZoomInToolStripMenuItem.Name = "ZoomInToolStripMenuItem"
+        Me.ZoomInToolStripMenuItem.Size = New System.Drawing.Size(182, 22)
+        Me.ZoomInToolStripMenuItem.Text = "Zoom Inn    Ctrl + + "
         '
         'ZoomOutToolStripMenuItem
         '
@@ -1208,7 +1208,7 @@ Partial Class Form7
         '
         'HistoryToolStripMenuItem
         '
-        Me.HistoryToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ShowToolStripMenuItem, Me.ViewAllBrowsersBrowswingHistoryToolStripMenuItem, Me.ToolStripSeparator18, Me.ClearAllBrowsingHistoryToolStripMenuItem, Me.ClearCookiesToolStripMenuItem})
+        Me.HistoryToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ShowToolStripMenuItem, Me.ViewAllBrowsersBrowsingHistoryToolStripMenuItem, Me.ToolStripSeparator18, Me.ClearAllBrowsingHistoryToolStripMenuItem, Me.ClearCookiesToolStripMenuItem})
         Me.HistoryToolStripMenuItem.Name = "HistoryToolStripMenuItem"
         Me.HistoryToolStripMenuItem.Size = New System.Drawing.Size(57, 20)
         Me.HistoryToolStripMenuItem.Text = "History"
@@ -1220,11 +1220,11 @@ Partial Class Form7
         Me.ShowToolStripMenuItem.Size = New System.Drawing.Size(271, 22)
         Me.ShowToolStripMenuItem.Text = "Show All History"
         '
-        'ViewAllBrowsersBrowswingHistoryToolStripMenuItem
+        'ViewAllBrowsersBrowsingHistoryToolStripMenuItem
         '
-        Me.ViewAllBrowsersBrowswingHistoryToolStripMenuItem.Name = "ViewAllBrowsersBrowswingHistoryToolStripMenuItem"
-        Me.ViewAllBrowsersBrowswingHistoryToolStripMenuItem.Size = New System.Drawing.Size(271, 22)
-        Me.ViewAllBrowsersBrowswingHistoryToolStripMenuItem.Text = "View All Browser's Browswing History"
+        Me.ViewAllBrowsersBrowsingHistoryToolStripMenuItem.Name = "ViewAllBrowsersBrowsingHistoryToolStripMenuItem"
+        Me.ViewAllBrowsersBrowsingHistoryToolStripMenuItem.Size = New System.Drawing.Size(271, 22)
+        Me.ViewAllBrowsersBrowsingHistoryToolStripMenuItem.Text = "View All Browser's Browswing History"
         '
         'ToolStripSeparator18
         '

@@ -99,7 +99,7 @@ Partial Public Class Form7
         End Try
     End Sub
 
-    Private Sub RefresjaToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles RefresjaToolStripMenuItem.Click
+    Private Sub RefreshToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles RefreshToolStripMenuItem.Click
 
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Refresh()
 
@@ -111,7 +111,7 @@ Partial Public Class Form7
 
     End Sub
 
-    Private Sub ReloaadToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ReloaadToolStripMenuItem.Click
+    Private Sub ReloadToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ReloadToolStripMenuItem.Click
 
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Refresh()
 
@@ -322,7 +322,7 @@ Partial Public Class Form7
 
     End Sub
 
-    Private Sub FndToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles FndToolStripMenuItem.Click
+    Private Sub FindToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles FindToolStripMenuItem.Click
 
         ' The browser must have focus first, because SendKeys goes to the focused control; Ctrl+F
         ' then opens the browser's own find dialog.
@@ -331,7 +331,7 @@ Partial Public Class Form7
 
     End Sub
 
-    Private Sub ZoomInnToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ZoomInnToolStripMenuItem.Click
+    Private Sub ZoomInToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ZoomInToolStripMenuItem.Click
 
         Try
 

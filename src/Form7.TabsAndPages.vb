@@ -474,7 +474,7 @@ Partial Public Class Form7
     Private Sub ShowTabToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub PAgeSrtupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PAgeSrtupToolStripMenuItem.Click
+    Private Sub PageSetupToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PageSetupToolStripMenuItem1.Click
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ShowPageSetupDialog()
     End Sub
 

@@ -7,7 +7,7 @@ Partial Class Form7
     Friend WithEvents PrintScreenToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator25 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripSeparator26 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents PAgeSrtupToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PageSetupToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolbarsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusBarToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents NavigationToolbarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -27,7 +27,7 @@ Partial Class Form7
     Friend WithEvents ToolStripSeparator28 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents SaveImagesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator29 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ViewAllBrowsersBrowswingHistoryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewAllBrowsersBrowsingHistoryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TabControlPanel2 As DevComponents.DotNetBar.TabControlPanel
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents TabControlPanel1 As DevComponents.DotNetBar.TabControlPanel

@@ -147,7 +147,7 @@ Partial Public Class Form7
 
     End Sub
 
-    Private Sub ViewAllBrowsersBrowswingHistoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewAllBrowsersBrowswingHistoryToolStripMenuItem.Click
+    Private Sub ViewAllBrowsersBrowsingHistoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewAllBrowsersBrowsingHistoryToolStripMenuItem.Click
         ' Opens the Windows History special folder in the shell rather than inside a tab.
         System.Diagnostics.Process.Start(Environment.GetFolderPath(Environment.SpecialFolder.History))
 
@@ -234,7 +234,7 @@ Partial Public Class Form7
 
     End Sub
 
-    Private Sub CopyLinkLoactionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyLinkLoactionToolStripMenuItem.Click
+    Private Sub CopyLinkLocationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyLinkLocationToolStripMenuItem.Click
         On Error Resume Next
         Dim elem As HtmlElement = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Document.ActiveElement
         Dim l As String = elem.GetAttribute("href")

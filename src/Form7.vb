@@ -14,7 +14,7 @@ Partial Public Class Form7
     Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
-    Friend WithEvents CopyLinkLoactionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyLinkLocationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TextBox4 As System.Windows.Forms.TextBox
     Friend WithEvents SaveImagesToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ChangeThemeToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem

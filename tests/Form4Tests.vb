@@ -102,10 +102,10 @@ Public Class Form4Tests
                 End Using
 
                 ' View > Toolbars > Status Bar hides and shows the status bar.
-                f4.StatusBArToolStripMenuItem1.PerformClick()
-                Assert.False(f4.StatusBArToolStripMenuItem1.Checked)
+                f4.StatusBarToolStripMenuItem1.PerformClick()
+                Assert.False(f4.StatusBarToolStripMenuItem1.Checked)
                 Assert.False(f4.StatusStrip1.Visible)
-                f4.StatusBArToolStripMenuItem1.PerformClick()
+                f4.StatusBarToolStripMenuItem1.PerformClick()
                 Assert.True(f4.StatusStrip1.Visible)
             End Sub)
     End Sub
