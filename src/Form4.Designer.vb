@@ -44,7 +44,7 @@ Partial Class Form4
         Me.TabControl1 = New DevComponents.DotNetBar.TabControl()
         Me.ContextMenuStrip2 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.OpenLinkInNewTabToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.OpenInToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.OpenInANewWindowToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator21 = New System.Windows.Forms.ToolStripSeparator()
         Me.PageInfoToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator24 = New System.Windows.Forms.ToolStripSeparator()
@@ -52,8 +52,8 @@ Partial Class Form4
         Me.ToolStripSeparator23 = New System.Windows.Forms.ToolStripSeparator()
         Me.SavePageAsToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator22 = New System.Windows.Forms.ToolStripSeparator()
-        Me.SaveImageAsToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.SaveImageAsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SaveAllImagesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator29 = New System.Windows.Forms.ToolStripSeparator()
         Me.BookmarkThisPageToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator30 = New System.Windows.Forms.ToolStripSeparator()
@@ -87,14 +87,14 @@ Partial Class Form4
         Me.ShowPropertiesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.EditToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.CutToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.CopyToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.CopyToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.PasteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator10 = New System.Windows.Forms.ToolStripSeparator()
         Me.SelectAllToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator11 = New System.Windows.Forms.ToolStripSeparator()
         Me.FindToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.OptionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.PrintToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.PrintToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
         Me.PrintPreviewToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
@@ -113,7 +113,7 @@ Partial Class Form4
         Me.ToolStripSeparator27 = New System.Windows.Forms.ToolStripSeparator()
         Me.OnScreenKeyboardToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator16 = New System.Windows.Forms.ToolStripSeparator()
-        Me.OptionToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.InternetOptionsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator26 = New System.Windows.Forms.ToolStripSeparator()
         Me.GetAllLinksToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.GetIPFromHostNameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -436,7 +436,7 @@ Partial Class Form4
         'ContextMenuStrip2
         '
         Me.ContextMenuStrip2.BackColor = System.Drawing.Color.LightGray
-        Me.ContextMenuStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenLinkInNewTabToolStripMenuItem, Me.OpenInToolStripMenuItem, Me.ToolStripSeparator21, Me.PageInfoToolStripMenuItem1, Me.ToolStripSeparator24, Me.ViewPageSourceToolStripMenuItem, Me.ToolStripSeparator23, Me.SavePageAsToolStripMenuItem1, Me.ToolStripSeparator22, Me.SaveImageAsToolStripMenuItem1, Me.SaveImageAsToolStripMenuItem, Me.ToolStripSeparator29, Me.BookmarkThisPageToolStripMenuItem1, Me.ToolStripSeparator30, Me.InspectElementToolStripMenuItem1, Me.CopyLinkLocationToolStripMenuItem})
+        Me.ContextMenuStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenLinkInNewTabToolStripMenuItem, Me.OpenInANewWindowToolStripMenuItem, Me.ToolStripSeparator21, Me.PageInfoToolStripMenuItem1, Me.ToolStripSeparator24, Me.ViewPageSourceToolStripMenuItem, Me.ToolStripSeparator23, Me.SavePageAsToolStripMenuItem1, Me.ToolStripSeparator22, Me.SaveImageAsToolStripMenuItem, Me.SaveAllImagesToolStripMenuItem, Me.ToolStripSeparator29, Me.BookmarkThisPageToolStripMenuItem1, Me.ToolStripSeparator30, Me.InspectElementToolStripMenuItem1, Me.CopyLinkLocationToolStripMenuItem})
         Me.ContextMenuStrip2.Name = "ContextMenuStrip2"
         Me.ContextMenuStrip2.Size = New System.Drawing.Size(263, 260)
         '
@@ -446,11 +446,11 @@ Partial Class Form4
         Me.OpenLinkInNewTabToolStripMenuItem.Size = New System.Drawing.Size(262, 22)
         Me.OpenLinkInNewTabToolStripMenuItem.Text = "Open Li&nk In Ne&w Tab..."
         '
-        'OpenInToolStripMenuItem
+        'OpenInANewWindowToolStripMenuItem
         '
-        Me.OpenInToolStripMenuItem.Name = "OpenInToolStripMenuItem"
-        Me.OpenInToolStripMenuItem.Size = New System.Drawing.Size(262, 22)
-        Me.OpenInToolStripMenuItem.Text = "Open In A New Win&dow"
+        Me.OpenInANewWindowToolStripMenuItem.Name = "OpenInANewWindowToolStripMenuItem"
+        Me.OpenInANewWindowToolStripMenuItem.Size = New System.Drawing.Size(262, 22)
+        Me.OpenInANewWindowToolStripMenuItem.Text = "Open In A New Win&dow"
         '
         'ToolStripSeparator21
         '
@@ -493,17 +493,17 @@ Partial Class Form4
         Me.ToolStripSeparator22.Name = "ToolStripSeparator22"
         Me.ToolStripSeparator22.Size = New System.Drawing.Size(259, 6)
         '
-        'SaveImageAsToolStripMenuItem1
-        '
-        Me.SaveImageAsToolStripMenuItem1.Name = "SaveImageAsToolStripMenuItem1"
-        Me.SaveImageAsToolStripMenuItem1.Size = New System.Drawing.Size(262, 22)
-        Me.SaveImageAsToolStripMenuItem1.Text = "Save Image As.."
-        '
         'SaveImageAsToolStripMenuItem
         '
         Me.SaveImageAsToolStripMenuItem.Name = "SaveImageAsToolStripMenuItem"
         Me.SaveImageAsToolStripMenuItem.Size = New System.Drawing.Size(262, 22)
-        Me.SaveImageAsToolStripMenuItem.Text = "Save all i&mages from this webpage.."
+        Me.SaveImageAsToolStripMenuItem.Text = "Save Image As.."
+        '
+        'SaveAllImagesToolStripMenuItem
+        '
+        Me.SaveAllImagesToolStripMenuItem.Name = "SaveAllImagesToolStripMenuItem"
+        Me.SaveAllImagesToolStripMenuItem.Size = New System.Drawing.Size(262, 22)
+        Me.SaveAllImagesToolStripMenuItem.Text = "Save all i&mages from this webpage.."
         '
         'ToolStripSeparator29
         '
@@ -564,7 +564,7 @@ Partial Class Form4
         Me.MenuStrip1.BackgroundImage = My.Resources.Resources.LightBlueBackgroundBMP1
         Me.MenuStrip1.ContextMenuStrip = Me.ContextMenuStrip1
         Me.MenuStrip1.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem, Me.EditToolStripMenuItem, Me.OptionToolStripMenuItem, Me.ViewToolStripMenuItem, Me.BookmarksToolStripMenuItem, Me.HistoryToolStripMenuItem, Me.HelpToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem, Me.EditToolStripMenuItem, Me.ToolsToolStripMenuItem, Me.ViewToolStripMenuItem, Me.BookmarksToolStripMenuItem, Me.HistoryToolStripMenuItem, Me.HelpToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(1276, 24)
@@ -724,23 +724,23 @@ Partial Class Form4
         '
         'EditToolStripMenuItem
         '
-        Me.EditToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CopyToolStripMenuItem, Me.CopyToolStripMenuItem1, Me.PasteToolStripMenuItem, Me.ToolStripSeparator10, Me.SelectAllToolStripMenuItem, Me.ToolStripSeparator11, Me.FindToolStripMenuItem})
+        Me.EditToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CutToolStripMenuItem, Me.CopyToolStripMenuItem, Me.PasteToolStripMenuItem, Me.ToolStripSeparator10, Me.SelectAllToolStripMenuItem, Me.ToolStripSeparator11, Me.FindToolStripMenuItem})
         Me.EditToolStripMenuItem.Name = "EditToolStripMenuItem"
         Me.EditToolStripMenuItem.Size = New System.Drawing.Size(39, 20)
         Me.EditToolStripMenuItem.Text = "E&dit"
         '
+        'CutToolStripMenuItem
+        '
+        Me.CutToolStripMenuItem.Image = My.Resources.Resources.clipboard_cut
+        Me.CutToolStripMenuItem.Name = "CutToolStripMenuItem"
+        Me.CutToolStripMenuItem.Size = New System.Drawing.Size(122, 22)
+        Me.CutToolStripMenuItem.Text = "Cut"
+        '
         'CopyToolStripMenuItem
         '
-        Me.CopyToolStripMenuItem.Image = My.Resources.Resources.clipboard_cut
         Me.CopyToolStripMenuItem.Name = "CopyToolStripMenuItem"
         Me.CopyToolStripMenuItem.Size = New System.Drawing.Size(122, 22)
-        Me.CopyToolStripMenuItem.Text = "Cut"
-        '
-        'CopyToolStripMenuItem1
-        '
-        Me.CopyToolStripMenuItem1.Name = "CopyToolStripMenuItem1"
-        Me.CopyToolStripMenuItem1.Size = New System.Drawing.Size(122, 22)
-        Me.CopyToolStripMenuItem1.Text = "Copy"
+        Me.CopyToolStripMenuItem.Text = "Copy"
         '
         'PasteToolStripMenuItem
         '
@@ -770,12 +770,12 @@ Partial Class Form4
         Me.FindToolStripMenuItem.Size = New System.Drawing.Size(122, 22)
         Me.FindToolStripMenuItem.Text = "Find"
         '
-        'OptionToolStripMenuItem
+        'ToolsToolStripMenuItem
         '
-        Me.OptionToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PrintToolStripMenuItem, Me.ToolStripSeparator15, Me.EnabledProxyToolStripMenuItem, Me.ToolStripSeparator14, Me.PageInfoToolStripMenuItem, Me.ToolStripSeparator19, Me.CheckConnectionToolStripMenuItem, Me.ToolStripSeparator20, Me.OpenPDFToolStripMenuItem, Me.ToolStripSeparator27, Me.OnScreenKeyboardToolStripMenuItem, Me.ToolStripSeparator16, Me.OptionToolStripMenuItem1, Me.ToolStripSeparator26, Me.GetAllLinksToolStripMenuItem, Me.GetIPFromHostNameToolStripMenuItem, Me.ProxyGrabberToolStripMenuItem})
-        Me.OptionToolStripMenuItem.Name = "OptionToolStripMenuItem"
-        Me.OptionToolStripMenuItem.Size = New System.Drawing.Size(48, 20)
-        Me.OptionToolStripMenuItem.Text = "Tools"
+        Me.ToolsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PrintToolStripMenuItem, Me.ToolStripSeparator15, Me.EnabledProxyToolStripMenuItem, Me.ToolStripSeparator14, Me.PageInfoToolStripMenuItem, Me.ToolStripSeparator19, Me.CheckConnectionToolStripMenuItem, Me.ToolStripSeparator20, Me.OpenPDFToolStripMenuItem, Me.ToolStripSeparator27, Me.OnScreenKeyboardToolStripMenuItem, Me.ToolStripSeparator16, Me.InternetOptionsToolStripMenuItem, Me.ToolStripSeparator26, Me.GetAllLinksToolStripMenuItem, Me.GetIPFromHostNameToolStripMenuItem, Me.ProxyGrabberToolStripMenuItem})
+        Me.ToolsToolStripMenuItem.Name = "ToolsToolStripMenuItem"
+        Me.ToolsToolStripMenuItem.Size = New System.Drawing.Size(48, 20)
+        Me.ToolsToolStripMenuItem.Text = "Tools"
         '
         'PrintToolStripMenuItem
         '
@@ -889,11 +889,11 @@ Partial Class Form4
         Me.ToolStripSeparator16.Name = "ToolStripSeparator16"
         Me.ToolStripSeparator16.Size = New System.Drawing.Size(205, 6)
         '
-        'OptionToolStripMenuItem1
+        'InternetOptionsToolStripMenuItem
         '
-        Me.OptionToolStripMenuItem1.Name = "OptionToolStripMenuItem1"
-        Me.OptionToolStripMenuItem1.Size = New System.Drawing.Size(208, 22)
-        Me.OptionToolStripMenuItem1.Text = "Internet Opti&ons"
+        Me.InternetOptionsToolStripMenuItem.Name = "InternetOptionsToolStripMenuItem"
+        Me.InternetOptionsToolStripMenuItem.Size = New System.Drawing.Size(208, 22)
+        Me.InternetOptionsToolStripMenuItem.Text = "Internet Opti&ons"
         '
         'ToolStripSeparator26
         '

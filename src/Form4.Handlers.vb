@@ -54,15 +54,15 @@ Partial Public Class Form4
         Me.ToolStripProgressBar2.Value = e.CurrentProgress
         Me.ToolStripStatusLabel1.Text = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).StatusText
     End Sub
-    Private Sub ForwardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ForwardToolStripMenuItem1.Click
+    Private Sub ForwardToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ForwardToolStripMenuItem1.Click
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).GoForward()
     End Sub
 
-    Private Sub BackwardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackToolStripMenuItem.Click
+    Private Sub BackToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackToolStripMenuItem.Click
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).GoBack()
     End Sub
 
-    Private Sub StopToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StopToolStripMenuItem1.Click
+    Private Sub StopToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StopToolStripMenuItem1.Click
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Stop()
     End Sub
 
@@ -108,7 +108,7 @@ Partial Public Class Form4
         End Try
 
     End Sub
-    Private Sub ProxyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnabledProxyToolStripMenuItem.Click
+    Private Sub EnabledProxyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnabledProxyToolStripMenuItem.Click
         Form5.ShowDialog()
     End Sub
     Private Sub AboutGalbelorsBrowserToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -183,11 +183,11 @@ Partial Public Class Form4
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).GoForward()
     End Sub
 
-    Private Sub ForwardToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ForwardToolStripMenuItem.Click
+    Private Sub ForwardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ForwardToolStripMenuItem.Click
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).GoForward()
     End Sub
 
-    Private Sub BackwardToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackwardToolStripMenuItem.Click
+    Private Sub BackwardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackwardToolStripMenuItem.Click
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).GoBack()
     End Sub
 
@@ -199,7 +199,7 @@ Partial Public Class Form4
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Stop()
     End Sub
 
-    Private Sub StopToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StopToolStripMenuItem.Click
+    Private Sub StopToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StopToolStripMenuItem.Click
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Stop()
     End Sub
 
@@ -257,7 +257,7 @@ Partial Public Class Form4
         End Try
     End Sub
 
-    Private Sub TabControl1_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedTabChanged
+    Private Sub TabControl1_SelectedTabChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedTabChanged
         On Error Resume Next
         ' Keeps the brws field pointing at the selected tab's browser, so the address-bar handlers
         ' follow whichever tab is in front.
@@ -282,7 +282,7 @@ Partial Public Class Form4
 
 
 
-    Private Sub ShowToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowAllHistoryToolStripMenuItem.Click
+    Private Sub ShowAllHistoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowAllHistoryToolStripMenuItem.Click
         Form11.Show()
     End Sub
 
@@ -294,11 +294,11 @@ Partial Public Class Form4
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ShowPropertiesDialog()
     End Sub
 
-    Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click
+    Private Sub CutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripMenuItem.Click
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Document.ExecCommand("Cut", False, vbNull)
     End Sub
 
-    Private Sub CopyToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem1.Click
+    Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Document.ExecCommand("copy", False, vbNull)
     End Sub
 
@@ -353,17 +353,17 @@ Partial Public Class Form4
         End Try
     End Sub
 
-    Private Sub OptionToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionToolStripMenuItem1.Click
+    Private Sub InternetOptionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InternetOptionsToolStripMenuItem.Click
         ' Opens the system Internet Options panel, which changes the settings the WebBrowser
         ' control reads.
         Shell("rundll32.exe shell32.dll,Control_RunDLL inetcpl.cpl,,0", vbNormalFocus)
     End Sub
 
-    Private Sub ClearCookiesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearCookiesToolStripMenuItem1.Click
+    Private Sub ClearCookiesToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearCookiesToolStripMenuItem1.Click
         System.Diagnostics.Process.Start("rundll32.exe", "InetCpl.cpl,ClearMyTracksByProcess 2")
     End Sub
 
-    Private Sub StatusBarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusBarToolStripMenuItem1.Click
+    Private Sub StatusBarToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusBarToolStripMenuItem1.Click
         StatusBarToolStripMenuItem1.Checked = Not StatusBarToolStripMenuItem1.Checked
         StatusStrip1.Visible = StatusBarToolStripMenuItem1.Checked
     End Sub
@@ -374,7 +374,7 @@ Partial Public Class Form4
             Dim tab As TabItem = Me.TabControl1.CreateTab("  About:Blank  ")
             Dim tab2 As TabControlPanel = CType(tab.AttachedControl, TabControlPanel)
             ' This local brws hides the field of the same name. The field follows this browser once
-            ' the tab is selected below (TabControl1_SelectedIndexChanged_1).
+            ' the tab is selected below (TabControl1_SelectedTabChanged).
             Dim brws As WebBrowser = New WebBrowser()
             brws.Dock = DockStyle.Fill
             tab2.Controls.Add(brws)
@@ -542,7 +542,7 @@ Partial Public Class Form4
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Navigate(item)
     End Sub
 
-    Private Sub OpenInToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenInToolStripMenuItem.Click
+    Private Sub OpenInANewWindowToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenInANewWindowToolStripMenuItem.Click
         Dim l As String = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Document.ActiveElement.GetAttribute("href")
         Dim myform As New Form4
         myform.Show()
@@ -563,12 +563,12 @@ Partial Public Class Form4
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ShowSaveAsDialog()
     End Sub
 
-    Private Sub SaveImageAsToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveImageAsToolStripMenuItem1.Click
+    Private Sub SaveImageAsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveImageAsToolStripMenuItem.Click
         ' Turns the page's own context menu back on, for its "Save image as".
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).IsWebBrowserContextMenuEnabled = True
     End Sub
 
-    Private Sub SaveImagesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveImagesToolStripMenuItem.Click, SaveImageAsToolStripMenuItem.Click
+    Private Sub SaveImagesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveImagesToolStripMenuItem.Click, SaveAllImagesToolStripMenuItem.Click
         ' Saves every img of the page as img1.jpg, img2.jpg, ... in the chosen folder.
         Dim elmCollection As HtmlElementCollection = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Document.GetElementsByTagName("img")
         Dim current As Integer = 1

@@ -71,7 +71,7 @@ Partial Public Class Form4
     Friend WithEvents ViewPageSourceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
     Friend WithEvents ToolStripButton9 As System.Windows.Forms.ToolStripButton
-    Friend WithEvents SaveImageAsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveAllImagesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents NewSessionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PrintToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents NormalModeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -45,7 +45,7 @@ Partial Class Form7
         Me.WikipediaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripLabel1 = New System.Windows.Forms.ToolStripLabel()
         Me.ContextMenuStrip2 = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.AsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.OpenLinkInNewTabToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.OpenInANewWindowToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator20 = New System.Windows.Forms.ToolStripSeparator()
         Me.PageInfoToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
@@ -54,8 +54,8 @@ Partial Class Form7
         Me.ToolStripSeparator23 = New System.Windows.Forms.ToolStripSeparator()
         Me.SavePageAsToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator22 = New System.Windows.Forms.ToolStripSeparator()
-        Me.SaveImagesToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.SaveImageAsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SaveAllImagesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator30 = New System.Windows.Forms.ToolStripSeparator()
         Me.BookmarkThisPageToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator33 = New System.Windows.Forms.ToolStripSeparator()
@@ -102,14 +102,14 @@ Partial Class Form7
         Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.EditToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.CutToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.CopyToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.CopyToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.PasteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator14 = New System.Windows.Forms.ToolStripSeparator()
         Me.SelectAllToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator12 = New System.Windows.Forms.ToolStripSeparator()
         Me.FindToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.OptionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.PrintToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.PrintToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.PrintPreviewToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
@@ -128,7 +128,7 @@ Partial Class Form7
         Me.ToolStripSeparator29 = New System.Windows.Forms.ToolStripSeparator()
         Me.OnScreenKeyBoardToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator13 = New System.Windows.Forms.ToolStripSeparator()
-        Me.OptionToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.InternetOptionsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator5 = New System.Windows.Forms.ToolStripSeparator()
         Me.GetAllLinksToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.GetIPFromHostToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -154,7 +154,7 @@ Partial Class Form7
         Me.BookmarkThisPageToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ShowBookmarksToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HistoryToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ShowToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ShowAllHistoryToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ViewAllBrowsersBrowsingHistoryToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator18 = New System.Windows.Forms.ToolStripSeparator()
         Me.ClearAllBrowsingHistoryToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -446,15 +446,15 @@ Partial Class Form7
         'ContextMenuStrip2
         '
         Me.ContextMenuStrip2.BackColor = System.Drawing.Color.LightGray
-        Me.ContextMenuStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AsToolStripMenuItem, Me.OpenInANewWindowToolStripMenuItem, Me.ToolStripSeparator20, Me.PageInfoToolStripMenuItem1, Me.ToolStripSeparator21, Me.ViewPageSourceToolStripMenuItem, Me.ToolStripSeparator23, Me.SavePageAsToolStripMenuItem1, Me.ToolStripSeparator22, Me.SaveImagesToolStripMenuItem1, Me.SaveImageAsToolStripMenuItem, Me.ToolStripSeparator30, Me.BookmarkThisPageToolStripMenuItem1, Me.ToolStripSeparator33, Me.InspectElementToolStripMenuItem, Me.ToolStripSeparator35, Me.CopyLinkLocationToolStripMenuItem})
+        Me.ContextMenuStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenLinkInNewTabToolStripMenuItem, Me.OpenInANewWindowToolStripMenuItem, Me.ToolStripSeparator20, Me.PageInfoToolStripMenuItem1, Me.ToolStripSeparator21, Me.ViewPageSourceToolStripMenuItem, Me.ToolStripSeparator23, Me.SavePageAsToolStripMenuItem1, Me.ToolStripSeparator22, Me.SaveImageAsToolStripMenuItem, Me.SaveAllImagesToolStripMenuItem, Me.ToolStripSeparator30, Me.BookmarkThisPageToolStripMenuItem1, Me.ToolStripSeparator33, Me.InspectElementToolStripMenuItem, Me.ToolStripSeparator35, Me.CopyLinkLocationToolStripMenuItem})
         Me.ContextMenuStrip2.Name = "ContextMenuStrip2"
         Me.ContextMenuStrip2.Size = New System.Drawing.Size(263, 288)
         '
-        'AsToolStripMenuItem
+        'OpenLinkInNewTabToolStripMenuItem
         '
-        Me.AsToolStripMenuItem.Name = "AsToolStripMenuItem"
-        Me.AsToolStripMenuItem.Size = New System.Drawing.Size(262, 22)
-        Me.AsToolStripMenuItem.Text = "Op&en Link In N&ew Tab..."
+        Me.OpenLinkInNewTabToolStripMenuItem.Name = "OpenLinkInNewTabToolStripMenuItem"
+        Me.OpenLinkInNewTabToolStripMenuItem.Size = New System.Drawing.Size(262, 22)
+        Me.OpenLinkInNewTabToolStripMenuItem.Text = "Op&en Link In N&ew Tab..."
         '
         'OpenInANewWindowToolStripMenuItem
         '
@@ -503,17 +503,17 @@ Partial Class Form7
         Me.ToolStripSeparator22.Name = "ToolStripSeparator22"
         Me.ToolStripSeparator22.Size = New System.Drawing.Size(259, 6)
         '
-        'SaveImagesToolStripMenuItem1
-        '
-        Me.SaveImagesToolStripMenuItem1.Name = "SaveImagesToolStripMenuItem1"
-        Me.SaveImagesToolStripMenuItem1.Size = New System.Drawing.Size(262, 22)
-        Me.SaveImagesToolStripMenuItem1.Text = "Save ima&ge as.."
-        '
         'SaveImageAsToolStripMenuItem
         '
         Me.SaveImageAsToolStripMenuItem.Name = "SaveImageAsToolStripMenuItem"
         Me.SaveImageAsToolStripMenuItem.Size = New System.Drawing.Size(262, 22)
-        Me.SaveImageAsToolStripMenuItem.Text = "Save all i&mages from this webpage.."
+        Me.SaveImageAsToolStripMenuItem.Text = "Save ima&ge as.."
+        '
+        'SaveAllImagesToolStripMenuItem
+        '
+        Me.SaveAllImagesToolStripMenuItem.Name = "SaveAllImagesToolStripMenuItem"
+        Me.SaveAllImagesToolStripMenuItem.Size = New System.Drawing.Size(262, 22)
+        Me.SaveAllImagesToolStripMenuItem.Text = "Save all i&mages from this webpage.."
         '
         'ToolStripSeparator30
         '
@@ -712,7 +712,7 @@ Partial Class Form7
         Me.MenuStrip1.BackgroundImage = My.Resources.Resources.LightBlueBackgroundBMP1
         Me.MenuStrip1.ContextMenuStrip = Me.ContextMenuStrip1
         Me.MenuStrip1.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem, Me.EditToolStripMenuItem, Me.OptionToolStripMenuItem, Me.ViewToolStripMenuItem, Me.BookmarksToolStripMenuItem, Me.HistoryToolStripMenuItem, Me.HelpToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem, Me.EditToolStripMenuItem, Me.ToolsToolStripMenuItem, Me.ViewToolStripMenuItem, Me.BookmarksToolStripMenuItem, Me.HistoryToolStripMenuItem, Me.HelpToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(1276, 24)
@@ -877,24 +877,24 @@ Partial Class Form7
         '
         'EditToolStripMenuItem
         '
-        Me.EditToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CopyToolStripMenuItem, Me.CopyToolStripMenuItem1, Me.PasteToolStripMenuItem, Me.ToolStripSeparator14, Me.SelectAllToolStripMenuItem, Me.ToolStripSeparator12, Me.FindToolStripMenuItem})
+        Me.EditToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CutToolStripMenuItem, Me.CopyToolStripMenuItem, Me.PasteToolStripMenuItem, Me.ToolStripSeparator14, Me.SelectAllToolStripMenuItem, Me.ToolStripSeparator12, Me.FindToolStripMenuItem})
         Me.EditToolStripMenuItem.Name = "EditToolStripMenuItem"
         Me.EditToolStripMenuItem.Size = New System.Drawing.Size(39, 20)
         Me.EditToolStripMenuItem.Text = "E&dit"
         '
+        'CutToolStripMenuItem
+        '
+        Me.CutToolStripMenuItem.Image = My.Resources.Resources.clipboard_cut
+        Me.CutToolStripMenuItem.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.CutToolStripMenuItem.Name = "CutToolStripMenuItem"
+        Me.CutToolStripMenuItem.Size = New System.Drawing.Size(122, 22)
+        Me.CutToolStripMenuItem.Text = "Cut"
+        '
         'CopyToolStripMenuItem
         '
-        Me.CopyToolStripMenuItem.Image = My.Resources.Resources.clipboard_cut
-        Me.CopyToolStripMenuItem.ImageAlign = System.Drawing.ContentAlignment.TopCenter
         Me.CopyToolStripMenuItem.Name = "CopyToolStripMenuItem"
         Me.CopyToolStripMenuItem.Size = New System.Drawing.Size(122, 22)
-        Me.CopyToolStripMenuItem.Text = "Cut"
-        '
-        'CopyToolStripMenuItem1
-        '
-        Me.CopyToolStripMenuItem1.Name = "CopyToolStripMenuItem1"
-        Me.CopyToolStripMenuItem1.Size = New System.Drawing.Size(122, 22)
-        Me.CopyToolStripMenuItem1.Text = "Copy"
+        Me.CopyToolStripMenuItem.Text = "Copy"
         '
         'PasteToolStripMenuItem
         '
@@ -924,12 +924,12 @@ Partial Class Form7
         Me.FindToolStripMenuItem.Size = New System.Drawing.Size(122, 22)
         Me.FindToolStripMenuItem.Text = "Find"
         '
-        'OptionToolStripMenuItem
+        'ToolsToolStripMenuItem
         '
-        Me.OptionToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PrintToolStripMenuItem, Me.ToolStripSeparator6, Me.ProxyToolStripMenuItem, Me.ToolStripSeparator25, Me.PageInfoToolStripMenuItem, Me.ToolStripSeparator15, Me.CheckConnectionToolStripMenuItem1, Me.ToolStripSeparator26, Me.OpenPDFToolStripMenuItem, Me.ToolStripSeparator29, Me.OnScreenKeyBoardToolStripMenuItem, Me.ToolStripSeparator13, Me.OptionToolStripMenuItem1, Me.ToolStripSeparator5, Me.GetAllLinksToolStripMenuItem, Me.GetIPFromHostToolStripMenuItem, Me.ProxyGrabberToolStripMenuItem})
-        Me.OptionToolStripMenuItem.Name = "OptionToolStripMenuItem"
-        Me.OptionToolStripMenuItem.Size = New System.Drawing.Size(48, 20)
-        Me.OptionToolStripMenuItem.Text = "Tools"
+        Me.ToolsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PrintToolStripMenuItem, Me.ToolStripSeparator6, Me.ProxyToolStripMenuItem, Me.ToolStripSeparator25, Me.PageInfoToolStripMenuItem, Me.ToolStripSeparator15, Me.CheckConnectionToolStripMenuItem1, Me.ToolStripSeparator26, Me.OpenPDFToolStripMenuItem, Me.ToolStripSeparator29, Me.OnScreenKeyBoardToolStripMenuItem, Me.ToolStripSeparator13, Me.InternetOptionsToolStripMenuItem, Me.ToolStripSeparator5, Me.GetAllLinksToolStripMenuItem, Me.GetIPFromHostToolStripMenuItem, Me.ProxyGrabberToolStripMenuItem})
+        Me.ToolsToolStripMenuItem.Name = "ToolsToolStripMenuItem"
+        Me.ToolsToolStripMenuItem.Size = New System.Drawing.Size(48, 20)
+        Me.ToolsToolStripMenuItem.Text = "Tools"
         '
         'PrintToolStripMenuItem
         '
@@ -1043,11 +1043,11 @@ Partial Class Form7
         Me.ToolStripSeparator13.Name = "ToolStripSeparator13"
         Me.ToolStripSeparator13.Size = New System.Drawing.Size(205, 6)
         '
-        'OptionToolStripMenuItem1
+        'InternetOptionsToolStripMenuItem
         '
-        Me.OptionToolStripMenuItem1.Name = "OptionToolStripMenuItem1"
-        Me.OptionToolStripMenuItem1.Size = New System.Drawing.Size(208, 22)
-        Me.OptionToolStripMenuItem1.Text = "Internet &Options"
+        Me.InternetOptionsToolStripMenuItem.Name = "InternetOptionsToolStripMenuItem"
+        Me.InternetOptionsToolStripMenuItem.Size = New System.Drawing.Size(208, 22)
+        Me.InternetOptionsToolStripMenuItem.Text = "Internet &Options"
         '
         'ToolStripSeparator5
         '
@@ -1208,17 +1208,17 @@ Partial Class Form7
         '
         'HistoryToolStripMenuItem
         '
-        Me.HistoryToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ShowToolStripMenuItem, Me.ViewAllBrowsersBrowsingHistoryToolStripMenuItem, Me.ToolStripSeparator18, Me.ClearAllBrowsingHistoryToolStripMenuItem, Me.ClearCookiesToolStripMenuItem})
+        Me.HistoryToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ShowAllHistoryToolStripMenuItem, Me.ViewAllBrowsersBrowsingHistoryToolStripMenuItem, Me.ToolStripSeparator18, Me.ClearAllBrowsingHistoryToolStripMenuItem, Me.ClearCookiesToolStripMenuItem})
         Me.HistoryToolStripMenuItem.Name = "HistoryToolStripMenuItem"
         Me.HistoryToolStripMenuItem.Size = New System.Drawing.Size(57, 20)
         Me.HistoryToolStripMenuItem.Text = "History"
         '
-        'ShowToolStripMenuItem
+        'ShowAllHistoryToolStripMenuItem
         '
-        Me.ShowToolStripMenuItem.Image = My.Resources.Resources.logo_favorites
-        Me.ShowToolStripMenuItem.Name = "ShowToolStripMenuItem"
-        Me.ShowToolStripMenuItem.Size = New System.Drawing.Size(271, 22)
-        Me.ShowToolStripMenuItem.Text = "Show All History"
+        Me.ShowAllHistoryToolStripMenuItem.Image = My.Resources.Resources.logo_favorites
+        Me.ShowAllHistoryToolStripMenuItem.Name = "ShowAllHistoryToolStripMenuItem"
+        Me.ShowAllHistoryToolStripMenuItem.Size = New System.Drawing.Size(271, 22)
+        Me.ShowAllHistoryToolStripMenuItem.Text = "Show All History"
         '
         'ViewAllBrowsersBrowsingHistoryToolStripMenuItem
         '

@@ -297,13 +297,13 @@ Partial Public Class Form7
 
     End Sub
 
-    Private Sub CopyToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles CopyToolStripMenuItem.Click
+    Private Sub CutToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles CutToolStripMenuItem.Click
 
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Document.ExecCommand("Cut", False, VariantType.Null)
 
     End Sub
 
-    Private Sub CopyToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles CopyToolStripMenuItem1.Click
+    Private Sub CopyToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles CopyToolStripMenuItem.Click
 
         ' With showUI False, the command runs without any dialog.
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Document.ExecCommand("copy", False, VariantType.Null)
@@ -424,7 +424,7 @@ Partial Public Class Form7
 
     End Sub
 
-    Private Sub OptionToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles OptionToolStripMenuItem1.Click
+    Private Sub InternetOptionsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles InternetOptionsToolStripMenuItem.Click
 
         ' Opens the Internet Options control panel at its first tab (index 0). The WebBrowser
         ' control uses these system settings.

@@ -6,7 +6,7 @@ Partial Public Class Form7
         Bookmarksvb.Show()
     End Sub
 
-    Private Sub ShowToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowToolStripMenuItem.Click
+    Private Sub ShowAllHistoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowAllHistoryToolStripMenuItem.Click
         Form11.Show()
     End Sub
 
@@ -133,7 +133,7 @@ Partial Public Class Form7
     End Sub
 
 
-    Private Sub AsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AsToolStripMenuItem.Click
+    Private Sub OpenLinkInNewTabToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenLinkInNewTabToolStripMenuItem.Click
         On Error Resume Next
         Dim it As HtmlElement = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Document.ActiveElement
         Dim item As String = it.GetAttribute("href")

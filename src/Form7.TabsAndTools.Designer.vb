@@ -19,7 +19,7 @@ Partial Class Form7
     Friend WithEvents AddBookmarkToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TabItem1 As DevComponents.DotNetBar.TabItem
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
-    Friend WithEvents SaveImageAsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveAllImagesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripButton11 As System.Windows.Forms.ToolStripButton
     Friend WithEvents OpenInANewWindowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents NormalModeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

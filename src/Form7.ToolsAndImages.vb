@@ -20,7 +20,7 @@ Partial Public Class Form7
     End Enum
 
 
-    Private Sub SaveImageAsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveImageAsToolStripMenuItem.Click
+    Private Sub SaveAllImagesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAllImagesToolStripMenuItem.Click
         ' With On Error Resume Next a failed request or file write skips only the failing
         ' statement, and the loop carries on to the next image.
         On Error Resume Next
@@ -154,7 +154,7 @@ Partial Public Class Form7
 
     End Sub
 
-    Private Sub SplitContainer1_Panel1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel1.Paint
+    Private Sub Panel1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel1.Paint
 
     End Sub
 
@@ -261,7 +261,7 @@ Partial Public Class Form7
 
     End Sub
 
-    Private Sub SaveImagesToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveImagesToolStripMenuItem1.Click
+    Private Sub SaveImageAsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveImageAsToolStripMenuItem.Click
         ' Only the current tab's browser gets its built-in context menu back; other tabs keep
         ' their own setting.
         CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).IsWebBrowserContextMenuEnabled = True

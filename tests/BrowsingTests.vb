@@ -185,7 +185,7 @@ Public Class BrowsingTests
                         f.TabControl1.SelectedTab = f.TabControl1.Tabs(0)
                         Assert.Equal("http://site.example/page", f.ToolStripTextBox1.Text)
                         Assert.Equal("site.example/page | Epsilon", f.Text)
-                        f.AsToolStripMenuItem.PerformClick()
+                        f.OpenLinkInNewTabToolStripMenuItem.PerformClick()
                         Assert.Equal(4, f.TabControl1.Tabs.Count)
                         WaitForTab(f, "site.example/popup")
                     End Sub)
@@ -214,7 +214,7 @@ Public Class BrowsingTests
                         ' The page menu's "Save all images from this webpage" numbers them the same way.
                         Dim second As String = IO.Directory.CreateDirectory(IO.Path.Combine(folder, "all")).FullName
                         AnswerFolderDialog(second)
-                        f.SaveImageAsToolStripMenuItem.PerformClick()
+                        f.SaveAllImagesToolStripMenuItem.PerformClick()
                         AssertSavedImages(second)
 
                         Dim file As String = IO.Path.Combine(folder, "local.html")

@@ -10,7 +10,7 @@ Public Class WindowsTests
                    Dim f As New Form7
                    Try
                        Global.Epsilon.My.MySettings.Default.Hi.Add("Visited  | http://visited.example/")
-                       f.ShowToolStripMenuItem.PerformClick()
+                       f.ShowAllHistoryToolStripMenuItem.PerformClick()
                        Assert.Contains("Visited  | http://visited.example/", Global.Epsilon.My.MyProject.Forms.Form11.ListBox1.Items.Cast(Of String))
                        f.ClearAllBrowsingHistoryToolStripMenuItem.PerformClick()
                        Assert.Empty(Global.Epsilon.My.MyProject.Forms.Form11.ListBox1.Items)
