@@ -23,7 +23,6 @@ Public Class Form17
         If ListBox1.Items.Count = 0 Then
             MessageBox.Show("Please click grab to grab proxies and then try saving", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
-            Dim toArray() As String = {ListBox1.Items.ToString}
 
 
             Dim Save As New SaveFileDialog
@@ -51,7 +50,6 @@ Public Class Form17
         If ListBox1.Items.Count = 0 Then
             MessageBox.Show("Please click grab to grab proxies and then try saving", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
-            Dim toArray() As String = {ListBox1.Items.ToString}
 
 
             Dim Save As New SaveFileDialog

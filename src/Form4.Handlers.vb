@@ -22,7 +22,7 @@ Partial Public Class Form4
         IP_Options.ProxyBypass = Marshal.StringToHGlobalAnsi("<local>")
         Dim ipotr As IntPtr = Marshal.AllocCoTaskMem(Marshal.SizeOf(IP_Options))
         Marshal.StructureToPtr(IP_Options, ipotr, True)
-        Dim bret = InternetSetOption(IntPtr.Zero, 38, ipotr, Marshal.SizeOf(IP_Options))
+        InternetSetOption(IntPtr.Zero, 38, ipotr, Marshal.SizeOf(IP_Options))
         ' WinINet keeps its own copy of the settings, so the buffers are freed.
         Marshal.FreeHGlobal(IP_Options.Proxy)
         Marshal.FreeHGlobal(IP_Options.ProxyBypass)
@@ -321,7 +321,6 @@ Partial Public Class Form4
         Try
 
             Dim oDoc_ As Object = Nothing
-            Dim ocmdtarget As Object = Nothing
 
             ' ActiveXInstance is late-bound, so ExecWB is resolved at run time. An error, for
             ' example before any document has loaded, is swallowed.
@@ -340,7 +339,6 @@ Partial Public Class Form4
         Try
 
             Dim oDoc_ As Object = Nothing
-            Dim ocmdtarget As Object = Nothing
 
             oDoc_ = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ActiveXInstance
 
@@ -575,7 +573,7 @@ Partial Public Class Form4
         Dim Fld As New FolderBrowserDialog
         If Fld.ShowDialog = Windows.Forms.DialogResult.OK Then
             For Each elem As HtmlElement In elmCollection
-                Dim sChunks As IO.Stream = System.Net.WebRequest.Create(elem.GetAttribute("src").ToString).GetResponse().GetResponseStream()
+                Dim sChunks As IO.Stream = System.Net.WebRequest.Create(elem.GetAttribute("src")).GetResponse().GetResponseStream()
                 Using fsImage As IO.Stream = IO.File.Create(Fld.SelectedPath + "/img" + current.ToString + ".jpg")
                     Form7.CopyImageStream(sChunks, fsImage)
                 End Using
@@ -600,7 +598,7 @@ Partial Public Class Form4
             End With
             If OpenWebFile.FileName > Nothing Then CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Navigate(OpenWebFile.FileName)
         Catch ex As Exception
-            Throw New Exception(ex.Message.ToString)
+            Throw New Exception(ex.Message)
         End Try
     End Sub
 
@@ -612,7 +610,7 @@ Partial Public Class Form4
             fileDialog.ShowDialog()
             If (fileDialog.FileName > Nothing) Then CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Navigate(fileDialog.FileName)
         Catch ex As Exception
-            Throw New Exception(ex.Message.ToString)
+            Throw New Exception(ex.Message)
         End Try
     End Sub
 

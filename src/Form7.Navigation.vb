@@ -269,7 +269,7 @@ Partial Public Class Form7
 
             ' Callers receive a plain Exception carrying only the original message; the original
             ' exception type is not passed on.
-            Throw New Exception(ex.Message.ToString)
+            Throw New Exception(ex.Message)
 
         End Try
 
@@ -335,7 +335,6 @@ Partial Public Class Form7
 
         Try
 
-            Dim Temp As Object = Nothing
             Dim wbax As Object = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ActiveXInstance
             ' The optical zoom argument is a percentage. This always sets 150 rather than
             ' stepping, so a second click stays at 150%.
@@ -351,7 +350,6 @@ Partial Public Class Form7
 
         Try
 
-            Dim Temp As Object = Nothing
             Dim wbax As Object = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ActiveXInstance
             ' Resets to 100%, normal size, rather than zooming below it. Failures, for example
             ' when no page is loaded, are swallowed by the empty Catch.

@@ -175,7 +175,6 @@ Partial Public Class Form7
                 TabControl1.SelectedTab.Text = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).DocumentTitle
                 ToolStripStatusLabel1.Text = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).StatusText
                 Dim uri As Uri = New Uri(ToolStripTextBox1.Text)
-                Dim FacivonLartReq = WebRequest.Create("http://" & uri.Host & "/favicon.ico")
                 Dim Adress As String = "http://" & uri.Host & "/favicon.ico"
                 Dim FavReq As WebRequest = WebRequest.Create(Adress)
                 Dim FavResp As HttpWebResponse = FavReq.GetResponse()
@@ -323,7 +322,6 @@ Partial Public Class Form7
         TextBox1.Text = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Url.AbsoluteUri
         ToolStripTextBox1.Text = TextBox1.Text
         Dim uri As Uri = New Uri(ToolStripTextBox1.Text)
-        Dim FacivonLartReq = WebRequest.Create("http://" & uri.Host & "/favicon.ico")
         Dim Adress As String = "http://" & uri.Host & "/favicon.ico"
         Dim FavReq As WebRequest = WebRequest.Create(Adress)
         ' GetResponse waits for the server's answer on the UI thread, so a slow host stalls the
@@ -383,7 +381,7 @@ Partial Public Class Form7
                 CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Navigate(fileDialog.FileName)
             End If
         Catch ex As Exception
-            Throw New Exception(ex.Message.ToString)
+            Throw New Exception(ex.Message)
         End Try
 
     End Sub

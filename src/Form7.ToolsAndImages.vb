@@ -30,14 +30,13 @@ Partial Public Class Form7
         If Fld.ShowDialog = Windows.Forms.DialogResult.OK Then
             For Each elem As HtmlElement In elmCollection
                 current = current + 1
-                Dim strLink As String = elem.GetAttribute("src").ToString
+                Dim strLink As String = elem.GetAttribute("src")
                 Dim reqObj As System.Net.WebRequest
                 Dim respObj As System.Net.HttpWebResponse
                 reqObj = System.Net.WebRequest.Create(strLink)
                 respObj = reqObj.GetResponse
                 Dim sChunks As IO.Stream
                 sChunks = respObj.GetResponseStream
-                Dim rdSocket As IO.BinaryReader
                 Dim fsImage As IO.Stream
                 fsImage = IO.File.Create(Fld.SelectedPath + "/img" + current.ToString + ".jpg")
                 Using fsImage
@@ -97,14 +96,13 @@ Partial Public Class Form7
         Dim Fld As New FolderBrowserDialog
         If Fld.ShowDialog = Windows.Forms.DialogResult.OK Then
             For Each elem As HtmlElement In elmCollection
-                Dim strLink As String = elem.GetAttribute("src").ToString
+                Dim strLink As String = elem.GetAttribute("src")
                 Dim reqObj As System.Net.WebRequest
                 Dim respObj As System.Net.HttpWebResponse
                 reqObj = System.Net.WebRequest.Create(strLink)
                 respObj = reqObj.GetResponse
                 Dim sChunks As IO.Stream
                 sChunks = respObj.GetResponseStream
-                Dim rdSocket As IO.BinaryReader
                 Dim fsImage As IO.Stream
                 ' Files are numbered from 1 in document order, so the third img becomes img3.jpg.
                 ' The .jpg extension is used whatever the image format.
