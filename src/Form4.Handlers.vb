@@ -20,13 +20,13 @@ Partial Public Class Form4
         IP_Options.dwAccessType = 3
         IP_Options.Proxy = Marshal.StringToHGlobalAnsi(StrProxy)
         IP_Options.ProxyBypass = Marshal.StringToHGlobalAnsi("<local>")
-        Dim ipotr As IntPtr = Marshal.AllocCoTaskMem(Marshal.SizeOf(IP_Options))
-        Marshal.StructureToPtr(IP_Options, ipotr, True)
-        InternetSetOption(IntPtr.Zero, 38, ipotr, Marshal.SizeOf(IP_Options))
+        Dim ipOptionsPtr As IntPtr = Marshal.AllocCoTaskMem(Marshal.SizeOf(IP_Options))
+        Marshal.StructureToPtr(IP_Options, ipOptionsPtr, True)
+        InternetSetOption(IntPtr.Zero, 38, ipOptionsPtr, Marshal.SizeOf(IP_Options))
         ' WinINet keeps its own copy of the settings, so the buffers are freed.
         Marshal.FreeHGlobal(IP_Options.Proxy)
         Marshal.FreeHGlobal(IP_Options.ProxyBypass)
-        Marshal.FreeCoTaskMem(ipotr)
+        Marshal.FreeCoTaskMem(ipOptionsPtr)
 
     End Sub
     Public WithEvents oDoc As HtmlDocument
@@ -83,10 +83,10 @@ Partial Public Class Form4
             ' depend on that. A control added to a panel ahead of the browser would break every
             ' cast.
             Dim tab As TabItem = Me.TabControl1.CreateTab("")
-            Dim tab2 As TabControlPanel = CType(tab.AttachedControl, TabControlPanel)
+            Dim panel As TabControlPanel = CType(tab.AttachedControl, TabControlPanel)
             Wb = New WebBrowser()
             Wb.Dock = DockStyle.Fill
-            tab2.Controls.Add(Wb)
+            panel.Controls.Add(Wb)
             Me.TabControl1.SelectedTab = tab
 
             ' The tab strip gets ContextMenuStrip1 while the browser gets ContextMenuStrip2. The
@@ -320,15 +320,15 @@ Partial Public Class Form4
     Private Sub ZoomInToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZoomInToolStripMenuItem.Click
         Try
 
-            Dim oDoc_ As Object = Nothing
+            Dim wbax As Object = Nothing
 
             ' ActiveXInstance is late-bound, so ExecWB is resolved at run time. An error, for
             ' example before any document has loaded, is swallowed.
-            oDoc_ = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ActiveXInstance
+            wbax = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ActiveXInstance
 
             ' Sets an absolute zoom of 150 percent rather than stepping, so repeated clicks have
             ' no further effect.
-            oDoc_.ExecWB(Exec.OLECMDID_OPTICAL_ZOOM, ExecOpt.OLECMDEXECOPT_DONTPROMPTUSER, 150, IntPtr.Zero)
+            wbax.ExecWB(Exec.OLECMDID_OPTICAL_ZOOM, ExecOpt.OLECMDEXECOPT_DONTPROMPTUSER, 150, IntPtr.Zero)
 
         Catch ex As Exception
 
@@ -338,13 +338,13 @@ Partial Public Class Form4
     Private Sub ZoomOutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZoomOutToolStripMenuItem.Click
         Try
 
-            Dim oDoc_ As Object = Nothing
+            Dim wbax As Object = Nothing
 
-            oDoc_ = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ActiveXInstance
+            wbax = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ActiveXInstance
 
             ' Sets zoom back to an absolute 100 percent rather than stepping down from the current
             ' level.
-            oDoc_.ExecWB(Exec.OLECMDID_OPTICAL_ZOOM, ExecOpt.OLECMDEXECOPT_DONTPROMPTUSER, 100, IntPtr.Zero)
+            wbax.ExecWB(Exec.OLECMDID_OPTICAL_ZOOM, ExecOpt.OLECMDEXECOPT_DONTPROMPTUSER, 100, IntPtr.Zero)
 
         Catch ex As Exception
 
@@ -370,12 +370,12 @@ Partial Public Class Form4
         Try
 
             Dim tab As TabItem = Me.TabControl1.CreateTab("  About:Blank  ")
-            Dim tab2 As TabControlPanel = CType(tab.AttachedControl, TabControlPanel)
+            Dim panel As TabControlPanel = CType(tab.AttachedControl, TabControlPanel)
             ' This local brws hides the field of the same name. The field follows this browser once
             ' the tab is selected below (TabControl1_SelectedTabChanged).
             Dim brws As WebBrowser = New WebBrowser()
             brws.Dock = DockStyle.Fill
-            tab2.Controls.Add(brws)
+            panel.Controls.Add(brws)
             Me.TabControl1.SelectedTab = tab
 
             CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).IsWebBrowserContextMenuEnabled = False
@@ -401,10 +401,10 @@ Partial Public Class Form4
         Try
 
             Dim tab As TabItem = Me.TabControl1.CreateTab("  About:Blank  ")
-            Dim tab2 As TabControlPanel = CType(tab.AttachedControl, TabControlPanel)
+            Dim panel As TabControlPanel = CType(tab.AttachedControl, TabControlPanel)
             Dim brws As WebBrowser = New WebBrowser()
             brws.Dock = DockStyle.Fill
-            tab2.Controls.Add(brws)
+            panel.Controls.Add(brws)
             Me.TabControl1.SelectedTab = tab
             CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).IsWebBrowserContextMenuEnabled = False
             CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).ContextMenuStrip = ContextMenuStrip1

@@ -197,14 +197,14 @@ Partial Public Class Form7
 
 
         ' Read the tab before removing it. With no tab left there is nothing to close.
-        Dim tindex As DevComponents.DotNetBar.TabItem = Me.TabControl1.SelectedTab
-        If tindex Is Nothing Then Exit Sub
+        Dim tab As DevComponents.DotNetBar.TabItem = Me.TabControl1.SelectedTab
+        If tab Is Nothing Then Exit Sub
 
-        Me.TabControl1.Tabs.Remove(tindex)
+        Me.TabControl1.Tabs.Remove(tab)
         ' The panel is removed from the control as well as the tab list; removing only the TabItem
         ' would leave its panel and browser in Controls. Disposing it ends its browser.
-        Me.TabControl1.Controls.Remove(tindex.AttachedControl)
-        tindex.AttachedControl.Dispose()
+        Me.TabControl1.Controls.Remove(tab.AttachedControl)
+        tab.AttachedControl.Dispose()
         Me.TabControl1.RecalcLayout()
 
     End Sub
@@ -212,12 +212,12 @@ Partial Public Class Form7
     Private Sub CloseTabToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles CloseTabToolStripMenuItem.Click
 
 
-        Dim tindex As DevComponents.DotNetBar.TabItem = Me.TabControl1.SelectedTab
-        If tindex Is Nothing Then Exit Sub
+        Dim tab As DevComponents.DotNetBar.TabItem = Me.TabControl1.SelectedTab
+        If tab Is Nothing Then Exit Sub
 
-        Me.TabControl1.Tabs.Remove(tindex)
-        Me.TabControl1.Controls.Remove(tindex.AttachedControl)
-        tindex.AttachedControl.Dispose()
+        Me.TabControl1.Tabs.Remove(tab)
+        Me.TabControl1.Controls.Remove(tab.AttachedControl)
+        tab.AttachedControl.Dispose()
         Me.TabControl1.RecalcLayout()
 
     End Sub

@@ -175,8 +175,8 @@ Partial Public Class Form7
                 TabControl1.SelectedTab.Text = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).DocumentTitle
                 ToolStripStatusLabel1.Text = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).StatusText
                 Dim uri As Uri = New Uri(ToolStripTextBox1.Text)
-                Dim Adress As String = "http://" & uri.Host & "/favicon.ico"
-                Dim FavReq As WebRequest = WebRequest.Create(Adress)
+                Dim address As String = "http://" & uri.Host & "/favicon.ico"
+                Dim FavReq As WebRequest = WebRequest.Create(address)
                 Dim FavResp As HttpWebResponse = FavReq.GetResponse()
                 Dim stream As System.IO.Stream = FavResp.GetResponseStream
                 ' A response that is not an image throws here. The error is skipped, so the tab
@@ -322,8 +322,8 @@ Partial Public Class Form7
         TextBox1.Text = CType(TabControl1.SelectedTab.AttachedControl.Controls(0), WebBrowser).Url.AbsoluteUri
         ToolStripTextBox1.Text = TextBox1.Text
         Dim uri As Uri = New Uri(ToolStripTextBox1.Text)
-        Dim Adress As String = "http://" & uri.Host & "/favicon.ico"
-        Dim FavReq As WebRequest = WebRequest.Create(Adress)
+        Dim address As String = "http://" & uri.Host & "/favicon.ico"
+        Dim FavReq As WebRequest = WebRequest.Create(address)
         ' GetResponse waits for the server's answer on the UI thread, so a slow host stalls the
         ' window while tabs change.
         Dim FavResp As HttpWebResponse = FavReq.GetResponse()
